@@ -1,0 +1,241 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class AuxiliaireAvoir
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(AuxiliaireAvoir))
+        Me.infinitif = New System.Windows.Forms.Label()
+        Me.present = New System.Windows.Forms.Button()
+        Me.Conjugaison = New System.Windows.Forms.RichTextBox()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.imparfait = New System.Windows.Forms.Button()
+        Me.futur = New System.Windows.Forms.Button()
+        Me.imperatif = New System.Windows.Forms.Button()
+        Me.FuturAnterieur = New System.Windows.Forms.Button()
+        Me.PasseAnterieur = New System.Windows.Forms.Button()
+        Me.PlusParfait = New System.Windows.Forms.Button()
+        Me.PasseCompose = New System.Windows.Forms.Button()
+        Me.PasseSimple = New System.Windows.Forms.Button()
+        Me.participe = New System.Windows.Forms.Label()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.SuspendLayout()
+        '
+        'infinitif
+        '
+        Me.infinitif.AutoSize = True
+        Me.infinitif.Font = New System.Drawing.Font("Arial", 15.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.infinitif.Location = New System.Drawing.Point(119, 52)
+        Me.infinitif.Name = "infinitif"
+        Me.infinitif.Size = New System.Drawing.Size(57, 24)
+        Me.infinitif.TabIndex = 1
+        Me.infinitif.Text = "avoir"
+        '
+        'present
+        '
+        Me.present.Font = New System.Drawing.Font("Arial", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.present.Location = New System.Drawing.Point(339, 154)
+        Me.present.Name = "present"
+        Me.present.Size = New System.Drawing.Size(137, 36)
+        Me.present.TabIndex = 3
+        Me.present.Text = "Présent"
+        Me.present.UseVisualStyleBackColor = True
+        '
+        'Conjugaison
+        '
+        Me.Conjugaison.Font = New System.Drawing.Font("Arial", 18.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Conjugaison.Location = New System.Drawing.Point(5, 118)
+        Me.Conjugaison.Name = "Conjugaison"
+        Me.Conjugaison.Size = New System.Drawing.Size(323, 198)
+        Me.Conjugaison.TabIndex = 4
+        Me.Conjugaison.Text = ""
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Font = New System.Drawing.Font("Arial", 15.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label1.ForeColor = System.Drawing.SystemColors.Highlight
+        Me.Label1.Location = New System.Drawing.Point(99, 13)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(94, 24)
+        Me.Label1.TabIndex = 5
+        Me.Label1.Text = "Auxiliaire"
+        '
+        'imparfait
+        '
+        Me.imparfait.Font = New System.Drawing.Font("Arial", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.imparfait.Location = New System.Drawing.Point(339, 196)
+        Me.imparfait.Name = "imparfait"
+        Me.imparfait.Size = New System.Drawing.Size(137, 36)
+        Me.imparfait.TabIndex = 7
+        Me.imparfait.Text = "Imparfait"
+        Me.imparfait.UseVisualStyleBackColor = True
+        '
+        'futur
+        '
+        Me.futur.Font = New System.Drawing.Font("Arial", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.futur.Location = New System.Drawing.Point(339, 238)
+        Me.futur.Name = "futur"
+        Me.futur.Size = New System.Drawing.Size(137, 36)
+        Me.futur.TabIndex = 8
+        Me.futur.Text = "Futur"
+        Me.futur.UseVisualStyleBackColor = True
+        '
+        'imperatif
+        '
+        Me.imperatif.Font = New System.Drawing.Font("Arial", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.imperatif.ForeColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.imperatif.Location = New System.Drawing.Point(339, 323)
+        Me.imperatif.Name = "imperatif"
+        Me.imperatif.Size = New System.Drawing.Size(137, 36)
+        Me.imperatif.TabIndex = 9
+        Me.imperatif.Text = "Impératif"
+        Me.imperatif.UseVisualStyleBackColor = True
+        '
+        'FuturAnterieur
+        '
+        Me.FuturAnterieur.Font = New System.Drawing.Font("Arial", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.FuturAnterieur.Location = New System.Drawing.Point(487, 238)
+        Me.FuturAnterieur.Name = "FuturAnterieur"
+        Me.FuturAnterieur.Size = New System.Drawing.Size(157, 36)
+        Me.FuturAnterieur.TabIndex = 41
+        Me.FuturAnterieur.Text = "Futur antérieur"
+        Me.FuturAnterieur.UseVisualStyleBackColor = True
+        '
+        'PasseAnterieur
+        '
+        Me.PasseAnterieur.Font = New System.Drawing.Font("Arial", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.PasseAnterieur.Location = New System.Drawing.Point(487, 280)
+        Me.PasseAnterieur.Name = "PasseAnterieur"
+        Me.PasseAnterieur.Size = New System.Drawing.Size(157, 36)
+        Me.PasseAnterieur.TabIndex = 40
+        Me.PasseAnterieur.Text = "Passé antérieur"
+        Me.PasseAnterieur.UseVisualStyleBackColor = True
+        '
+        'PlusParfait
+        '
+        Me.PlusParfait.Font = New System.Drawing.Font("Arial", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.PlusParfait.Location = New System.Drawing.Point(487, 196)
+        Me.PlusParfait.Name = "PlusParfait"
+        Me.PlusParfait.Size = New System.Drawing.Size(157, 36)
+        Me.PlusParfait.TabIndex = 39
+        Me.PlusParfait.Text = "Plus que parfait"
+        Me.PlusParfait.UseVisualStyleBackColor = True
+        '
+        'PasseCompose
+        '
+        Me.PasseCompose.Font = New System.Drawing.Font("Arial", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.PasseCompose.Location = New System.Drawing.Point(487, 154)
+        Me.PasseCompose.Name = "PasseCompose"
+        Me.PasseCompose.Size = New System.Drawing.Size(157, 36)
+        Me.PasseCompose.TabIndex = 38
+        Me.PasseCompose.Text = "Passé composé"
+        Me.PasseCompose.UseVisualStyleBackColor = True
+        '
+        'PasseSimple
+        '
+        Me.PasseSimple.Font = New System.Drawing.Font("Arial", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.PasseSimple.Location = New System.Drawing.Point(339, 280)
+        Me.PasseSimple.Name = "PasseSimple"
+        Me.PasseSimple.Size = New System.Drawing.Size(137, 36)
+        Me.PasseSimple.TabIndex = 37
+        Me.PasseSimple.Text = "Passé simple"
+        Me.PasseSimple.UseVisualStyleBackColor = True
+        '
+        'participe
+        '
+        Me.participe.AutoSize = True
+        Me.participe.Font = New System.Drawing.Font("Arial", 15.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.participe.Location = New System.Drawing.Point(330, 52)
+        Me.participe.Name = "participe"
+        Me.participe.Size = New System.Drawing.Size(33, 24)
+        Me.participe.TabIndex = 43
+        Me.participe.Text = "eu"
+        '
+        'Label3
+        '
+        Me.Label3.AutoSize = True
+        Me.Label3.Font = New System.Drawing.Font("Arial Narrow", 15.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label3.ForeColor = System.Drawing.SystemColors.Highlight
+        Me.Label3.Location = New System.Drawing.Point(300, 13)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(134, 25)
+        Me.Label3.TabIndex = 42
+        Me.Label3.Text = "Participe passé"
+        '
+        'Label2
+        '
+        Me.Label2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label2.Font = New System.Drawing.Font("Arial", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label2.ForeColor = System.Drawing.Color.Blue
+        Me.Label2.Location = New System.Drawing.Point(340, 120)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(303, 30)
+        Me.Label2.TabIndex = 44
+        Me.Label2.Text = "Indicatif"
+        Me.Label2.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'AuxiliaireAvoir
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(656, 371)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.participe)
+        Me.Controls.Add(Me.Label3)
+        Me.Controls.Add(Me.FuturAnterieur)
+        Me.Controls.Add(Me.PasseAnterieur)
+        Me.Controls.Add(Me.PlusParfait)
+        Me.Controls.Add(Me.PasseCompose)
+        Me.Controls.Add(Me.PasseSimple)
+        Me.Controls.Add(Me.imperatif)
+        Me.Controls.Add(Me.futur)
+        Me.Controls.Add(Me.imparfait)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.Conjugaison)
+        Me.Controls.Add(Me.present)
+        Me.Controls.Add(Me.infinitif)
+        Me.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.Icon = CType(resources.GetObject("$this.Icon"),System.Drawing.Icon)
+        Me.Name = "AuxiliaireAvoir"
+        Me.Text = "Auxiliaire Avoir"
+        Me.ResumeLayout(false)
+        Me.PerformLayout
+
+End Sub
+    Friend WithEvents infinitif As System.Windows.Forms.Label
+    Friend WithEvents present As System.Windows.Forms.Button
+    Friend WithEvents Conjugaison As System.Windows.Forms.RichTextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents imparfait As System.Windows.Forms.Button
+    Friend WithEvents futur As System.Windows.Forms.Button
+    Friend WithEvents imperatif As System.Windows.Forms.Button
+    Friend WithEvents FuturAnterieur As System.Windows.Forms.Button
+    Friend WithEvents PasseAnterieur As System.Windows.Forms.Button
+    Friend WithEvents PlusParfait As System.Windows.Forms.Button
+    Friend WithEvents PasseCompose As System.Windows.Forms.Button
+    Friend WithEvents PasseSimple As System.Windows.Forms.Button
+    Friend WithEvents participe As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,236 @@
+Public Class TroisiemeBouillir
+    Dim premiereL As String
+    ''' <summary>
+    ''' Index 6 is the elided first person used when the verb starts with a vowel; the tabs inside
+    ''' the strings line up the verb column.
+    ''' </summary>
+    Dim pronom() As String = {"je 		", "tu 		", "il, elle, on ", "nous 	", "vous 	", "ils, elles 	", "j' 		"}
+
+    Private Sub present_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles present.Click
+        ' The singular endings go straight onto the stem ("bou" + "s" = "bous"). Every ending is
+        ' padded to six characters for the colouring step.
+        Dim pronoms() As String = {"s     ", "s     ", "t     ", "illons", "illez ", "illent"}
+        Dim normal As String = ""
+        For i = 0 To 5
+            ' Only the first person elides, and only before these lowercase letters; the
+            ' comparison is case-sensitive.
+            If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
+                normal = normal + pronom(6) + Chr(9) + radical.Text + pronoms(i) + Chr(13) + Chr(10)
+            Else
+                normal = normal + pronom(i) + Chr(9) + radical.Text + pronoms(i) + Chr(13) + Chr(10)
+            End If
+        Next
+        Conjugaison.Text = normal
+        ' mise en couleur
+        Dim depart As Integer
+        depart = 1
+        Do While depart <> 0
+            ' The RichTextBox keeps only the LF of each CR+LF, so its Text indices match Select;
+            ' each padded ending sits directly before every LF found here.
+            depart = InStr(depart + 1, Conjugaison.Text, vbLf)
+            If depart = 0 Then Exit Do
+            ' The 6-character width matches the padded present endings, so depart - 7 is the
+            ' zero-based start of the ending. Example: LF at 1-based 14 selects from 7, covering
+            ' "s     ".
+            Conjugaison.Select(depart - 7, 6)
+            Conjugaison.SelectionColor = Color.Red
+        Loop
+    End Sub
+
+    Private Sub imparfait_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles imparfait.Click
+        Dim pronoms() As String = {"illais  ", "illais  ", "illait  ", "illions ", "illiez  ", "illaient"}
+        Dim normal As String = ""
+        For i = 0 To 5
+            If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
+                normal = normal + pronom(6) + Chr(9) + radical.Text + pronoms(i) + Chr(13) + Chr(10)
+            Else
+                normal = normal + pronom(i) + Chr(9) + radical.Text + pronoms(i) + Chr(13) + Chr(10)
+            End If
+        Next
+        Conjugaison.Text = normal
+        ' mise en couleur
+        Dim depart As Integer
+        depart = 1
+        Do While depart <> 0
+            depart = InStr(depart + 1, Conjugaison.Text, vbLf)
+            If depart = 0 Then Exit Do
+            ' Imparfait endings are padded to 8 characters, hence the 9 and 8 here.
+            Conjugaison.Select(depart - 9, 8)
+            Conjugaison.SelectionColor = Color.Red
+        Loop
+    End Sub
+
+    Private Sub futur_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles futur.Click
+        Dim pronoms() As String = {"illirai ", "illiras ", "illira  ", "illirons", "illirez ", "illiront"}
+        Dim normal As String = ""
+        For i = 0 To 5
+            If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
+                normal = normal + pronom(6) + Chr(9) + radical.Text + pronoms(i) + Chr(13) + Chr(10)
+            Else
+                normal = normal + pronom(i) + Chr(9) + radical.Text + pronoms(i) + Chr(13) + Chr(10)
+            End If
+        Next
+        Conjugaison.Text = normal
+        ' mise en couleur
+        Dim depart As Integer
+        depart = 1
+        Do While depart <> 0
+            depart = InStr(depart + 1, Conjugaison.Text, vbLf)
+            If depart = 0 Then Exit Do
+            Conjugaison.Select(depart - 9, 8)
+            Conjugaison.SelectionColor = Color.Red
+        Loop
+    End Sub
+
+    Private Sub imperatif_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles imperatif.Click
+        ' The imperative has three persons and no pronoun column.
+        Dim pronoms() As String = {"s     ", "illons", "illez "}
+        Dim normal As String = ""
+        For i = 0 To 2
+            normal = normal + radical.Text + pronoms(i) + Chr(13) + Chr(10)
+        Next
+        Conjugaison.Text = normal
+        ' mise en couleur
+        Dim depart As Integer
+        depart = 1
+        Do While depart <> 0
+            depart = InStr(depart + 1, Conjugaison.Text, vbLf)
+            If depart = 0 Then Exit Do
+            Conjugaison.Select(depart - 7, 6)
+            Conjugaison.SelectionColor = Color.Red
+        Loop
+    End Sub
+
+    Private Sub PasseSimple_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasseSimple.Click
+        ' The endings go onto the full stem, e.g. "bou" + "illis" = "bouillis".
+        Dim pronoms() As String = {"illis   ", "illis   ", "illit   ", "illîmes ", "illîtes ", "illirent"}
+        Dim radicalss As String = radical.Text.Substring(0, Len(radical.Text) - 1)
+        Dim normal As String = ""
+        For i = 0 To 5
+            If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
+                normal = normal + pronom(6) + Chr(9) + radical.Text + pronoms(i) + Chr(13) + Chr(10)
+            Else
+                normal = normal + pronom(i) + Chr(9) + radical.Text + pronoms(i) + Chr(13) + Chr(10)
+            End If
+        Next
+        Conjugaison.Text = normal
+        ' mise en couleur
+        Dim depart As Integer
+        depart = 1
+        Do While depart <> 0
+            depart = InStr(depart + 1, Conjugaison.Text, vbLf)
+            If depart = 0 Then Exit Do
+            Conjugaison.Select(depart - 9, 8)
+            Conjugaison.SelectionColor = Color.Red
+        Loop
+    End Sub
+
+    Private Sub PasseCompose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasseCompose.Click
+        Dim pronoms() As String = {"ai ", "as ", "a ", "avons ", "avez ", "ont "}
+        ' This local array hides the class field and always starts with "j' ", since the auxiliary
+        ' begins with a vowel.
+        Dim pronom() As String = {"j' 		", "tu 		", "il, elle, on ", "nous 	", "vous 	", "ils, elles 	"}
+        Dim normal As String = ""
+        For i = 0 To 5
+            normal = normal + pronom(i) + Chr(9) + pronoms(i) + participe.Text + Chr(13) + Chr(10)
+        Next
+        Dim depart As Integer
+        Conjugaison.Text = normal
+        ' mise en couleur
+        Dim longeur As Integer
+        depart = 1
+        For i = 0 To 5
+            ' Each search starts past the previous match, so the six auxiliaries are found in line
+            ' order; - 1 turns InStr's 1-based result into Select's 0-based start.
+            depart = InStr(depart + 1, Conjugaison.Text, pronoms(i))
+            longeur = pronoms(i).Length
+            Conjugaison.Select(depart - 1, longeur)
+            Conjugaison.SelectionColor = Color.Blue
+        Next
+    End Sub
+
+    Private Sub PlusParfait_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PlusParfait.Click
+        Dim pronoms() As String = {"avais ", "avais ", "avait ", "avions ", "aviez ", "avaient "}
+        Dim pronom() As String = {"j' 		", "tu 		", "il, elle, on ", "nous 	", "vous 	", "ils, elles 	"}
+        Dim normal As String = ""
+        For i = 0 To 5
+            normal = normal + pronom(i) + Chr(9) + pronoms(i) + participe.Text + Chr(13) + Chr(10)
+        Next
+        Dim depart As Integer
+        Conjugaison.Text = normal
+        ' mise en couleur
+        Dim longeur As Integer
+        depart = 1
+        For i = 0 To 5
+            depart = InStr(depart + 1, Conjugaison.Text, pronoms(i))
+            longeur = pronoms(i).Length
+            Conjugaison.Select(depart - 1, longeur)
+            Conjugaison.SelectionColor = Color.Blue
+        Next
+    End Sub
+
+    Private Sub PasseAnterieur_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasseAnterieur.Click
+        Dim pronoms() As String = {"eus ", "eus ", "eut ", "eûmes ", "eûtes ", "eurent "}
+        Dim pronom() As String = {"j' 		", "tu 		", "il, elle, on ", "nous 	", "vous 	", "ils, elles 	"}
+        Dim normal As String = ""
+        For i = 0 To 5
+            normal = normal + pronom(i) + Chr(9) + pronoms(i) + participe.Text + Chr(13) + Chr(10)
+        Next
+        Dim depart As Integer
+        Conjugaison.Text = normal
+        ' mise en couleur
+        Dim longeur As Integer
+        depart = 1
+        For i = 0 To 5
+            depart = InStr(depart + 1, Conjugaison.Text, pronoms(i))
+            longeur = pronoms(i).Length
+            Conjugaison.Select(depart - 1, longeur)
+            Conjugaison.SelectionColor = Color.Blue
+        Next
+    End Sub
+
+    Private Sub FuturAnterieur_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FuturAnterieur.Click
+        Dim pronoms() As String = {"aurai ", "auras ", "aura ", "aurons ", "aurez ", "auront "}
+        Dim pronom() As String = {"j' 		", "tu 		", "il, elle, on ", "nous 	", "vous 	", "ils, elles 	"}
+        Dim normal As String = ""
+        For i = 0 To 5
+            normal = normal + pronom(i) + Chr(9) + pronoms(i) + participe.Text + Chr(13) + Chr(10)
+        Next
+        Dim depart As Integer
+        Conjugaison.Text = normal
+        ' mise en couleur
+        Dim longeur As Integer
+        depart = 1
+        For i = 0 To 5
+            depart = InStr(depart + 1, Conjugaison.Text, pronoms(i))
+            longeur = pronoms(i).Length
+            Conjugaison.Select(depart - 1, longeur)
+            Conjugaison.SelectionColor = Color.Blue
+        Next
+    End Sub
+
+    Private Sub radical_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles radical.Click
+
+    End Sub
+
+    Private Sub Verbes_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Verbes.SelectedIndexChanged
+        infinitif.Text = Verbes.SelectedItem.ToString
+        ' The last five letters are dropped for the stem, e.g. "bouillir" gives "bou" and
+        ' "rebouillir" gives "rebou". An infinitive shorter than five characters makes Substring
+        ' throw.
+        radical.Text = infinitif.Text.Substring(0, Len(infinitif.Text) - 5)
+        ' Example: "bou" + "illi" = "bouilli".
+        participe.Text = radical.Text + "illi"
+        ' An empty infinitive makes this Substring throw.
+        premiereL = infinitif.Text.Substring(0, 1)
+    End Sub
+
+    Private Sub TroisiemeBouillir_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+        ' Activated fires every time the window regains focus, so this replaces any verb picked in
+        ' the list with the value from ModuleTroisiemeGroupe.
+        infinitif.Text = ModuleTroisiemeGroupe.Aconjuguer
+        radical.Text = infinitif.Text.Substring(0, Len(infinitif.Text) - 5)
+        participe.Text = radical.Text + "illi"
+        premiereL = infinitif.Text.Substring(0, 1)
+    End Sub
+End Class
