@@ -1,0 +1,2 @@
+Public Class InfoAuxiliaire
+End Class

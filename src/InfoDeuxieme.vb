@@ -1,0 +1,2 @@
+Public Class InfoDeuxieme
+End Class

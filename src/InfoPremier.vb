@@ -1,0 +1,2 @@
+Public Class InfoPremier
+End Class

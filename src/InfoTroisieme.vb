@@ -1,0 +1,2 @@
+Public Class InfoTroisieme
+End Class
