@@ -22,7 +22,7 @@ Public Class TroisiemeBattre
         ' Every ending is padded to the same width, 5 here, because the colouring below counts
         ' back a fixed number of characters from each line break. An ending of another length
         ' would shift the red highlight.
-        Dim terminaison() As String = {"ts   ", "ts   ", "     ", "ttons", "ttez ", "ttent"}
+        Dim terminaison() As String = {"ts   ", "ts   ", "t    ", "ttons", "ttez ", "ttent"}
         Dim Texte As String
         Texte = ""
         Dim i As Integer

@@ -114,7 +114,7 @@ Public Class TroisiemeCroire
     End Sub
     'Indicatif : Passé simple
     Private Sub PasseSimple_Click(sender As Object, e As EventArgs) Handles PasseSimple.Click
-        Dim terminaisons() As String = {"us   ", "us   ", "ut   ", "umes ", "utes ", "urent"}
+        Dim terminaisons() As String = {"us   ", "us   ", "ut   ", "ûmes ", "ûtes ", "urent"}
         Dim resultat As String = ""
         Dim Radical1 As String = radical.Text.Substring(0, Len(radical.Text) - 1)
         For i = 0 To 5

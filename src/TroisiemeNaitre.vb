@@ -329,7 +329,6 @@ Public Class TroisiemeNaitre
             participe.Text = radical.Text + "é"
         End If
         premiereL = infinitif.Text.Substring(0, 1)
-        derniereL = infinitif.Text.Substring(Len(infinitif.Text) - 1, 1)
 
 
     End Sub
