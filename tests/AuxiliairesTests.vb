@@ -1,0 +1,28 @@
+Public Class AuxiliairesTests
+    <Fact>
+    Public Sub EtreEtAvoirATousLesTemps()
+        Sur(Sub()
+                Dim menu = Fenetres.Menu()
+                Dim etre = Ouvre(Of AuxiliaireEtre)(Sub() menu.Etre.PerformClick())
+                Assert.Equal("nous sommes", Table(etre.present, etre.Conjugaison)(3))
+                Assert.Equal("j' étais", Table(etre.imparfait, etre.Conjugaison)(0))
+                Assert.Equal("je serai", Table(etre.futur, etre.Conjugaison)(0))
+                Assert.Equal("je fus", Table(etre.PasseSimple, etre.Conjugaison)(0))
+                Assert.Equal("sois", Table(etre.imperatif, etre.Conjugaison)(0))
+                Assert.Equal("j' ai été", Table(etre.PasseCompose, etre.Conjugaison)(0))
+                Assert.Equal("j' avais été", Table(etre.PlusParfait, etre.Conjugaison)(0))
+                Assert.Equal("j' eus été", Table(etre.PasseAnterieur, etre.Conjugaison)(0))
+                Assert.Equal("j' aurai été", Table(etre.FuturAnterieur, etre.Conjugaison)(0))
+                Dim avoir = Ouvre(Of AuxiliaireAvoir)(Sub() menu.Avoir.PerformClick())
+                Assert.Equal("nous avons", Table(avoir.present, avoir.Conjugaison)(3))
+                Assert.Equal("j' avais", Table(avoir.imparfait, avoir.Conjugaison)(0))
+                Assert.Equal("j' aurai", Table(avoir.futur, avoir.Conjugaison)(0))
+                Assert.Equal("j' eus", Table(avoir.PasseSimple, avoir.Conjugaison)(0))
+                Assert.Equal("aie", Table(avoir.imperatif, avoir.Conjugaison)(0))
+                Assert.Equal("j' ai eu", Table(avoir.PasseCompose, avoir.Conjugaison)(0))
+                Assert.Equal("j' avais eu", Table(avoir.PlusParfait, avoir.Conjugaison)(0))
+                Assert.Equal("j' eus eu", Table(avoir.PasseAnterieur, avoir.Conjugaison)(0))
+                Assert.Equal("j' aurai eu", Table(avoir.FuturAnterieur, avoir.Conjugaison)(0))
+            End Sub)
+    End Sub
+End Class
