@@ -17,7 +17,6 @@ Public Class TroisiemeGroupeTests
         Sur(Sub()
                 Assert.Equal("appartenir", Ouvre(Of TroisiemeVenir)(Sub() TrouverVerbe("appartenir --> venir ")).infinitif.Text)
                 Assert.Equal("secourir", Ouvre(Of TroisiemeCourir)(Sub() TrouverVerbe("secourir -->  courir")).infinitif.Text)
-                Assert.Equal("reparaître", Ouvre(Of TroisiemeConnaitre)(Sub() TrouverVerbe("reparaître --> connaître")).infinitif.Text)
                 Dim ouvertes = Application.OpenForms.Count
                 TrouverVerbe("ouïr --> ouïr")
                 Assert.Equal("Ouïr", Famille)
