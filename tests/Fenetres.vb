@@ -10,19 +10,17 @@ Imports System.Threading
 ''' </summary>
 Friend Module Fenetres
     Private ReadOnly travaux As New BlockingCollection(Of Action)
-    Private ReadOnly fil As Thread = Demarrer()
 
-    Private Function Demarrer() As Thread
-        Dim t As New Thread(Sub()
-                                For Each travail In travaux.GetConsumingEnumerable()
-                                    travail()
-                                Next
-                            End Sub)
-        t.SetApartmentState(ApartmentState.STA)
-        t.IsBackground = True
-        t.Start()
-        Return t
-    End Function
+    Sub New()
+        Dim fil As New Thread(Sub()
+                                  For Each travail In travaux.GetConsumingEnumerable()
+                                      travail()
+                                  Next
+                              End Sub)
+        fil.SetApartmentState(ApartmentState.STA)
+        fil.IsBackground = True
+        fil.Start()
+    End Sub
 
     ''' <summary>The program's default form instances, as its own code reaches them.</summary>
     ReadOnly Property Formes As Global.ConjugaisonsPrimaire.My.MyProject.MyForms
