@@ -26,6 +26,8 @@ Public Class PremierGroupeTests
                 manger.Verbes.SelectedItem = "nager "
                 Assert.Equal("nager", manger.infinitif.Text)
                 Assert.Equal("nous nageons", Table(manger.present, manger.Conjugaison)(3))
+                manger.Verbes.SelectedIndex = manger.Verbes.Items.Count - 1
+                Assert.Equal("nous voyageons", Table(manger.present, manger.Conjugaison)(3))
             End Sub)
     End Sub
 
