@@ -267,7 +267,7 @@ Public Class PremierGroupeEEer
                 Conjugaison.SelectionColor = Color.Blue
             Next
         Else
-            For I = 0 To 5
+            For I = 0 To 7
                 pos = InStr(pos + 1, Conjugaison.Text, term(I))
                 lg = term(I).Length
                 Conjugaison.Select(pos - 1, lg)
@@ -314,7 +314,7 @@ Public Class PremierGroupeEEer
                 Conjugaison.SelectionColor = Color.Blue
             Next
         Else
-            For I = 0 To 5
+            For I = 0 To 7
                 pos = InStr(pos + 1, Conjugaison.Text, term(I))
                 lg = term(I).Length
                 Conjugaison.Select(pos - 1, lg)
@@ -360,7 +360,7 @@ Public Class PremierGroupeEEer
                 Conjugaison.SelectionColor = Color.Blue
             Next
         Else
-            For I = 0 To 5
+            For I = 0 To 7
                 pos = InStr(pos + 1, Conjugaison.Text, term(I))
                 lg = term(I).Length
                 Conjugaison.Select(pos - 1, lg)
@@ -406,7 +406,7 @@ Public Class PremierGroupeEEer
                 Conjugaison.SelectionColor = Color.Blue
             Next
         Else
-            For I = 0 To 5
+            For I = 0 To 7
                 pos = InStr(pos + 1, Conjugaison.Text, term(I))
                 lg = term(I).Length
                 Conjugaison.Select(pos - 1, lg)
@@ -443,7 +443,7 @@ Public Class PremierGroupeEEer
 
         ' The stem takes è when its last é is second from the end (céd → cèd), or third from the
         ' end and the stem does not end in i (régl → règl). A stem such as appréci keeps é.
-        If pos = Radical.Text.Length - 2 Or (pos = Radical.Text.Length - 3 And dernierpossible <> "i") Then
+        If pos >= 0 And (pos = Radical.Text.Length - 2 Or (pos = Radical.Text.Length - 3 And dernierpossible <> "i")) Then
 
             radi1 = Radical.Text.Substring(0, pos) & "è" & Radical.Text.Substring(pos + 1) ' terminaison avec è accent grave
         Else
@@ -471,8 +471,8 @@ Public Class PremierGroupeEEer
 
 
     Private Sub Verbes_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Verbes.SelectedIndexChanged
-        ' List entries carry no "*". derniereL and peser are left as the Activated handler set
-        ' them, so compound tenses and the futur follow the verb loaded there.
+        ' List entries carry no "*". derniereL and peser are set here from the picked verb, so
+        ' compound tenses and the futur follow it.
         Dim verbe As String = Verbes.SelectedItem.ToString().Trim(" "c) 'nom d'un verbe dans la liste
         infinitif.Text = verbe
 
@@ -485,12 +485,26 @@ Public Class PremierGroupeEEer
         Dim dernierpossible = Radical.Text.Substring(Radical.Text.Length - 1)
 
 
-        If pos = Radical.Text.Length - 2 Or (pos = Radical.Text.Length - 3 And dernierpossible <> "i") Then
+        If pos >= 0 And (pos = Radical.Text.Length - 2 Or (pos = Radical.Text.Length - 3 And dernierpossible <> "i")) Then
 
             radi1 = Radical.Text.Substring(0, pos) & "è" & Radical.Text.Substring(pos + 1) 'terminaison avec è accent grave
         Else
             radi1 = Radical.Text
         End If
+
+        derniereL = verbe.Substring(Len(verbe) - 1, 1) 'extraire la terminaison de l'infinitif
+
+        pos = Radical.Text.LastIndexOf("e")
+
+        If pos = Radical.Text.Length - 2 Then   'pesé
+            radi2 = Radical.Text.Substring(0, pos) & "è" & Radical.Text.Substring(pos + 1) 'terminaison avec è accent grave
+            peser = True
+        Else
+            peser = False
+            radi2 = Radical.Text
+        End If
+
+        If peser Then radi1 = radi2
 
     End Sub
 End Class
