@@ -1,5 +1,6 @@
 Public Class PremierGroupeEler
     Dim premiereL As String
+    Dim dernierAconjuguer As String
     ''' <summary>
     ''' Tabs line up the verb column. Index 6 is the elided "j'" that replaces index 0 when the verb
     ''' starts with a vowel.
@@ -227,7 +228,10 @@ Public Class PremierGroupeEler
 
     Private Sub PremierGroupeEler_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         ' Activated runs every time the window regains focus, so it resets the labels to
-        ' AconjuguerG1. That value needs at least two characters, or Substring throws.
+        ' AconjuguerG1 only when that value has changed since the last reset. That value needs
+        ' at least two characters, or Substring throws.
+        If AconjuguerG1 = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = AconjuguerG1
         infinitif.Text = AconjuguerG1
         radical.Text = infinitif.Text.Substring(0, Len(infinitif.Text) - 2)
         participe.Text = radical.Text & "é"
