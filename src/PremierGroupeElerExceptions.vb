@@ -1,6 +1,7 @@
 Public Class PremierGroupeElerExceptions
 
     Private premiereL As String
+    Private dernierAconjuguer As String
     ''' <summary>
     ''' Index 6 is the elided form. It replaces index 0 when the verb starts with a vowel. The tabs
     ''' line up the verb column in the box.
@@ -237,10 +238,12 @@ Public Class PremierGroupeElerExceptions
 
     ''' <summary>
     ''' Activated fires every time the form regains focus, not only on first display. Returning to
-    ''' this window reloads ModulePremierGroupe.AconjuguerG1 and replaces any verb picked in the
-    ''' list.
+    ''' this window reloads ModulePremierGroupe.AconjuguerG1 only when it has changed since the last
+    ''' load, so a verb picked in the list is kept.
     ''' </summary>
     Private Sub PremierGroupeElerExceptions_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+        If ModulePremierGroupe.AconjuguerG1 = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = ModulePremierGroupe.AconjuguerG1
         infinitif.Text = ModulePremierGroupe.AconjuguerG1
         radical.Text = infinitif.Text.Substring(0, Len(infinitif.Text) - 4)
         participe.Text = radical.Text + "elé"
