@@ -4,6 +4,7 @@ Imports ConjugaisonsPrimaire.ModulePremierGroupe
 Public Class PremierGroupeEter
 
     Dim premiereL As String
+    Dim dernierAconjuguer As String
     ''' <summary>
     ''' Tabs pad each pronoun so the verbs line up in one column. Index 6 ("j' ") replaces "je "
     ''' before a vowel in the simple tenses.
@@ -285,10 +286,13 @@ End Sub
     End Sub
 
     ''' <summary>
-    ''' Runs on every activation, so coming back to the window resets the verb to AconjuguerG1 and
-    ''' replaces any pick from Verbes. The value needs at least two characters or Substring throws.
+    ''' Runs on every activation, but applies AconjuguerG1 only when it differs from the value last
+    ''' applied, so a pick from Verbes is kept. The value needs at least two characters or Substring
+    ''' throws.
     ''' </summary>
     Private Sub PremierGroupeEter_Activated(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Activated
+        If AconjuguerG1 = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = AconjuguerG1
         'infinitif du verbe
         infinitif.Text = AconjuguerG1
         'radical du verbe
