@@ -9,6 +9,10 @@ Public Class PremierGroupeGer
     ''' </summary>
     Dim premiereL As String
     ''' <summary>
+    ''' Value of AconjuguerG1 last loaded by the Activated handler.
+    ''' </summary>
+    Dim dernierAconjuguer As String
+    ''' <summary>
     ''' Index 6 is the elided first person. The differing tab counts line the stems up in one
     ''' column.
     ''' </summary>
@@ -391,9 +395,11 @@ Public Class PremierGroupeGer
     End Sub
 
     Private Sub PremierGroupeGer_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Activated
-        ' This runs on every activation, not only the first, and reloads the verb from
-        ' AconjuguerG1. The derivation below must stay identical to the one in
-        ' Verbes_SelectedIndexChanged.
+        ' This runs on every activation but reloads the verb from AconjuguerG1 only when that
+        ' value has changed since the last load. The derivation below must stay identical to the
+        ' one in Verbes_SelectedIndexChanged.
+        If AconjuguerG1 = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = AconjuguerG1
         infinitif.Text = AconjuguerG1
         radical.Text = infinitif.Text.Substring(0, Len(infinitif.Text) - 2)
         participe.Text = radical.Text & "é"
