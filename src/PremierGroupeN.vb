@@ -377,7 +377,7 @@ Public Class PremierGroupeN
         Dim s As String = radical.Text.Substring(radical.Text.Length - 1)
         ' An "é" in the stem's second-last place, or third-last when the stem does not end in "i",
         ' becomes "è" in radi1. For example "céd" gives "cèd" and "régl" gives "règl".
-        If (l = radical.Text.Length - 2) Or ((l = radical.Text.Length - 3) And s <> "i") Then
+        If l >= 0 AndAlso ((l = radical.Text.Length - 2) Or ((l = radical.Text.Length - 3) And s <> "i")) Then
             radi1 = radical.Text.Substring(0, l) & "è" & radical.Text.Substring(l + 1)
         Else
             radi1 = radical.Text
