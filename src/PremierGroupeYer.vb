@@ -2,6 +2,8 @@ Public Class PremierGroupeYer
 
 
     Private premiereL As String
+    ' Verb last loaded from AconjuguerG1, so that re-activating the form keeps the list choice.
+    Private dernierAconjuguer As String
     ''' <summary>
     ''' The tabs line the verb forms up in one column. Index 6 is the elided first-person form used
     ''' before a vowel.
@@ -69,9 +71,9 @@ Public Class PremierGroupeYer
         Dim c As String = ""
         Dim a As String
 
-        ' Only the exact stem "envo" takes the "err" future. Any other stem, "renvo" included,
+        ' Only the stems "envo" and "renvo" take the "err" future. Any other stem
         ' goes to the "ier" branch.
-        If radical.Text = "envo" Then
+        If radical.Text = "envo" Or radical.Text = "renvo" Then
             ' Drops the final "o": "envo" becomes "env", giving "enverrai".
             a = radical.Text.Substring(0, radical.Text.Length - 1)
             For i As Int32 = 0 To 5
@@ -236,6 +238,8 @@ Public Class PremierGroupeYer
 
 
     Private Sub PremierGroupeYer_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Activated
+        If AconjuguerG1 = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = AconjuguerG1
         infinitif.Text = AconjuguerG1
         ' Needs at least 3 characters here; Substring throws on a shorter value.
         radical.Text = infinitif.Text.Substring(0, Len(infinitif.Text) - 3)
