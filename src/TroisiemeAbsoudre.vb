@@ -10,6 +10,11 @@ Public Class TroisiemeAbsoudre
     Dim premiereL As String
 
     ''' <summary>
+    ''' Value of Aconjuguer when the labels were last reset from it.
+    ''' </summary>
+    Dim dernierAconjuguer As String
+
+    ''' <summary>
     ''' Index 6 is the elided first person, used only in place of index 0. The tabs line the verbs
     ''' up in one column.
     ''' </summary>
@@ -260,10 +265,12 @@ Public Class TroisiemeAbsoudre
     End Sub
 
     ''' <summary>
-    ''' This runs on every activation, not only the first. Each time, it resets the labels from
-    ''' Aconjuguer.
+    ''' This runs on every activation, not only the first. It resets the labels from Aconjuguer
+    ''' only when Aconjuguer has changed since the last reset.
     ''' </summary>
     Private Sub TroisiemeAbsoudre_Activated(sender As Object, e As EventArgs) Handles MyBase.Activated
+        If Aconjuguer = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = Aconjuguer
         infinitif.Text = Aconjuguer
         radical.Text = infinitif.Text.Substring(0, Len(infinitif.Text) - 4)
         participe.Text = radical.Text & "us"
