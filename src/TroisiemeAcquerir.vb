@@ -1,6 +1,7 @@
 Public Class TroisiemeAcquerir
 
     Dim premiereL As String
+    Dim dernierAconjuguer As String
     ''' <summary>
     ''' Entries 0 to 5 follow the person order of every endings array, and index 6 is the elided
     ''' first person. The tabs line up the verb column.
@@ -303,8 +304,11 @@ Public Class TroisiemeAcquerir
 
     Private Sub TroisiemeAcquerir_Activated(sender As Object, e As EventArgs) Handles Me.Activated
 
-        ' Activated fires each time the window regains focus, so it reloads the verb from
-        ' ModuleTroisiemeGroupe.Aconjuguer and replaces any verb picked in Verbes.
+        ' Activated fires each time the window regains focus, so the verb from
+        ' ModuleTroisiemeGroupe.Aconjuguer is loaded only when it differs from the last one
+        ' loaded, and a verb picked in Verbes is kept otherwise.
+        If ModuleTroisiemeGroupe.Aconjuguer = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = ModuleTroisiemeGroupe.Aconjuguer
         infinitif.Text = ModuleTroisiemeGroupe.Aconjuguer
         radical.Text = infinitif.Text.Substring(0, Len(infinitif.Text) - 4)
         participe.Text = radical.Text + "is"
