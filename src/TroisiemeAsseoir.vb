@@ -2,6 +2,7 @@ Imports ConjugaisonsPrimaire.ModuleTroisiemeGroupe
 
 Public Class TroisiemeAsseoir
     Dim premiereL As String
+    Dim dernierAconjuguer As String
     ''' <summary>
     ''' Tabs pad each pronoun so the verb forms start in one column. "il, elle, on " is long enough
     ''' to need none. Index 6 is the elided first person, used only in place of index 0.
@@ -304,10 +305,11 @@ Public Class TroisiemeAsseoir
     End Sub
 
     Private Sub TroisiemeAsseoir_Activated(sender As Object, e As EventArgs) Handles MyBase.Activated
-        ' This runs on every activation, not just the first. A verb picked in Verbes is therefore
-        ' replaced by Aconjuguer each time the window is activated, since the list handler does
-        ' not change Aconjuguer. Aconjuguer must hold at least four characters for the Substring
-        ' below.
+        ' This runs on every activation, not just the first, but reloads Aconjuguer only when it
+        ' has changed since the last load, so a verb picked in Verbes is kept. Aconjuguer must
+        ' hold at least four characters for the Substring below.
+        If Aconjuguer = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = Aconjuguer
         infinitif.Text = Aconjuguer
         radical.Text = infinitif.Text.Substring(0, Len(infinitif.Text) - 4)
         participe.Text = radical.Text + "is"
