@@ -4,6 +4,7 @@ Public Class TroisiemeBoire
     ''' whether "je" becomes "j'".
     ''' </summary>
     Dim premiereL As String
+    Dim dernierAconjuguer As String
     ''' <summary>
     ''' Index 6 holds the elided form, which replaces index 0 when the infinitive starts with a
     ''' vowel. The tabs inside the strings line up the verb forms.
@@ -230,8 +231,10 @@ Public Class TroisiemeBoire
         premiereL = infinitif.Text.Substring(0, 1)
     End Sub
     Private Sub TroisiemeBoire_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
-        ' This runs on every activation, not only the first. Returning to the form resets every
-        ' field to Aconjuguer and discards a verb picked from the list.
+        ' This runs on every activation, but the fields are only reset to Aconjuguer when its value
+        ' has changed, so a verb picked from the list is kept when returning to the form.
+        If ModuleTroisiemeGroupe.Aconjuguer = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = ModuleTroisiemeGroupe.Aconjuguer
         infinitif.Text = ModuleTroisiemeGroupe.Aconjuguer
         radical.Text = infinitif.Text.Substring(0, Len(infinitif.Text) - 4)
         participe.Text = radical.Text + "u"
