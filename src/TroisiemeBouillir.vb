@@ -1,5 +1,6 @@
 Public Class TroisiemeBouillir
     Dim premiereL As String
+    Dim dernierAconjuguer As String
     ''' <summary>
     ''' Index 6 is the elided first person used when the verb starts with a vowel; the tabs inside
     ''' the strings line up the verb column.
@@ -226,8 +227,11 @@ Public Class TroisiemeBouillir
     End Sub
 
     Private Sub TroisiemeBouillir_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
-        ' Activated fires every time the window regains focus, so this replaces any verb picked in
-        ' the list with the value from ModuleTroisiemeGroupe.
+        ' Activated fires every time the window regains focus, so the value from
+        ' ModuleTroisiemeGroupe is applied only when it has changed, keeping any verb picked in the
+        ' list.
+        If ModuleTroisiemeGroupe.Aconjuguer = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = ModuleTroisiemeGroupe.Aconjuguer
         infinitif.Text = ModuleTroisiemeGroupe.Aconjuguer
         radical.Text = infinitif.Text.Substring(0, Len(infinitif.Text) - 5)
         participe.Text = radical.Text + "illi"
