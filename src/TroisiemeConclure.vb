@@ -5,6 +5,7 @@ Public Class TroisiemeConclure
     ''' it, and in that case no elision happens.
     ''' </summary>
     Dim premiereL As String ' pour les verbes qui commencent par une voyelle
+    Dim dernierAconjuguer As String ' dernier verbe par défaut appliqué dans Activated
     Dim pronom() As String = {"je " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab, "j' " & vbTab & vbTab}
 
     Private Sub present_Click(sender As Object, e As EventArgs) Handles present.Click
@@ -245,10 +246,12 @@ Public Class TroisiemeConclure
     End Sub
 
     ''' <summary>
-    ''' Activated fires each time the form regains focus, so the verb is reset to Aconjuguer then,
-    ''' replacing any choice made in Verbes.
+    ''' Activated fires each time the form regains focus; the verb is reset to Aconjuguer only when
+    ''' Aconjuguer has changed since it was last applied, so a choice made in Verbes is kept.
     ''' </summary>
     Private Sub TroisiemeConclure_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+        If Aconjuguer = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = Aconjuguer
         infinitif.Text = Aconjuguer
         radical.Text = infinitif.Text.Substring(0, Microsoft.VisualBasic.Len(infinitif.Text) - 3)
         participe.Text = radical.Text + "u"
