@@ -249,9 +249,16 @@ Public Class TroisiemeConduire
         premiereL = infinitif.Text.Substring(0, 1)
     End Sub
 
+    ''' <summary>
+    ''' Last value of Aconjuguer loaded into the labels by the Activated handler.
+    ''' </summary>
+    Private dernierAconjuguer As String
+
     Private Sub TroisiemeConduire_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         ' Activated fires every time the form gains focus, so the labels are reset from Aconjuguer
-        ' each time, replacing any verb picked in the list.
+        ' only when it has changed, keeping any verb picked in the list.
+        If Aconjuguer = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = Aconjuguer
         infinitif.Text = Aconjuguer
         radical.Text = infinitif.Text.Substring(0, Len(infinitif.Text) - 2)
 
