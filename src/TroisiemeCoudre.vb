@@ -1,5 +1,6 @@
 Public Class TroisiemeCoudre
     Dim premiereL As String
+    Dim dernierAconjuguer As String
     ''' <summary>
     ''' Index 6 is the elided "j'" form, used instead of index 0 when the infinitive starts with a
     ''' vowel. The tabs pad each pronoun so the verb forms line up in one column.
@@ -226,8 +227,10 @@ Public Class TroisiemeCoudre
     End Sub
 
     Private Sub TroisiemeCoudre_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
-        ' Activated runs each time the form regains focus, so this resets the infinitive, stem and
-        ' participle to Aconjuguer and replaces those derived from a verb chosen in Verbes.
+        ' Activated runs each time the form regains focus, so this sets the infinitive, stem and
+        ' participle to Aconjuguer only when it has changed, and a verb chosen in Verbes is kept.
+        If Aconjuguer = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = Aconjuguer
         infinitif.Text = Aconjuguer
         radical.Text = infinitif.Text.Substring(0, Len(infinitif.Text) - 3)
         participe.Text = radical.Text + "su"
