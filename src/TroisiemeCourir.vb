@@ -3,6 +3,7 @@ Public Class TroisiemeCourir
     ''' This holds the first letter of the infinitive and decides between "je" and "j'".
     ''' </summary>
     Dim premiereL As String
+    Dim dernierAconjuguer As String
     ''' <summary>
     ''' The tabs align the verb column, and "il, elle, on " is long enough to need none. Index 6 is
     ''' the elided first person, used only when the verb starts with a vowel.
@@ -222,10 +223,12 @@ Public Class TroisiemeCourir
     End Sub
 
     ''' <summary>
-    ''' Activated fires on every activation, not only the first, so returning to the form resets the
-    ''' labels to Aconjuguer even after a verb was picked.
+    ''' Activated fires on every activation, not only the first, so the labels are set to Aconjuguer
+    ''' only when it has changed, and a verb picked in the list is kept.
     ''' </summary>
     Private Sub TroisiemeCourir_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
+        If Aconjuguer = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = Aconjuguer
         infinitif.Text = Aconjuguer
         radical.Text = infinitif.Text.Substring(0, Len(infinitif.Text) - 2)
         participe.Text = radical.Text + "u"
