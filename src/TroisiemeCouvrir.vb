@@ -266,10 +266,14 @@ Public Class TroisiemeCouvrir
     End Sub
 
     ''' <summary>
-    ''' Activated fires every time the form regains focus. The fields are therefore reloaded from
-    ''' ModuleTroisiemeGroupe.Aconjuguer, which replaces any verb picked in the list.
+    ''' Activated fires every time the form regains focus. The fields are reloaded from
+    ''' ModuleTroisiemeGroupe.Aconjuguer only when that value has changed since the last load,
+    ''' so a verb picked in the list is kept.
     ''' </summary>
+    Private dernierAconjuguer As String
     Private Sub TroisiemeCouvrir_Activated(sender As Object, e As EventArgs) Handles MyBase.Activated
+        If ModuleTroisiemeGroupe.Aconjuguer = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = ModuleTroisiemeGroupe.Aconjuguer
         infinitif.Text = ModuleTroisiemeGroupe.Aconjuguer
         radical.Text = infinitif.Text.Substring(0, Len(infinitif.Text) - 3)
         participe.Text = radical.Text + "ert"
