@@ -6,6 +6,11 @@ Public Class TroisiemeCraindre
     ''' </summary>
     Dim premiereL As String
     ''' <summary>
+    ''' Last value of Aconjuguer applied on activation, so a later activation keeps the verb chosen
+    ''' in Verbes.
+    ''' </summary>
+    Dim dernierAconjuguer As String
+    ''' <summary>
     ''' Tabs differ per pronoun so the verb forms line up in one column. Entry 6, the elided "j'",
     ''' replaces entry 0 before a vowel.
     ''' </summary>
@@ -276,8 +281,10 @@ Public Class TroisiemeCraindre
     End Sub
 
     Private Sub TroisiemeCraindre_Activated(sender As Object, e As EventArgs) Handles Me.Activated
-        ' Activated fires every time the form regains focus, so this resets the verb to Aconjuguer
-        ' and replaces any choice made in Verbes.
+        ' Activated fires every time the form regains focus, so the verb is reset to Aconjuguer
+        ' only when Aconjuguer has changed, and a choice made in Verbes is kept otherwise.
+        If Aconjuguer = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = Aconjuguer
         infinitif.Text = Aconjuguer
 
         radical.Text = infinitif.Text.Substring(0, Len(infinitif.Text) - 4)
