@@ -1,5 +1,6 @@
 Public Class TroisiemeCroitre
     Private premiereL As String
+    Private dernierAconjuguer As String
     ''' <summary>
     ''' Index 6 is the elided "j'" form, used only for the first person of verbs starting with a
     ''' vowel; the tabs line up the verb column.
@@ -213,10 +214,12 @@ Public Class TroisiemeCroitre
     End Sub
 
     ''' <summary>
-    ''' Runs every time the window is activated, so it sets the verb back to Aconjuguer and replaces
-    ''' a choice made in Verbes.
+    ''' Runs every time the window is activated, but sets the verb to Aconjuguer only when that
+    ''' value has changed, so a choice made in Verbes is kept.
     ''' </summary>
     Private Sub TroisiemeCroitre_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+        If Aconjuguer = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = Aconjuguer
         infinitif.Text = Aconjuguer
         radical.Text = infinitif.Text.Substring(0, Len(infinitif.Text) - 5) 'trouver le radical d'un mot
         participe.Text = radical.Text & "û"
