@@ -1,5 +1,6 @@
 Public Class TroisiemeCueillir
     Dim premiereL As String
+    Dim dernierAconjuguer As String
     Dim pronom() As String = {"je 		", "tu 		", "il, elle, on ", "nous 	", "vous 	", "ils, elles 	", "j' 		"}
 
     Private Sub present_Click(sender As Object, e As EventArgs) Handles present.Click
@@ -329,8 +330,11 @@ Public Class TroisiemeCueillir
     End Sub
 
     Private Sub TroisiemeCueillir_Activated(sender As Object, e As EventArgs) Handles MyBase.Activated
-        ' This runs each time the form is activated, so it resets the labels to
-        ' ModuleTroisiemeGroupe.Aconjuguer and replaces any verb picked in the combo box.
+        ' This runs each time the form is activated. It sets the labels from
+        ' ModuleTroisiemeGroupe.Aconjuguer only when that value has changed, so a verb picked in the
+        ' combo box is kept.
+        If ModuleTroisiemeGroupe.Aconjuguer = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = ModuleTroisiemeGroupe.Aconjuguer
         infinitif.Text = ModuleTroisiemeGroupe.Aconjuguer
         radical.Text = infinitif.Text.Substring(0, Len(infinitif.Text) - 2)
         participe.Text = radical.Text & "i"
