@@ -1,5 +1,6 @@
 Public Class TroisiemeDevoir
     Dim premiereL As String
+    Dim dernierAconjuguer As String
     ''' <summary>
     ''' Index 6 is the elided "j'" form. The tabs line the verb forms up in one column after
     ''' pronouns of different lengths.
@@ -327,8 +328,10 @@ Public Class TroisiemeDevoir
     End Sub
 
     Private Sub TroisiemeDevoir_Activated(sender As Object, e As EventArgs) Handles MyBase.Activated
-        ' This runs every time the form is activated, so it replaces any verb picked from the list
-        ' with ModuleTroisiemeGroupe.Aconjuguer.
+        ' This runs every time the form is activated. It loads ModuleTroisiemeGroupe.Aconjuguer only
+        ' when that value has changed, so a verb picked from the list is kept otherwise.
+        If ModuleTroisiemeGroupe.Aconjuguer = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = ModuleTroisiemeGroupe.Aconjuguer
         Me.infinitif.Text = ModuleTroisiemeGroupe.Aconjuguer
         '--- Récuperer le radical
         '    ,l'infinitif sans ses 5 dernières lettres
