@@ -1,6 +1,7 @@
 Public Class TroisiemeDire
 
     Dim premiereL As String
+    Dim dernierAconjuguer As String
     ''' <summary>
     ''' Each pronoun plus the vbTab that follows it puts the verb in the same column. The long "il,
     ''' elle, on" gets a space instead of its own tab. Index 6 is the elided form used in place of
@@ -11,6 +12,8 @@ Public Class TroisiemeDire
     Private Sub present_Click(sender As Object, e As EventArgs) Handles present.Click
         Dim idx As Integer
         Dim terminaison() As String = {"is   ", "is   ", "it   ", "isons", "ites ", "isent"}
+        ' Only dire and redire keep "ites"; the other compounds take "isez".
+        If infinitif.Text <> "dire" And infinitif.Text <> "redire" Then terminaison(4) = "isez "
         Dim texte As String = ""
 
         For a = 0 To 5
@@ -91,6 +94,7 @@ Public Class TroisiemeDire
         Dim texte As String = ""
         ' The imperative has no pronouns: its three lines are tu, nous and vous.
         Dim terminaison() As String = {"is   ", "isons", "ites "}
+        If infinitif.Text <> "dire" And infinitif.Text <> "redire" Then terminaison(2) = "isez "
         For a = 0 To 2
             texte = texte & radical.Text + terminaison(a) & vbCrLf
         Next
@@ -238,10 +242,12 @@ Public Class TroisiemeDire
     End Sub
 
     ''' <summary>
-    ''' This runs on every activation, not only the first, so the verb is reset to Aconjuguer each
-    ''' time the window regains focus.
+    ''' This runs on every activation, not only the first, so the verb is reset to Aconjuguer only
+    ''' when Aconjuguer has changed since the last activation.
     ''' </summary>
     Private Sub TroisiemeDire_Activated(sender As Object, e As EventArgs) Handles MyBase.Activated
+        If Aconjuguer = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = Aconjuguer
         infinitif.Text = Aconjuguer
         radical.Text = infinitif.Text.Substring(0, Len(infinitif.Text) - 3)
         participe.Text = radical.Text + "it"
