@@ -4,6 +4,7 @@
 ''' </summary>
 Public Class TroisiemeDormir
     Private premiereL, derniereL As String
+    Private dernierAconjuguer As String
     ''' <summary>
     ''' Index 6 is the elided "j'", used in place of "je" before a vowel. The tabs keep the columns
     ''' aligned.
@@ -282,8 +283,10 @@ Public Class TroisiemeDormir
     End Sub
 
     Private Sub TroisiemeDormir_Activated(sender As Object, e As EventArgs) Handles MyBase.Activated
-        ' This runs on every activation, so the labels are rebuilt from Aconjuguer each time the
-        ' form regains focus. That replaces any verb chosen in Verbes.
+        ' This runs on every activation, but the labels are rebuilt from Aconjuguer only when it
+        ' has changed since the last time, so a verb chosen in Verbes is kept.
+        If Aconjuguer = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = Aconjuguer
         Dim leVerbe As String = Aconjuguer
         derniereL = leVerbe.Substring(Len(leVerbe) - 1, 1)
         'Si derniere = "*", c'est un verbe impersonnel et il revient à supprimer la dernière lettre de l'affichage du verbe (l'astérisque)
