@@ -1,5 +1,6 @@
 Public Class TroisiemeEcrire
     Dim premiereL As String
+    Dim dernierAconjuguer As String
     ''' <summary>
     ''' Index 6 is the elided "j'" used before a vowel. The tabs line up the verb column whatever
     ''' the pronoun's length.
@@ -216,7 +217,9 @@ Public Class TroisiemeEcrire
     End Sub
     Private Sub TroisiemeEcrire_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         ' This runs every time the form is activated, not only when it is first shown. It
-        ' recomputes the same fields as a pick in the verb list.
+        ' recomputes the same fields as a pick in the verb list, only when Aconjuguer has changed.
+        If Aconjuguer = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = Aconjuguer
         infinitif.Text = Aconjuguer
         radical.Text = infinitif.Text.Substring(0, Len(infinitif.Text) - 2)
         participe.Text = radical.Text & "t"
