@@ -4,6 +4,7 @@
 ''' </summary>
 Public Class TroisiemeMoudre
     Dim premiereL As String
+    Dim dernierAconjuguer As String
     ''' <summary>
     ''' Indexes 0 to 5 follow the person order of the ending arrays, and index 6 is the elided "j'"
     ''' form. The tabs pad each pronoun so the verb forms line up in one column.
@@ -288,8 +289,10 @@ Public Class TroisiemeMoudre
     End Sub
 
     Private Sub TroisiemeMoudre_Activated(sender As Object, e As EventArgs) Handles Me.Activated
-        ' This runs on every activation, so it resets the labels to Aconjuguer and replaces any
-        ' verb picked in Verbes.
+        ' This runs on every activation, but it resets the labels only when Aconjuguer has changed,
+        ' so a verb picked in Verbes is kept.
+        If Aconjuguer = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = Aconjuguer
         infinitif.Text = Aconjuguer
         radical.Text = infinitif.Text.Substring(0, Len(infinitif.Text) - 3)
         participe.Text = radical.Text & "lu"
