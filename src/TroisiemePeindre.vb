@@ -262,10 +262,17 @@ Public Class TroisiemePeindre
     End Sub
 
     ''' <summary>
-    ''' This runs on every activation. It reloads Aconjuguer and replaces any verb picked from
-    ''' Verbes.
+    ''' Value of Aconjuguer last loaded into the form.
+    ''' </summary>
+    Private dernierAconjuguer As String
+
+    ''' <summary>
+    ''' This runs on every activation. It reloads Aconjuguer only when it has changed since the
+    ''' last load, so a verb picked from Verbes is kept.
     ''' </summary>
     Private Sub TroisiemePeindre_Activated(sender As Object, e As EventArgs) Handles MyBase.Activated
+        If Aconjuguer = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = Aconjuguer
         infinitif.Text = Aconjuguer
         radical.Text = infinitif.Text.Substring(0, Len(infinitif.Text) - 4)
         participe.Text = radical.Text & "nt"
