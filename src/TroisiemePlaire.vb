@@ -1,5 +1,6 @@
 Public Class TroisiemePlaire
     Dim premiereL As String
+    Dim dernierAconjuguer As String
     ''' <summary>
     ''' Index 6 is the elided "j' " used in place of "je " when the verb starts with a vowel. The
     ''' tabs line up the verb forms after pronouns of different lengths.
@@ -237,10 +238,12 @@ Public Class TroisiemePlaire
     End Sub
 
     ''' <summary>
-    ''' Activated fires every time the form regains focus, so the verb is reset to Aconjuguer then,
-    ''' replacing any choice made in Verbes.
+    ''' Activated fires every time the form regains focus, so the verb is reset to Aconjuguer only
+    ''' when Aconjuguer has changed since it was last applied, keeping any choice made in Verbes.
     ''' </summary>
     Private Sub TroisiemePlaire_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+        If Aconjuguer = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = Aconjuguer
         infinitif.Text = Aconjuguer
         radical.Text = infinitif.Text.Substring(0, Len(infinitif.Text) - 4)
         participe.Text = radical.Text + "u"
