@@ -6,6 +6,7 @@ Imports System.Windows.Forms
 ''' </summary>
 Public Class TroisiemeRecevoir
     Dim premiereL As String
+    Dim dernierAconjuguer As String
     ''' <summary>
     ''' The tabs line up the verb column. Index 6 is the elided "j' ", used instead of "je" when the
     ''' verb starts with a vowel.
@@ -277,8 +278,11 @@ Public Class TroisiemeRecevoir
     End Sub
 
     Private Sub TroisiemeRecevoir_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
-        ' This runs on every activation and sets the verb from Aconjuguer. It then derives the
-        ' stem, the participle and the first letter the same way as a combo selection does.
+        ' This sets the verb from Aconjuguer when that value differs from the one last applied. It
+        ' then derives the stem, the participle and the first letter the same way as a combo
+        ' selection does.
+        If ModuleTroisiemeGroupe.Aconjuguer = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = ModuleTroisiemeGroupe.Aconjuguer
         infinitif.Text = ModuleTroisiemeGroupe.Aconjuguer
         radical.Text = infinitif.Text.Substring(0, Len(infinitif.Text) - 6)
         participe.Text = radical.Text & "çu"
