@@ -1,5 +1,6 @@
 Public Class TroisiemeRendre
     Dim premiereL As String
+    Dim dernierAconjuguer As String
     ''' <summary>
     ''' Index 6 is the elided "j'", used instead of index 0 when the verb starts with a vowel; the
     ''' tabs keep the forms in one column.
@@ -217,8 +218,11 @@ Public Class TroisiemeRendre
     End Sub
 
     Private Sub TroisiemeRendre_Activated(sender As Object, e As EventArgs) Handles MyBase.Activated
-        ' This runs every time the form is activated, so it replaces any verb picked in the list.
+        ' This runs every time the form is activated, but only loads Aconjuguer when it has changed,
+        ' so a verb picked in the list is kept.
         ' Aconjuguer must have at least 2 characters or Substring throws.
+        If ModuleTroisiemeGroupe.Aconjuguer = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = ModuleTroisiemeGroupe.Aconjuguer
         infinitif.Text = ModuleTroisiemeGroupe.Aconjuguer
         radical.Text = infinitif.Text.Substring(0, Len(infinitif.Text) - 2)
         participe.Text = radical.Text + "u"
