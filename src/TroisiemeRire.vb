@@ -265,9 +265,14 @@ Public Class TroisiemeRire
         premiereL = infinitif.Text.Substring(0, 1)
     End Sub
 
+    Dim dernierAconjuguer As String
+
     Private Sub TroisiemeRire_Activated(sender As Object, e As EventArgs) Handles MyBase.Activated
         ' Activated runs every time the form becomes active again, so these labels are reset from
-        ' Aconjuguer then, not only when the form is first shown.
+        ' Aconjuguer only when it differs from the value last used, keeping the verb picked in the
+        ' list.
+        If Aconjuguer = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = Aconjuguer
         infinitif.Text = Aconjuguer
         radical.Text = infinitif.Text.Substring(0, Len(infinitif.Text) - 3)
         participe.Text = radical.Text + "i"
