@@ -9,6 +9,10 @@ Public Class TroisiemeRompre
     ''' i.
     ''' </summary>
     Dim pronom() As String = {"je " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab, "j' " & vbTab & vbTab}
+    ''' <summary>
+    ''' Value of Aconjuguer last loaded on activation.
+    ''' </summary>
+    Dim dernierAconjuguer As String
     Private Sub present_Click(sender As Object, e As EventArgs) Handles present.Click
         Dim terminaison() As String = {"s  ", "s  ", "t  ", "ons", "ez ", "ent"}
         Dim val As String
@@ -228,8 +232,10 @@ Public Class TroisiemeRompre
     End Sub
 
     Private Sub TroisiemeRompre_Activated(sender As Object, e As EventArgs) Handles MyBase.Activated
-        ' This runs on every activation, so the stem, participle and premiereL are re-derived from
-        ' ModuleTroisiemeGroupe.Aconjuguer each time the form gains focus.
+        ' This runs on every activation, but the stem, participle and premiereL are re-derived from
+        ' ModuleTroisiemeGroupe.Aconjuguer only when it has changed since it was last loaded.
+        If ModuleTroisiemeGroupe.Aconjuguer = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = ModuleTroisiemeGroupe.Aconjuguer
         Me.infinitif.Text = ModuleTroisiemeGroupe.Aconjuguer
         radical.Text = infinitif.Text.Substring(0, Len(infinitif.Text) - 2)
         participe.Text = radical.Text & "u"
