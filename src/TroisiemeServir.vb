@@ -9,6 +9,7 @@ Public Class TroisiemeServir
     ''' decides whether the first line uses the elided "j'".
     ''' </summary>
     Dim premiereL As String
+    Dim dernierAconjuguer As String
     ''' <summary>
     ''' Index 6 is the elided "j'" used instead of index 0. The tabs pad each pronoun so the verb
     ''' forms line up; "il, elle, on " is long enough without one.
@@ -365,9 +366,12 @@ Public Class TroisiemeServir
 
     ''' <summary>
     ''' Activated runs every time the window regains focus. It reloads the verb from
-    ''' ModuleTroisiemeGroupe.Aconjuguer, replacing any verb picked in the list.
+    ''' ModuleTroisiemeGroupe.Aconjuguer only when it has changed, so a verb picked in the list is
+    ''' kept.
     ''' </summary>
     Private Sub TroisiemeServir_Activated(sender As Object, e As EventArgs) Handles MyBase.Activated
+        If ModuleTroisiemeGroupe.Aconjuguer = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = ModuleTroisiemeGroupe.Aconjuguer
         infinitif.Text = ModuleTroisiemeGroupe.Aconjuguer
         radical.Text = infinitif.Text.Substring(0, Len(infinitif.Text) - 3)
         participe.Text = radical.Text & "vi"
