@@ -362,9 +362,13 @@ Public Class TroisiemeVivre
         premiereL = infinitif.Text.Substring(0, 1)
     End Sub
 
+    Private dernierAconjuguer As String
+
     Private Sub TroisiemeVivre_Activated(sender As Object, e As EventArgs) Handles Me.Activated
-        ' Activated runs every time the form gets focus back. Each time, it resets the verb to
-        ' Aconjuguer and replaces any choice made in Verbes.
+        ' Activated runs every time the form gets focus back. The verb is set from Aconjuguer
+        ' only when Aconjuguer has changed, so a choice made in Verbes is kept.
+        If Aconjuguer = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = Aconjuguer
         infinitif.Text = Aconjuguer
         radical.Text = infinitif.Text.Substring(0, Len(infinitif.Text) - 4)
         participe.Text = radical.Text & "écu"
