@@ -12,6 +12,7 @@ Public Class TroisiemeVoir
     ''' the first person to "j'".
     ''' </summary>
     Dim premiereL As String
+    Dim dernierAconjuguer As String
     Private Sub present_Click(sender As Object, e As EventArgs) Handles present.Click
         ' All six endings are padded to the same length because the highlight uses the length of
         ' Terminaisons(3) for every line.
@@ -381,10 +382,13 @@ Public Class TroisiemeVoir
     End Sub
 
     ''' <summary>
-    ''' This runs every time the window is activated, so the verb is reloaded from
-    ''' ModuleTroisiemeGroupe.Aconjuguer each time. That replaces any verb picked in Verbes.
+    ''' This runs every time the window is activated, but the verb is reloaded from
+    ''' ModuleTroisiemeGroupe.Aconjuguer only when that value has changed, so a verb picked in
+    ''' Verbes is kept.
     ''' </summary>
     Private Sub TroisiemeVoir_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+        If ModuleTroisiemeGroupe.Aconjuguer = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = ModuleTroisiemeGroupe.Aconjuguer
         infinitif.Text = ModuleTroisiemeGroupe.Aconjuguer
         radical.Text = infinitif.Text.Substring(0, Len(infinitif.Text) - 3)
         participe.Text = radical.Text + "u"
