@@ -4,6 +4,7 @@
 ''' </summary>
 Public Class TroisiemeFrire
     Dim premiereL As String
+    Dim dernierAconjuguer As String
     ''' <summary>
     ''' Index 6 is the elided "j'" used before a vowel. The embedded tabs keep the verb column
     ''' aligned in the box.
@@ -216,7 +217,10 @@ Public Class TroisiemeFrire
     End Sub
 
     Private Sub TroisiemeFrire_Activated(sender As Object, e As EventArgs) Handles Me.Activated
-        ' The labels are derived here in the same way as when a verb is picked from the list.
+        ' The labels are derived here in the same way as when a verb is picked from the list, only
+        ' when Aconjuguer has changed.
+        If Aconjuguer = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = Aconjuguer
         infinitif.Text = Aconjuguer
         radical.Text = infinitif.Text.Substring(0, Len(infinitif.Text) - 3)
         participe.Text = radical.Text & "it"
