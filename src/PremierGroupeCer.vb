@@ -9,6 +9,7 @@ Public Class PremierGroupeCer
     Dim radi1 As String ' Utilisé lorsque le radical se termine par un é ou un e à transformer en è
     Dim radi2 As String
     Dim premiereL As String ' Acceuille la première lettre afin de savoir si pronom je devient j'
+    Dim dernierAconjuguer As String
     Dim radi As String 'Radical
 
     ''' <summary>
@@ -361,9 +362,12 @@ Public Class PremierGroupeCer
 
     ''' <summary>
     ''' This runs each time the form is activated, so the verb is reset from AconjuguerG1 whenever
-    ''' the form regains focus.
+    ''' the form regains focus, but only when it has changed since the last load, so a verb picked
+    ''' in Verbes is kept.
     ''' </summary>
     Private Sub PremierGroupeCer_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+        If AconjuguerG1 = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = AconjuguerG1
         'Initialisatin des variables
         infinitif.Text = AconjuguerG1.ToString
 

@@ -9,6 +9,7 @@ Public Class PremierGroupeEEer
     Dim radi2 As String ' radical avec accent aigu
 
     Dim premiereL As String 'première lettre de l'infinitif
+    Dim dernierAconjuguer As String
     Dim derniereL As String 'dernière lettre de l'infinitif si celle-ci contient un point
 
     ''' <summary>
@@ -417,10 +418,12 @@ Public Class PremierGroupeEEer
 
 
     ''' <summary>
-    ''' Runs on every activation, so the labels and stems are rebuilt from AconjuguerG1 each time,
-    ''' replacing any verb picked in the list.
+    ''' Runs on every activation, but the labels and stems are rebuilt from AconjuguerG1
+    ''' only when it has changed since the last load, so a verb picked in Verbes is kept.
     ''' </summary>
     Private Sub PremierGroupeN_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+        If AconjuguerG1 = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = AconjuguerG1
 
         ' AconjuguerG1 holds the verb to show, optionally followed by "*". The star is left off
         ' the label and kept in derniereL.

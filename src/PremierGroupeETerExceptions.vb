@@ -1,5 +1,6 @@
 Public Class PremierGroupeETerExceptions
     Dim premiereL As String
+    Dim dernierAconjuguer As String
     ''' <summary>
     ''' Entries 0 to 5 follow the person order of every ending table. Entry 6 is the elided first
     ''' person, used in place of entry 0. The trailing tabs make the verb forms line up after
@@ -345,9 +346,11 @@ Public Class PremierGroupeETerExceptions
 
     ''' <summary>
     ''' This runs on every activation, not only the first. It reloads the verb from AconjuguerG1
-    ''' each time the form becomes active.
+    ''' only when it has changed since the last load, so a verb picked in Verbes is kept.
     ''' </summary>
     Private Sub PremierGroupeETerExceptions_Activated(sender As Object, e As EventArgs) Handles MyBase.Activated
+        If ModulePremierGroupe.AconjuguerG1 = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = ModulePremierGroupe.AconjuguerG1
         infinitif.Text = ModulePremierGroupe.AconjuguerG1
         radical.Text = infinitif.Text.Substring(0, Len(infinitif.Text) - 4)
         participe.Text = radical.Text & "eté"

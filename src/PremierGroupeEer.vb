@@ -8,6 +8,7 @@ Public Class PremierGroupeEer
     ''' </summary>
     Private peser As Boolean
     Dim radi1, radi2, premiereL, derniereL As String   ' Première et dernière lettre de l'infinitif, radicaux modifiés
+    Dim dernierAconjuguer As String
     ''' <summary>
     ''' Index 6 is the elided first person. The tabs line the stems up in one column, and the order
     ''' must match the ending arrays.
@@ -258,9 +259,12 @@ Public Class PremierGroupeEer
 
     ''' <summary>
     ''' This runs on every activation and rebuilds the infinitive, stem and participle from
-    ''' AconjuguerG1.
+    ''' AconjuguerG1 only when it has changed since the last load, so a verb picked in Verbes is
+    ''' kept.
     ''' </summary>
     Private Sub PremierGroupeEer_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+        If AconjuguerG1 = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = AconjuguerG1
         Dim radical2 As String
         radical2 = AconjuguerG1
         ' AconjuguerG1 must hold at least one character, and the infinitive at least two, or

@@ -1,6 +1,7 @@
 Imports ConjugaisonsPrimaire.ModuleTroisiemeGroupe
 Public Class TroisiemeAssaillir
     Dim premiereL As String
+    Dim dernierAconjuguer As String
     ''' <summary>
     ''' Tabs pad each pronoun to line the verbs up in one column. The seventh entry is the elided
     ''' form used before a vowel.
@@ -216,10 +217,12 @@ Public Class TroisiemeAssaillir
     End Sub
 
     ''' <summary>
-    ''' This runs on every activation, not only the first show. Returning to the form resets the
-    ''' labels to Aconjuguer, whatever the list shows.
+    ''' This runs on every activation, not only the first show. It resets the labels to Aconjuguer
+    ''' only when it has changed since the last load, so a verb picked in Verbes is kept.
     ''' </summary>
     Private Sub TroisiemeAssaillir_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+        If Aconjuguer = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = Aconjuguer
         infinitif.Text = Aconjuguer
         ' Aconjuguer must hold at least two characters, or Substring throws.
         radical.Text = infinitif.Text.Substring(0, Len(infinitif.Text) - 2)

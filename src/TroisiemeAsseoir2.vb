@@ -1,5 +1,6 @@
 Public Class TroisiemeAsseoir2
     Dim premiereL As String
+    Dim dernierAconjuguer As String
     ''' <summary>
     ''' Index 6 is the elided "j'" used before a vowel. The tabs line up the verb column; the
     ''' third-person entry is long enough to need none.
@@ -253,9 +254,11 @@ Public Class TroisiemeAsseoir2
 
     ''' <summary>
     ''' Activated runs each time the form gains focus, so the labels are reset from Aconjuguer then,
-    ''' replacing a verb picked in Verbes.
+    ''' only when it has changed since the last load, so a verb picked in Verbes is kept.
     ''' </summary>
     Private Sub TroisiemeAsseoir2_Activated(sender As Object, e As EventArgs) Handles MyBase.Activated
+        If Aconjuguer = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = Aconjuguer
         infinitif.Text = Aconjuguer
         radical.Text = infinitif.Text.Substring(0, Len(infinitif.Text) - 4)
         participe.Text = radical.Text & "is"

@@ -10,6 +10,7 @@ Public Class TroisiemeBattre
     ''' vowels to choose the elided "j' ".
     ''' </summary>
     Dim premiereL As String
+    Dim dernierAconjuguer As String
     ''' <summary>
     ''' Tabs keep the verb column aligned. Index 6 is the elided first person, used instead of index
     ''' 0 when the verb starts with a vowel.
@@ -312,9 +313,11 @@ Public Class TroisiemeBattre
 
     ''' <summary>
     ''' Activated fires each time this form becomes active again, so infinitif is reset from
-    ''' Aconjuguer each time, replacing any verb chosen in Verbes.
+    ''' Aconjuguer only when it has changed since the last load, so a verb picked in Verbes is kept.
     ''' </summary>
     Private Sub TroisiemeBattre_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+        If Aconjuguer = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = Aconjuguer
         infinitif.Text = Aconjuguer
         radical.Text = infinitif.Text.Substring(0, Len(infinitif.Text) - 4)
         participe.Text = radical.Text & "ttu"

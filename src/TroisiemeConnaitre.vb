@@ -13,6 +13,7 @@ Public Class TroisiemeConnaitre
     ''' Verbes_SelectedIndexChanged and on activation.
     ''' </summary>
     Dim premiereL As String
+    Dim dernierAconjuguer As String
 
     Private Sub present_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles present.Click
 
@@ -274,10 +275,11 @@ Public Class TroisiemeConnaitre
     End Sub
 
     Private Sub TroisiemeConnaitre_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
-
-        ' Runs each time the window is activated, so returning to it reloads Aconjuguer and
-        ' replaces a verb picked in Verbes. Aconjuguer must hold an infinitive of at least five
-        ' characters.
+        ' Runs each time the window is activated, so returning to it reloads Aconjuguer only when it
+        ' has changed since the last load, so a verb picked in Verbes is kept. Aconjuguer must hold
+        ' an infinitive of at least five characters.
+        If Aconjuguer = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = Aconjuguer
         infinitif.Text = Aconjuguer
         radical.Text = infinitif.Text.Substring(0, Len(infinitif.Text) - 5)
         participe.Text = radical.Text & "u"

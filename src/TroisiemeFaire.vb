@@ -1,5 +1,6 @@
 Public Class TroisiemeFaire
     Dim premiereL As String
+    Dim dernierAconjuguer As String
     ''' <summary>
     ''' Entries 0 to 5 follow the six persons, and entry 6 is the elided first person used before a
     ''' vowel. The tabs line the verb forms up in one column.
@@ -264,10 +265,12 @@ Public Class TroisiemeFaire
 
     ''' <summary>
     ''' Activated fires each time the window regains focus, so the verb is reset from
-    ''' ModuleTroisiemeGroupe.Aconjuguer on every activation. This replaces any choice made in
-    ''' Verbes.
+    ''' ModuleTroisiemeGroupe.Aconjuguer, but only when it has changed since the last load, so a
+    ''' verb picked in Verbes is kept.
     ''' </summary>
     Private Sub TroisiemeFaire_Activated(sender As Object, e As EventArgs) Handles MyBase.Activated
+        If ModuleTroisiemeGroupe.Aconjuguer = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = ModuleTroisiemeGroupe.Aconjuguer
         infinitif.Text = ModuleTroisiemeGroupe.Aconjuguer
         radical.Text = infinitif.Text.Substring(0, Len(infinitif.Text) - 4)
         participe.Text = radical.Text + "ait"

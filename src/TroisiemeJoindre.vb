@@ -5,6 +5,7 @@ Option Strict Off
 ''' </summary>
 Public Class TroisiemeJoindre
     Dim premiereL As String
+    Dim dernierAconjuguer As String
     ''' <summary>
     ''' Tabs line the verb forms up in one column. Index 6 is the elided "j'" used instead of "je"
     ''' when the verb starts with a vowel.
@@ -251,9 +252,11 @@ Public Class TroisiemeJoindre
 
     ''' <summary>
     ''' Activated fires each time the window regains focus, so the verb is reset from Aconjuguer
-    ''' then, replacing any choice made in Verbes.
+    ''' then, only when it has changed since the last load, so a verb picked in Verbes is kept.
     ''' </summary>
     Private Sub TroisiemeJoindre_Activated(sender As Object, e As EventArgs) Handles MyBase.Activated
+        If Aconjuguer = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = Aconjuguer
         infinitif.Text = Aconjuguer
         radical.Text = infinitif.Text.Substring(0, Len(infinitif.Text) - 4)
         participe.Text = radical.Text & "nt"

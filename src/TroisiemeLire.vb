@@ -4,6 +4,7 @@ Public Class TroisiemeLire
     ''' tenses compare it with vowels to pick "j' ".
     ''' </summary>
     Private premiereL As String
+    Private dernierAconjuguer As String
     ''' <summary>
     ''' Index 6 is the elided "j' ". It is only swapped in for index 0, and the loops stop at Length
     ''' - 2, so it is never written as a seventh line. The tabs line up the columns; "il, elle, on "
@@ -240,8 +241,10 @@ Public Class TroisiemeLire
         premiereL = infinitif.Text.Substring(0, 1)
     End Sub
     Private Sub TroisiemeLire_Activated(sender As Object, e As EventArgs) Handles MyBase.Activated
-        ' Activated runs each time the form regains focus, so a verb picked in Verbes is replaced
-        ' again by ModuleTroisiemeGroupe.Aconjuguer.
+        ' Activated runs each time the form regains focus, so ModuleTroisiemeGroupe.Aconjuguer is
+        ' loaded only when it has changed since the last load, so a verb picked in Verbes is kept.
+        If ModuleTroisiemeGroupe.Aconjuguer = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = ModuleTroisiemeGroupe.Aconjuguer
         infinitif.Text = ModuleTroisiemeGroupe.Aconjuguer
         radical.Text = infinitif.Text.Substring(0, Len(infinitif.Text) - 3)
         participe.Text = radical.Text + "u"

@@ -6,6 +6,7 @@ Public Class TroisiemeLuire
 
   'Variables globale
   Dim premiereL As String
+  Dim dernierAconjuguer As String
 
   ''' <summary>
   ''' Tabs pad each pronoun so the forms line up in one column. Index 6 holds the elided "j'" for
@@ -272,9 +273,11 @@ Public Class TroisiemeLuire
   End Sub
   ''' <summary>
   ''' This runs on every activation, not only the first, so it sets the labels back from Aconjuguer
-  ''' each time the form regains focus.
+  ''' only when it has changed since the last load, so a verb picked in Verbes is kept.
   ''' </summary>
   Private Sub TroisiemeLuire_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
+    If Aconjuguer = dernierAconjuguer Then Exit Sub
+    dernierAconjuguer = Aconjuguer
     infinitif.Text = Aconjuguer
     radical.Text = infinitif.Text.Substring(0, Len(infinitif.Text) - 3)
     participe.Text = radical.Text + "i"

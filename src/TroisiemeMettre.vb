@@ -5,6 +5,7 @@ Public Class TroisiemeMettre
     ''' je before a vowel or é.
     ''' </summary>
     Dim premiereL As String 'pour zoomer sur les premieres lettres de infinitif pour traiter les premieres personnes
+    Dim dernierAconjuguer As String
     ''' <summary>
     ''' Indexes 0 to 5 follow the six persons, and index 6 is the elided j' used in place of index
     ''' 0. The tabs pad the shorter pronouns so the endings line up; "il, elle, on " is already wide
@@ -382,8 +383,10 @@ Public Class TroisiemeMettre
     End Sub
 
     Private Sub TroisiemeMettre_Activated(sender As Object, e As EventArgs) Handles Me.Activated
-        ' Activated fires each time the form regains focus, so the verb shown returns to
-        ' Aconjuguer whenever the pupil comes back to this window.
+        ' Activated fires each time the form regains focus, so the verb shown returns to Aconjuguer
+        ' only when it has changed since the last load, so a verb picked in Verbes is kept.
+        If ModuleTroisiemeGroupe.Aconjuguer = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = ModuleTroisiemeGroupe.Aconjuguer
         infinitif.Text = ModuleTroisiemeGroupe.Aconjuguer  'affichage par defaut et active du verbe à conjuguer instancié de ModuleTroisiemeGroupe
 
         radical.Text = infinitif.Text.Substring(0, Len(infinitif.Text) - 5)  'Identification du radical par etracton de l'infinitif

@@ -1,5 +1,6 @@
 Public Class TroisiemeMouvoir
     Private premiereL As String
+    Private dernierAconjuguer As String
     ''' <summary>
     ''' Tabs and spaces keep the stems in one column; index 6 is the elided "j'" used instead of
     ''' "je" for a verb starting with a vowel or "é".
@@ -260,10 +261,12 @@ Public Class TroisiemeMouvoir
     End Sub
 
     ''' <summary>
-    ''' Runs on every activation, so a verb picked in Verbes is replaced by Aconjuguer whenever the
-    ''' form is activated again; Aconjuguer must hold at least six characters.
+    ''' Runs on every activation, but loads Aconjuguer only when it has changed since the last load,
+    ''' so a verb picked in Verbes is kept; Aconjuguer must hold at least six characters.
     ''' </summary>
     Private Sub TroisiemeMouvoir_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+        If Aconjuguer = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = Aconjuguer
         infinitif.Text = Aconjuguer
         radical.Text = infinitif.Text.Substring(0, Len(infinitif.Text) - 6)
         If infinitif.Text = "émouvoir" Or infinitif.Text = "promouvoir" Then

@@ -4,6 +4,7 @@
 ''' </summary>
 Public Class TroisiemeNaitre
     Dim premiereL As String
+    Dim dernierAconjuguer As String
     Dim derniereL As String
     Private Sub present_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles present.Click
 
@@ -317,6 +318,8 @@ Public Class TroisiemeNaitre
     End Sub
 
     Private Sub TroisiemeNaitre_Activated(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Activated
+        If Aconjuguer = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = Aconjuguer
         infinitif.Text = Aconjuguer
         derniereL = infinitif.Text.Substring(Len(infinitif.Text) - 1, 1)
         If derniereL = "#" Then

@@ -4,6 +4,7 @@
 ''' </summary>
 Public Class TroisiemePrendre
     Private premiereL As String
+    Private dernierAconjuguer As String
     ''' <summary>
     ''' Tabs line up the verb column in the box. The last entry is the elided "j'" used in place of
     ''' "je" before a verb starting with a vowel.
@@ -250,7 +251,10 @@ Public Class TroisiemePrendre
 
     Private Sub TroisiemePrendre_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         ' Activated fires each time the form regains focus. The display is then reset from
-        ' Aconjuguer, replacing any verb picked in the list.
+        ' Aconjuguer only when it has changed since the last load, so a verb picked in Verbes is
+        ' kept.
+        If Aconjuguer = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = Aconjuguer
         infinitif.Text = Aconjuguer
         radical.Text = infinitif.Text.Substring(0, Len(infinitif.Text) - 5)
         participe.Text = radical.Text + "is"

@@ -8,6 +8,7 @@ Public Class TroisiemeSentir
     ''' character of the entry, where "*" marks a verb conjugated with être.
     ''' </summary>
     Dim premiereL, derniereL As String
+    Dim dernierAconjuguer As String
     ''' <summary>
     ''' Tabs keep the pronouns in one column. Entry 6 is the elided "j'" and is used instead of
     ''' entry 0 before a vowel.
@@ -342,9 +343,11 @@ Public Class TroisiemeSentir
 
     ''' <summary>
     ''' Activated fires each time the window regains focus. The verb is then reloaded from
-    ''' Aconjuguer, which replaces any choice made in the list.
+    ''' Aconjuguer only when it has changed since the last load, so a verb picked in Verbes is kept.
     ''' </summary>
     Private Sub TroisiemeSentir_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
+        If Aconjuguer = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = Aconjuguer
         Dim Textel As String = Aconjuguer
         ' The value must not be empty, or Substring gets a negative start.
         derniereL = Textel.Substring(Len(Textel) - 1, 1)

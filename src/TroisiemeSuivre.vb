@@ -4,6 +4,7 @@ Public Class TroisiemeSuivre
     ''' choose between "je" and "j'".
     ''' </summary>
     Dim premiereL As String
+    Dim dernierAconjuguer As String
     ''' <summary>
     ''' Tabs line up the verb column. Index 6 is the elided first-person form and is used only in
     ''' place of index 0.
@@ -276,9 +277,12 @@ Public Class TroisiemeSuivre
 
     ''' <summary>
     ''' Activated fires every time the form regains focus, so the labels are reset from
-    ''' ModuleTroisiemeGroupe.Aconjuguer each time.
+    ''' ModuleTroisiemeGroupe.Aconjuguer only when it has changed since the last load, so a verb
+    ''' picked in Verbes is kept.
     ''' </summary>
     Private Sub TroisiemeSuivre_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+        If ModuleTroisiemeGroupe.Aconjuguer = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = ModuleTroisiemeGroupe.Aconjuguer
         infinitif.Text = ModuleTroisiemeGroupe.Aconjuguer
         radical.Text = infinitif.Text.Substring(0, Len(infinitif.Text) - 3)
         participe.Text = radical.Text & "vi"

@@ -8,6 +8,7 @@ Public Class TroisiemeTraire
     ''' pronoun.
     ''' </summary>
     Dim premiereL As String
+    Dim dernierAconjuguer As String
     ''' <summary>
     ''' Index 6 is the elided first person, used before a vowel. The tabs keep the verb column
     ''' aligned, and the third-person entry is wide enough to need none.
@@ -219,7 +220,10 @@ Public Class TroisiemeTraire
 
     Private Sub TroisiemeTraire_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         ' Activated runs each time the form regains focus. It then resets all three labels and
-        ' premiereL from Aconjuguer.
+        ' premiereL from Aconjuguer only when it has changed since the last load, so a verb picked
+        ' in Verbes is kept.
+        If Aconjuguer = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = Aconjuguer
         infinitif.Text = Aconjuguer
         radical.Text = infinitif.Text.Substring(0, Len(infinitif.Text) - 3)
         participe.Text = radical.Text & "it"

@@ -4,6 +4,7 @@
 ''' </summary>
 Public Class TroisiemeVaincre
     Dim premiereL As String
+    Dim dernierAconjuguer As String
     ''' <summary>
     ''' The tabs line the verb column up after pronouns of different lengths; index 6 is the elided
     ''' first person used in place of index 0.
@@ -311,10 +312,12 @@ Public Class TroisiemeVaincre
         premiereL = infinitif.Text.Substring(0, 1)
     End Sub
     ''' <summary>
-    ''' This runs on every activation, so the verb is reset to ModuleTroisiemeGroupe.Aconjuguer each
-    ''' time the form regains focus, replacing any choice made in the list.
+    ''' This runs on every activation, so the verb is reset to ModuleTroisiemeGroupe.Aconjuguer
+    ''' only when it has changed since the last load, so a verb picked in Verbes is kept.
     ''' </summary>
     Private Sub TroisiemeVaincre_Activated(sender As System.Object, e As System.EventArgs) Handles MyBase.Activated
+        If ModuleTroisiemeGroupe.Aconjuguer = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = ModuleTroisiemeGroupe.Aconjuguer
         infinitif.Text = ModuleTroisiemeGroupe.Aconjuguer
         radical.Text = infinitif.Text.Substring(0, Len(infinitif.Text) - 3)
         participe.Text = radical.Text & "cu"

@@ -5,6 +5,7 @@
 Public Class TroisiemeValoir
 
     Dim premiereL As String
+    Dim dernierAconjuguer As String
     ''' <summary>
     ''' Index 6 is the elided "j'" used in place of "je" when the verb starts with a vowel. The tabs
     ''' line the forms up in a column.
@@ -273,9 +274,11 @@ Public Class TroisiemeValoir
     End Sub
     ''' <summary>
     ''' Activated fires each time the form becomes active, so the display goes back to Aconjuguer
-    ''' whenever the pupil returns to this window, even after picking another verb.
+    ''' only when it has changed since the last load, so a verb picked in Verbes is kept.
     ''' </summary>
     Private Sub TroisiemeValoir_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+        If Aconjuguer = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = Aconjuguer
         infinitif.Text = Aconjuguer
         radical.Text = infinitif.Text.Substring(0, Len(infinitif.Text) - 4)
         participe.Text = radical.Text & "lu"

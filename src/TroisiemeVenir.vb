@@ -1,6 +1,7 @@
 Public Class TroisiemeVenir
 
     Dim premiereL, derniereL As String
+    Dim dernierAconjuguer As String
     Dim pronom() As String = {"je 		", "tu 		", "il, elle, on ", "nous 	", "vous 	", "ils, elles 	", "j' 		"}
 
     Private Sub present_Click(sender As Object, e As EventArgs) Handles present.Click
@@ -376,10 +377,12 @@ Public Class TroisiemeVenir
     End Sub
 
     ''' <summary>
-    ''' Activated runs every time the form regains focus. Each time, it reloads the verb from
-    ''' Aconjuguer and replaces any verb chosen in Verbes.
+    ''' Activated runs every time the form regains focus. It reloads the verb from Aconjuguer
+    ''' only when it has changed since the last load, so a verb picked in Verbes is kept.
     ''' </summary>
     Private Sub TroisiemeVenir_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+        If Aconjuguer = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = Aconjuguer
         Dim Avoireuencore As String
         Avoireuencore = Aconjuguer
         ' As in Verbes_SelectedIndexChanged, a trailing "*" marks être. Aconjuguer must hold at

@@ -4,6 +4,7 @@
 ''' </summary>
 Public Class TroisiemeVouloir
     Dim premiereL As String 'premiere lettre pour insérer un apostrophe si nécessaire
+    Dim dernierAconjuguer As String
     ''' <summary>
     ''' Index 6 is the elided "j'" used instead of "je" for a verb starting with a vowel. The tabs
     ''' pad each pronoun so the verb forms line up.
@@ -333,7 +334,9 @@ Public Class TroisiemeVouloir
 
     Private Sub TroisiemeVouloir_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
         ' This runs every time the window becomes active, so the labels are reset from Aconjuguer
-        ' and replace a choice made earlier in Verbes.
+        ' only when it has changed since the last load, so a verb picked in Verbes is kept.
+        If Aconjuguer = dernierAconjuguer Then Exit Sub
+        dernierAconjuguer = Aconjuguer
         infinitif.Text = Aconjuguer
         radical.Text = infinitif.Text.Substring(0, Len(infinitif.Text) - 6)
         participe.Text = radical.Text + "oulu"
