@@ -285,7 +285,7 @@ Public Class PremierGroupeEer
         Lderniere = radical.Text.Substring(radical.Text.Length - 1)
         ' For example, "régler" gives the stem "régl". Its é is at index 1, which is the length 4
         ' minus 3, and the last letter is "l", so radi1 becomes "règl".
-        If f = radical.Text.Length - 2 Or (f = radical.Text.Length - 3 And Lderniere <> "i") Then
+        If f >= 0 And (f = radical.Text.Length - 2 Or (f = radical.Text.Length - 3 And Lderniere <> "i")) Then
             radi1 = radical.Text.Substring(0, f) & "è" & radical.Text.Substring(f + 1)
         Else
             radi1 = radical.Text
@@ -309,6 +309,7 @@ Public Class PremierGroupeEer
         radical.Text = infinitif.Text.Substring(0, Len(infinitif.Text) - 2)
         participe.Text = radical.Text & "é"
         premiereL = infinitif.Text.Substring(0, 1)
+        derniereL = infinitif.Text.Substring(Len(infinitif.Text) - 1, 1)
         Dim f As Integer
         ' recherche d'une occurance de e en pénultième position du radical
         f = radical.Text.LastIndexOf("e")

@@ -386,7 +386,7 @@ Public Class PremierGroupeGer
         ' An é that is the second- or third-to-last character of the stem becomes è in radi1; any
         ' other stem is used as it is. Example: "protéger" gives stem "protég" (length 6) with é
         ' at index 4 = 6 - 2, so radi1 is "protèg".
-        If i = radical.Text.Length - 2 Or i = radical.Text.Length - 3 Then
+        If i >= 0 And (i = radical.Text.Length - 2 Or i = radical.Text.Length - 3) Then
             radi1 = radical.Text.Substring(0, i) & "è" & radical.Text.Substring(i + 1)
         Else
             radi1 = radical.Text
@@ -406,7 +406,7 @@ Public Class PremierGroupeGer
         premiereL = infinitif.Text.Substring(0, 1)
 
         Dim i As Integer = radical.Text.LastIndexOf("é")
-        If i = radical.Text.Length - 2 Or i = radical.Text.Length - 3 Then
+        If i >= 0 And (i = radical.Text.Length - 2 Or i = radical.Text.Length - 3) Then
             radi1 = radical.Text.Substring(0, i) & "è" & radical.Text.Substring(i + 1)
         Else
             radi1 = radical.Text
