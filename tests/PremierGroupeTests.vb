@@ -26,6 +26,9 @@ Public Class PremierGroupeTests
                 manger.Verbes.SelectedItem = "nager "
                 Assert.Equal("nager", manger.infinitif.Text)
                 Assert.Equal("nous nageons", Table(manger.present, manger.Conjugaison)(3))
+                Ouvre(Of PremierGroupeAutres)(Sub() autres.Activate())
+                Ouvre(Of PremierGroupeGer)(Sub() manger.Activate())
+                Assert.Equal("nous nageons", Table(manger.present, manger.Conjugaison)(3))
                 manger.Verbes.SelectedIndex = manger.Verbes.Items.Count - 1
                 Assert.Equal("nous voyageons", Table(manger.present, manger.Conjugaison)(3))
             End Sub)
@@ -38,6 +41,13 @@ Public Class PremierGroupeTests
                 Dim aboyer = Ouvre(Of PremierGroupeYer)(Sub() liste.ListeVerbesA.SelectedItem = "aboyer --> nettoyer")
                 Assert.Equal("aboyer", aboyer.infinitif.Text)
                 Assert.Equal("j' aboie", Table(aboyer.present, aboyer.Conjugaison)(0))
+                Ouvre(Of PremierGroupeAutres2)(Sub() liste.Activate())
+                liste.ListeVerbesR.SelectedItem = "renvoyer --> nettoyer"
+                Ouvre(Of PremierGroupeYer)(Sub() aboyer.Activate())
+                Assert.Equal("je renverrai", Table(aboyer.futur, aboyer.Conjugaison)(0))
+                Ouvre(Of PremierGroupeAutres2)(Sub() liste.Activate())
+                Dim tuer = Ouvre(Of PremierGroupeN)(Sub() liste.ListeVerbesTU.SelectedItem = "tuer --> chanter")
+                Assert.Equal("je tue", Table(tuer.present, tuer.Conjugaison)(0))
                 Dim jeter = Ouvre(Of PremierGroupeEter)(Sub() liste.ListeVerbesJL.SelectedItem = "jeter --> jeter")
                 Assert.Equal("je jette", Table(jeter.present, jeter.Conjugaison)(0))
             End Sub)

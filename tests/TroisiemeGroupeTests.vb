@@ -7,6 +7,17 @@ Public Class TroisiemeGroupeTests
                 Assert.Equal({"j' abats", "tu abats", "il, elle, on abat"}, Table(battre.present, battre.Conjugaison).Take(3))
                 battre.Verbes.SelectedItem = "combattre"
                 Assert.Equal("je combats", Table(battre.present, battre.Conjugaison)(0))
+                Ouvre(Of TroisiemeGroupeP)(Sub() liste.Activate())
+                Ouvre(Of TroisiemeBattre)(Sub() battre.Activate())
+                Assert.Equal("je combats", Table(battre.present, battre.Conjugaison)(0))
+                Ouvre(Of TroisiemeGroupeP)(Sub() liste.Activate())
+                liste.ListeVerbesD.SelectedItem = "débattre --> battre"
+                Ouvre(Of TroisiemeBattre)(Sub() battre.Activate())
+                Assert.Equal("je débats", Table(battre.present, battre.Conjugaison)(0))
+                Ouvre(Of TroisiemeGroupeP)(Sub() liste.Activate())
+                Dim dire = Ouvre(Of TroisiemeDire)(Sub() liste.ListeVerbesIJ.SelectedItem = "interdire --> dire")
+                Assert.Equal("vous interdisez", Table(dire.present, dire.Conjugaison)(4))
+                Assert.Equal("interdisez", Table(dire.imperatif, dire.Conjugaison)(2))
                 Dim croire = Ouvre(Of TroisiemeCroire)(Sub() liste.ListeVerbesC.SelectedItem = "croire --> croire")
                 Assert.Equal({"nous crûmes", "vous crûtes"}, Table(croire.PasseSimple, croire.Conjugaison).Skip(3).Take(2))
             End Sub)
