@@ -12,7 +12,7 @@ Public Class TroisiemeAssaillir
         ' The padding spaces are coloured too.
         Dim tableau() As String = {"e  ", "es ", "e  ", "ons", "ez ", "ent"}
         Dim CompleteS As String
-        Dim Exclamation As Integer
+        Dim position As Integer
         CompleteS = ""
         For I = 0 To 5
             ' Only the first row elides, using "j'" from pronom(6). Only the lowercase vowels
@@ -24,23 +24,23 @@ Public Class TroisiemeAssaillir
             End If
         Next
         Conjugaison.Text = CompleteS
-        Exclamation = 1
-        Do While Not Exclamation = 0
+        position = 1
+        Do While Not position = 0
             ' RichTextBox keeps a single line feed per line here, so each row's padded ending sits
             ' just before it. If the feed is at position 20 (1-based), Select(16, 3) colours
             ' 0-based 16 to 18, the three characters before it.
-            Exclamation = InStr(Exclamation + 1, Conjugaison.Text, vbLf)
-            If Exclamation = 0 Then Exit Do
-            Conjugaison.Select(Exclamation - 4, 3)
+            position = InStr(position + 1, Conjugaison.Text, vbLf)
+            If position = 0 Then Exit Do
+            Conjugaison.Select(position - 4, 3)
             Conjugaison.SelectionColor = Color.Red
         Loop
     End Sub
     Private Sub imparfait_Click(sender As Object, e As EventArgs) Handles imparfait.Click
-        ' Endings are padded to five characters to match Select(Exclamation - 6, 5) below.
+        ' Endings are padded to five characters to match Select(position - 6, 5) below.
         Dim tableau() As String = {"ais  ", "ais  ", "ait  ", "ions ", "iez  ", "aient"}
 
         Dim CompleteS As String
-        Dim Exclamation As Integer
+        Dim position As Integer
         CompleteS = ""
         For I = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And I = 0 Then
@@ -50,11 +50,11 @@ Public Class TroisiemeAssaillir
             End If
         Next
         Conjugaison.Text = CompleteS
-        Exclamation = 1
-        Do While Not Exclamation = 0
-            Exclamation = InStr(Exclamation + 1, Conjugaison.Text, vbLf)
-            If Exclamation = 0 Then Exit Do
-            Conjugaison.Select(Exclamation - 6, 5)
+        position = 1
+        Do While Not position = 0
+            position = InStr(position + 1, Conjugaison.Text, vbLf)
+            If position = 0 Then Exit Do
+            Conjugaison.Select(position - 6, 5)
             Conjugaison.SelectionColor = Color.Red
         Loop
     End Sub
@@ -62,7 +62,7 @@ Public Class TroisiemeAssaillir
         Dim tableau() As String = {"irai ", "iras ", "ira  ", "irons", "irez ", "iront"}
 
         Dim CompleteS As String
-        Dim Exclamation As Integer
+        Dim position As Integer
         CompleteS = ""
         For I = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And I = 0 Then
@@ -72,11 +72,11 @@ Public Class TroisiemeAssaillir
             End If
         Next
         Conjugaison.Text = CompleteS
-        Exclamation = 1
-        Do While Not Exclamation = 0
-            Exclamation = InStr(Exclamation + 1, Conjugaison.Text, vbLf)
-            If Exclamation = 0 Then Exit Do
-            Conjugaison.Select(Exclamation - 6, 5)
+        position = 1
+        Do While Not position = 0
+            position = InStr(position + 1, Conjugaison.Text, vbLf)
+            If position = 0 Then Exit Do
+            Conjugaison.Select(position - 6, 5)
             Conjugaison.SelectionColor = Color.Red
         Loop
     End Sub
@@ -84,18 +84,18 @@ Public Class TroisiemeAssaillir
         Dim tableau() As String = {"e  ", "ons", "ez "}
 
         Dim CompleteS As String
-        Dim Exclamation As Integer
+        Dim position As Integer
         CompleteS = ""
         ' The imperative has only three persons and no pronouns.
         For I = 0 To 2
             CompleteS = CompleteS & radical.Text & tableau(I) & vbCrLf
         Next
         Conjugaison.Text = CompleteS
-        Exclamation = 1
-        Do While Not Exclamation = 0
-            Exclamation = InStr(Exclamation + 1, Conjugaison.Text, vbLf)
-            If Exclamation = 0 Then Exit Do
-            Conjugaison.Select(Exclamation - 4, 3)
+        position = 1
+        Do While Not position = 0
+            position = InStr(position + 1, Conjugaison.Text, vbLf)
+            If position = 0 Then Exit Do
+            Conjugaison.Select(position - 4, 3)
             Conjugaison.SelectionColor = Color.Red
         Loop
     End Sub
@@ -105,7 +105,7 @@ Public Class TroisiemeAssaillir
 
         Dim CompleteS As String
         Dim Racine As String
-        Dim Exclamation As Integer
+        Dim position As Integer
         Racine = radical.Text.Substring(0, Len(radical.Text) - 1)
         CompleteS = ""
         For I = 0 To 5
@@ -116,11 +116,11 @@ Public Class TroisiemeAssaillir
             End If
         Next
         Conjugaison.Text = CompleteS
-        Exclamation = 1
-        Do While Not Exclamation = 0
-            Exclamation = InStr(Exclamation + 1, Conjugaison.Text, vbLf)
-            If Exclamation = 0 Then Exit Do
-            Conjugaison.Select(Exclamation - 6, 5)
+        position = 1
+        Do While Not position = 0
+            position = InStr(position + 1, Conjugaison.Text, vbLf)
+            If position = 0 Then Exit Do
+            Conjugaison.Select(position - 6, 5)
             Conjugaison.SelectionColor = Color.Red
         Loop
     End Sub
@@ -131,19 +131,19 @@ Public Class TroisiemeAssaillir
         ' starts with a vowel.
         Dim pronom() As String = {"j' 		", "tu 		", "il, elle, on ", "nous 	", "vous 	", "ils, elles 	"}
         Dim CompleteS As String
-        Dim Longueur, Exclamation As Integer
+        Dim Longueur, position As Integer
         CompleteS = ""
         For I = 0 To 5
             CompleteS = CompleteS & pronom(I) & "	" & tableau(I) & participe.Text & vbCrLf
         Next
         Conjugaison.Text = CompleteS
-        Exclamation = 1
+        position = 1
         For I = 0 To 5
             ' Each search starts just past the previous match, so the auxiliaries are found in row
             ' order. This relies on each one first appearing on its own row.
-            Exclamation = InStr(Exclamation + 1, Conjugaison.Text, tableau(I))
+            position = InStr(position + 1, Conjugaison.Text, tableau(I))
             Longueur = tableau(I).Length
-            Conjugaison.Select(Exclamation - 1, Longueur)
+            Conjugaison.Select(position - 1, Longueur)
             Conjugaison.SelectionColor = Color.Blue
         Next
     End Sub
@@ -152,17 +152,17 @@ Public Class TroisiemeAssaillir
         Dim tableau() As String = {"avais ", "avais ", "avait ", "avions ", "aviez ", "avaient "}
         Dim pronom() As String = {"j' 		", "tu 		", "il, elle, on ", "nous 	", "vous 	", "ils, elles 	"}
         Dim CompleteS As String
-        Dim Longueur, Exclamation As Integer
+        Dim Longueur, position As Integer
         CompleteS = ""
         For I = 0 To 5
             CompleteS = CompleteS & pronom(I) & "	" & tableau(I) & participe.Text & vbCrLf
         Next
         Conjugaison.Text = CompleteS
-        Exclamation = 1
+        position = 1
         For I = 0 To 5
-            Exclamation = InStr(Exclamation + 1, Conjugaison.Text, tableau(I))
+            position = InStr(position + 1, Conjugaison.Text, tableau(I))
             Longueur = tableau(I).Length
-            Conjugaison.Select(Exclamation - 1, Longueur)
+            Conjugaison.Select(position - 1, Longueur)
             Conjugaison.SelectionColor = Color.Blue
         Next
     End Sub
@@ -171,17 +171,17 @@ Public Class TroisiemeAssaillir
         Dim tableau() As String = {"eus ", "eus ", "eut ", "eûmes ", "eûtes ", "eurent "}
         Dim pronom() As String = {"j' 		", "tu 		", "il, elle, on ", "nous 	", "vous 	", "ils, elles 	"}
         Dim CompleteS As String
-        Dim Longueur, Exclamation As Integer
+        Dim Longueur, position As Integer
         CompleteS = ""
         For I = 0 To 5
             CompleteS = CompleteS & pronom(I) & "	" & tableau(I) & participe.Text & vbCrLf
         Next
         Conjugaison.Text = CompleteS
-        Exclamation = 1
+        position = 1
         For I = 0 To 5
-            Exclamation = InStr(Exclamation + 1, Conjugaison.Text, tableau(I))
+            position = InStr(position + 1, Conjugaison.Text, tableau(I))
             Longueur = tableau(I).Length
-            Conjugaison.Select(Exclamation - 1, Longueur)
+            Conjugaison.Select(position - 1, Longueur)
             Conjugaison.SelectionColor = Color.Blue
         Next
     End Sub
@@ -190,17 +190,17 @@ Public Class TroisiemeAssaillir
         Dim tableau() As String = {"aurai ", "auras ", "aura ", "aurons ", "aurez ", "auront "}
         Dim pronom() As String = {"j' 		", "tu 		", "il, elle, on ", "nous 	", "vous 	", "ils, elles 	"}
         Dim CompleteS As String
-        Dim Longueur, Exclamation As Integer
+        Dim Longueur, position As Integer
         CompleteS = ""
         For I = 0 To 5
             CompleteS = CompleteS & pronom(I) & "	" & tableau(I) & participe.Text & vbCrLf
         Next
         Conjugaison.Text = CompleteS
-        Exclamation = 1
+        position = 1
         For I = 0 To 5
-            Exclamation = InStr(Exclamation + 1, Conjugaison.Text, tableau(I))
+            position = InStr(position + 1, Conjugaison.Text, tableau(I))
             Longueur = tableau(I).Length
-            Conjugaison.Select(Exclamation - 1, Longueur)
+            Conjugaison.Select(position - 1, Longueur)
             Conjugaison.SelectionColor = Color.Blue
         Next
     End Sub

@@ -14,7 +14,7 @@ Public Class TroisiemeConclure
         Dim terminaisons As String() = {"us  ", "us  ", "ut  ", "uons", "uez ", "uent"}
         Dim k As Integer 'parcourt pour faire les conditions
         Dim Ligne As String
-        Dim asterisque As Integer
+        Dim position As Integer
         Ligne = ""
         For k = 0 To 5
             ' Only the first person singular elides to "j'" (pronom(6)) before a stem starting
@@ -26,17 +26,17 @@ Public Class TroisiemeConclure
             End If
         Next
         Conjugaison.Text = Ligne 'on ajoute la conjugaison
-        asterisque = 1
-        ' Starting at 1 and searching from asterisque + 1 visits the line breaks in order. The
+        position = 1
+        ' Starting at 1 and searching from position + 1 visits the line breaks in order. The
         ' trailing vbCrLf after the sixth line means all six endings get coloured, and the loop
         ' stops when InStr returns 0.
-        While asterisque <> 0
-            asterisque = InStr(asterisque + 1, Conjugaison.Text, vbLf)
-            If asterisque = 0 Then Exit While
+        While position <> 0
+            position = InStr(position + 1, Conjugaison.Text, vbLf)
+            If position = 0 Then Exit While
             ' InStr gives the 1-based position p of each line feed, so the 4-character ending sits
             ' at 0-based p-5 up to the break. This assumes each line ends in a single LF in
             ' Conjugaison.Text.
-            Conjugaison.Select(asterisque - 5, 4)
+            Conjugaison.Select(position - 5, 4)
             Conjugaison.SelectionColor = Color.Red
         End While
     End Sub
@@ -45,7 +45,7 @@ Public Class TroisiemeConclure
         Dim terminaisons As String() = {"uais  ", "uais  ", "uait  ", "uions ", "uiez  ", "uaient"}
         Dim k As Integer 'parcourt pour faire les conditions
         Dim Ligne As String
-        Dim asterisque As Integer
+        Dim position As Integer
         Ligne = ""
         For k = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And k = 0 Then
@@ -55,12 +55,12 @@ Public Class TroisiemeConclure
             End If
         Next
         Conjugaison.Text = Ligne 'on ajoute la conjugaison
-        asterisque = 1
-        While asterisque <> 0
-            asterisque = InStr(asterisque + 1, Conjugaison.Text, vbLf)
-            If asterisque = 0 Then Exit While
+        position = 1
+        While position <> 0
+            position = InStr(position + 1, Conjugaison.Text, vbLf)
+            If position = 0 Then Exit While
             ' Same offset rule as the present, with endings padded to 6 characters.
-            Conjugaison.Select(asterisque - 7, 6)
+            Conjugaison.Select(position - 7, 6)
             Conjugaison.SelectionColor = Color.Red
         End While
     End Sub
@@ -69,7 +69,7 @@ Public Class TroisiemeConclure
         Dim terminaisons As String() = {"urai ", "uras ", "ura  ", "urons", "urez ", "uront"}
         Dim k As Integer 'parcourt pour faire les conditions
         Dim Ligne As String
-        Dim asterisque As Integer
+        Dim position As Integer
         Ligne = ""
         For k = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And k = 0 Then
@@ -79,12 +79,12 @@ Public Class TroisiemeConclure
             End If
         Next
         Conjugaison.Text = Ligne 'on ajoute la conjugaison
-        asterisque = 1
-        While asterisque <> 0
-            asterisque = InStr(asterisque + 1, Conjugaison.Text, vbLf)
-            If asterisque = 0 Then Exit While
+        position = 1
+        While position <> 0
+            position = InStr(position + 1, Conjugaison.Text, vbLf)
+            If position = 0 Then Exit While
             ' Same offset rule, with endings padded to 5 characters.
-            Conjugaison.Select(asterisque - 6, 5)
+            Conjugaison.Select(position - 6, 5)
             Conjugaison.SelectionColor = Color.Red
         End While
     End Sub
@@ -93,19 +93,19 @@ Public Class TroisiemeConclure
         Dim terminaisons As String() = {"us  ", "uons", "uez "}
         Dim k As Integer 'parcourt pour faire les conditions
         Dim Ligne As String
-        Dim asterisque As Integer
+        Dim position As Integer
         Ligne = ""
         For k = 0 To 2
             Ligne = Ligne & radical.Text & terminaisons(k) & vbCrLf
         Next
         Conjugaison.Text = Ligne 'on ajoute la conjugaison
-        asterisque = 1
-        While asterisque <> 0
-            asterisque = InStr(asterisque + 1, Conjugaison.Text, vbLf)
-            If asterisque = 0 Then Exit While
+        position = 1
+        While position <> 0
+            position = InStr(position + 1, Conjugaison.Text, vbLf)
+            If position = 0 Then Exit While
             ' There is no pronoun here, but the offset is counted back from the line break, so the
             ' 4-character rule still holds.
-            Conjugaison.Select(asterisque - 5, 4)
+            Conjugaison.Select(position - 5, 4)
             Conjugaison.SelectionColor = Color.Red
         End While
     End Sub
@@ -115,7 +115,7 @@ Public Class TroisiemeConclure
 
         Dim k As Integer 'parcourt pour faire les conditions
         Dim Ligne As String
-        Dim asterisque As Integer
+        Dim position As Integer
         Dim d As String
         d = radical.Text.Substring(0, Microsoft.VisualBasic.Len(radical.Text) - 1)
 
@@ -128,12 +128,12 @@ Public Class TroisiemeConclure
             End If
         Next
         Conjugaison.Text = Ligne 'on ajoute la conjugaison
-        asterisque = 1
-        While asterisque <> 0
-            asterisque = InStr(asterisque + 1, Conjugaison.Text, vbLf)
-            If asterisque = 0 Then Exit While
+        position = 1
+        While position <> 0
+            position = InStr(position + 1, Conjugaison.Text, vbLf)
+            If position = 0 Then Exit While
             ' Same offset rule, with endings padded to 5 characters.
-            Conjugaison.Select(asterisque - 6, 5)
+            Conjugaison.Select(position - 6, 5)
             Conjugaison.SelectionColor = Color.Red
         End While
     End Sub
@@ -145,7 +145,7 @@ Public Class TroisiemeConclure
         Dim pronomT As String() = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
         Dim k As Integer 'parcourt pour faire les conditions
         Dim Ligne As String
-        Dim curproverb As Integer
+        Dim position As Integer
         Dim verblenght As Integer
 
         Ligne = ""
@@ -153,14 +153,14 @@ Public Class TroisiemeConclure
             Ligne = Ligne & pronomT(k) & vbTab & terminaisons(k) & participe.Text & vbCrLf
         Next
         Conjugaison.Text = Ligne 'on ajoute la conjugaison
-        curproverb = 1
+        position = 1
         For k = 0 To 5
             ' Each search starts just past the previous match, so repeated auxiliaries such as
             ' "avais " on the first two lines are found on their own lines. InStr is 1-based,
-            ' hence curproverb - 1 in Select.
-            curproverb = InStr(curproverb + 1, Conjugaison.Text, terminaisons(k))
+            ' hence position - 1 in Select.
+            position = InStr(position + 1, Conjugaison.Text, terminaisons(k))
             verblenght = terminaisons(k).Length
-            Conjugaison.Select(curproverb - 1, verblenght)
+            Conjugaison.Select(position - 1, verblenght)
             Conjugaison.SelectionColor = Color.Blue
         Next
     End Sub
@@ -170,7 +170,7 @@ Public Class TroisiemeConclure
         Dim pronomT As String() = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
         Dim k As Integer 'parcourt pour faire les conditions
         Dim Ligne As String
-        Dim curproverb As Integer
+        Dim position As Integer
         Dim verblenght As Integer
 
         Ligne = ""
@@ -178,11 +178,11 @@ Public Class TroisiemeConclure
             Ligne = Ligne & pronomT(k) & vbTab & terminaisons(k) & participe.Text & vbCrLf
         Next
         Conjugaison.Text = Ligne 'on ajoute la conjugaison
-        curproverb = 1
+        position = 1
         For k = 0 To 5
-            curproverb = InStr(curproverb + 1, Conjugaison.Text, terminaisons(k))
+            position = InStr(position + 1, Conjugaison.Text, terminaisons(k))
             verblenght = terminaisons(k).Length
-            Conjugaison.Select(curproverb - 1, verblenght)
+            Conjugaison.Select(position - 1, verblenght)
             Conjugaison.SelectionColor = Color.Blue
         Next
     End Sub
@@ -192,7 +192,7 @@ Public Class TroisiemeConclure
         Dim pronomT As String() = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
         Dim k As Integer 'parcourt pour faire les conditions
         Dim Ligne As String
-        Dim curproverb As Integer
+        Dim position As Integer
         Dim verblenght As Integer
 
         Ligne = ""
@@ -200,11 +200,11 @@ Public Class TroisiemeConclure
             Ligne = Ligne & pronomT(k) & vbTab & terminaisons(k) & participe.Text & vbCrLf
         Next
         Conjugaison.Text = Ligne 'on ajoute la conjugaison
-        curproverb = 1
+        position = 1
         For k = 0 To 5
-            curproverb = InStr(curproverb + 1, Conjugaison.Text, terminaisons(k))
+            position = InStr(position + 1, Conjugaison.Text, terminaisons(k))
             verblenght = terminaisons(k).Length
-            Conjugaison.Select(curproverb - 1, verblenght)
+            Conjugaison.Select(position - 1, verblenght)
             Conjugaison.SelectionColor = Color.Blue
         Next
     End Sub
@@ -214,7 +214,7 @@ Public Class TroisiemeConclure
         Dim pronomT As String() = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
         Dim k As Integer 'parcourt pour faire les conditions
         Dim Ligne As String
-        Dim curproverb As Integer
+        Dim position As Integer
         Dim verblenght As Integer
 
         Ligne = ""
@@ -222,11 +222,11 @@ Public Class TroisiemeConclure
             Ligne = Ligne & pronomT(k) & vbTab & terminaisons(k) & participe.Text & vbCrLf
         Next
         Conjugaison.Text = Ligne 'on ajoute la conjugaison
-        curproverb = 1
+        position = 1
         For k = 0 To 5
-            curproverb = InStr(curproverb + 1, Conjugaison.Text, terminaisons(k))
+            position = InStr(position + 1, Conjugaison.Text, terminaisons(k))
             verblenght = terminaisons(k).Length
-            Conjugaison.Select(curproverb - 1, verblenght)
+            Conjugaison.Select(position - 1, verblenght)
             Conjugaison.SelectionColor = Color.Blue
         Next
     End Sub

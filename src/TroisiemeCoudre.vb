@@ -23,15 +23,15 @@ Public Class TroisiemeCoudre
             End If
         Next
         Conjugaison.Text = present
-        Dim Episte As Integer = 1
-        Do While (Episte <> 0)
+        Dim position As Integer = 1
+        Do While (position <> 0)
             ' Example for "coudre": line one is "je " plus two tabs, a tab, "cou" and "ds  ". Its
             ' line feed sits at 0-based 13, so InStr returns 14 and Select(9, 4) covers "ds  ".
             ' The offset assumes each line ends in a single LF in the RichTextBox text. Searching
-            ' from Episte + 1 moves past the previous line feed.
-            Episte = InStr(Episte + 1, Conjugaison.Text, vbLf)
-            If Episte = 0 Then Exit Do
-            Conjugaison.Select((Episte - 5), 4)
+            ' from position + 1 moves past the previous line feed.
+            position = InStr(position + 1, Conjugaison.Text, vbLf)
+            If position = 0 Then Exit Do
+            Conjugaison.Select((position - 5), 4)
             Conjugaison.SelectionColor = Color.Red
         Loop
 
@@ -49,11 +49,11 @@ Public Class TroisiemeCoudre
             End If
         Next
         Conjugaison.Text = imparfait
-        Dim Episte As Integer = 1
-        Do While (Episte <> 0)
-            Episte = InStr(Episte + 1, Conjugaison.Text, vbLf)
-            If Episte = 0 Then Exit Do
-            Conjugaison.Select((Episte - 7), 6)
+        Dim position As Integer = 1
+        Do While (position <> 0)
+            position = InStr(position + 1, Conjugaison.Text, vbLf)
+            If position = 0 Then Exit Do
+            Conjugaison.Select((position - 7), 6)
             Conjugaison.SelectionColor = Color.Red
         Loop
     End Sub
@@ -70,11 +70,11 @@ Public Class TroisiemeCoudre
             End If
         Next
         Conjugaison.Text = futur
-        Dim Episte As Integer = 1
-        Do While (Episte <> 0)
-            Episte = InStr(Episte + 1, Conjugaison.Text, vbLf)
-            If Episte = 0 Then Exit Do
-            Conjugaison.Select((Episte - 6), 5)
+        Dim position As Integer = 1
+        Do While (position <> 0)
+            position = InStr(position + 1, Conjugaison.Text, vbLf)
+            If position = 0 Then Exit Do
+            Conjugaison.Select((position - 6), 5)
             Conjugaison.SelectionColor = Color.Red
 
         Loop
@@ -88,11 +88,11 @@ Public Class TroisiemeCoudre
             imperatif = imperatif & radical.Text & terminaison(i) & vbNewLine
         Next
         Conjugaison.Text = imperatif
-        Dim Episte As Integer = 1
-        Do While (Episte <> 0)
-            Episte = InStr(Episte + 1, Conjugaison.Text, vbLf)
-            If Episte = 0 Then Exit Do
-            Conjugaison.Select((Episte - 5), 4)
+        Dim position As Integer = 1
+        Do While (position <> 0)
+            position = InStr(position + 1, Conjugaison.Text, vbLf)
+            If position = 0 Then Exit Do
+            Conjugaison.Select((position - 5), 4)
             Conjugaison.SelectionColor = Color.Red
 
         Loop
@@ -112,11 +112,11 @@ Public Class TroisiemeCoudre
             End If
         Next
         Conjugaison.Text = passesimple
-        Dim Episte As Integer = 1
-        Do While (Episte <> 0)
-            Episte = InStr(Episte + 1, Conjugaison.Text, vbLf)
-            If Episte = 0 Then Exit Do
-            Conjugaison.Select((Episte - 7), 6)
+        Dim position As Integer = 1
+        Do While (position <> 0)
+            position = InStr(position + 1, Conjugaison.Text, vbLf)
+            If position = 0 Then Exit Do
+            Conjugaison.Select((position - 7), 6)
             Conjugaison.SelectionColor = Color.Red
         Loop
     End Sub
@@ -131,17 +131,17 @@ Public Class TroisiemeCoudre
             passecompose = passecompose & pronom1(i) & vbTab & terminaison(i) & participe.Text & vbNewLine
         Next
         Conjugaison.Text = passecompose
-        Dim Episte As Integer = 1
+        Dim position As Integer = 1
         Dim taille As Integer
         Dim resultat As Integer
         Do While (resultat <= 6 - 1)
             ' Each auxiliary is searched for after the previous match, so the order of terminaison
             ' must follow the order of the lines. The trailing space stops "a " from matching the
             ' start of "as" or "avons".
-            Episte = InStr(Episte + 1, Conjugaison.Text, terminaison(resultat))
+            position = InStr(position + 1, Conjugaison.Text, terminaison(resultat))
             taille = terminaison(resultat).Length
-            ' InStr counts from 1 and Select counts from 0, hence Episte - 1.
-            Conjugaison.Select((Episte - 1), taille)
+            ' InStr counts from 1 and Select counts from 0, hence position - 1.
+            Conjugaison.Select((position - 1), taille)
             Conjugaison.SelectionColor = Color.Blue
             resultat += 1
         Loop
@@ -155,13 +155,13 @@ Public Class TroisiemeCoudre
             PlusQueParfait = PlusQueParfait & pronom1(i) & vbTab & terminaison(i) & participe.Text & vbNewLine
         Next
         Conjugaison.Text = PlusQueParfait
-        Dim Episte As Integer = 1
+        Dim position As Integer = 1
         Dim taille As Integer
         Dim resultat As Integer
         Do While (resultat <= 6 - 1)
-            Episte = InStr(Episte + 1, Conjugaison.Text, terminaison(resultat))
+            position = InStr(position + 1, Conjugaison.Text, terminaison(resultat))
             taille = terminaison(resultat).Length
-            Conjugaison.Select((Episte - 1), taille)
+            Conjugaison.Select((position - 1), taille)
             Conjugaison.SelectionColor = Color.Blue
             resultat += 1
         Loop
@@ -175,13 +175,13 @@ Public Class TroisiemeCoudre
             PasseAnterieur = PasseAnterieur & pronom1(i) & vbTab & terminaison(i) & participe.Text & vbNewLine
         Next
         Conjugaison.Text = PasseAnterieur
-        Dim Episte As Integer = 1
+        Dim position As Integer = 1
         Dim taille As Integer
         Dim resultat As Integer
         Do While (resultat <= 6 - 1)
-            Episte = InStr(Episte + 1, Conjugaison.Text, terminaison(resultat))
+            position = InStr(position + 1, Conjugaison.Text, terminaison(resultat))
             taille = terminaison(resultat).Length
-            Conjugaison.Select((Episte - 1), taille)
+            Conjugaison.Select((position - 1), taille)
             Conjugaison.SelectionColor = Color.Blue
             resultat += 1
         Loop
@@ -195,13 +195,13 @@ Public Class TroisiemeCoudre
             FuturAnterieur = FuturAnterieur & pronom1(i) & vbTab & terminaison(i) & participe.Text & vbNewLine
         Next
         Conjugaison.Text = FuturAnterieur
-        Dim Episte As Integer = 1
+        Dim position As Integer = 1
         Dim taille As Integer
         Dim resultat As Integer
         Do While (resultat <= 6 - 1)
-            Episte = InStr(Episte + 1, Conjugaison.Text, terminaison(resultat))
+            position = InStr(position + 1, Conjugaison.Text, terminaison(resultat))
             taille = terminaison(resultat).Length
-            Conjugaison.Select((Episte - 1), taille)
+            Conjugaison.Select((position - 1), taille)
             Conjugaison.SelectionColor = Color.Blue
             resultat += 1
         Loop

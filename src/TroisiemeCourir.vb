@@ -24,18 +24,18 @@ Public Class TroisiemeCourir
 
         Next
         Conjugaison.Text = ch
-        Dim pozice As Integer = 1
+        Dim position As Integer = 1
         Do
             ' Each search starts just past the previous LF, so every line is coloured once and the
             ' loop ends when InStr returns 0.
-            pozice = InStr(pozice + 1, Conjugaison.Text, vbLf, CompareMethod.Binary)
-            If pozice = 0 Then Exit Do
+            position = InStr(position + 1, Conjugaison.Text, vbLf, CompareMethod.Binary)
+            If position = 0 Then Exit Do
             ' Each ending is padded to 3 characters, so it always sits just before the line break.
-            ' InStr is 1-based and Select is 0-based, so the ending starts at pozice - 4. The
+            ' InStr is 1-based and Select is 0-based, so the ending starts at position - 4. The
             ' offsets count one character per break, since the box stores each break as a single
             ' LF. For example, in "je \t\t\tcours  " the LF is at position 14, so Select(10, 3)
             ' covers "s  ".
-            Conjugaison.Select(pozice - 4, 3)
+            Conjugaison.Select(position - 4, 3)
             Conjugaison.SelectionColor = Color.Red
 
         Loop
@@ -53,13 +53,13 @@ Public Class TroisiemeCourir
 
         Next
         Conjugaison.Text = ch
-        Dim pozice As Integer = 1
+        Dim position As Integer = 1
         Do
-            pozice = InStr(pozice + 1, Conjugaison.Text, vbLf, CompareMethod.Binary)
-            If pozice = 0 Then Exit Do
+            position = InStr(position + 1, Conjugaison.Text, vbLf, CompareMethod.Binary)
+            If position = 0 Then Exit Do
             ' Endings are padded to 5 characters, so the selection starts 6 back from the 1-based
             ' LF position.
-            Conjugaison.Select(pozice - 6, 5)
+            Conjugaison.Select(position - 6, 5)
             Conjugaison.SelectionColor = Color.Red
 
         Loop
@@ -78,13 +78,13 @@ Public Class TroisiemeCourir
 
         Next
         Conjugaison.Text = ch
-        Dim pozice As Integer = 1
+        Dim position As Integer = 1
         Do
-            pozice = InStr(pozice + 1, Conjugaison.Text, vbLf, CompareMethod.Binary)
-            If pozice = 0 Then Exit Do
+            position = InStr(position + 1, Conjugaison.Text, vbLf, CompareMethod.Binary)
+            If position = 0 Then Exit Do
             ' Endings are padded to 4 characters, so the selection starts 5 back from the 1-based
             ' LF position.
-            Conjugaison.Select(pozice - 5, 4)
+            Conjugaison.Select(position - 5, 4)
             Conjugaison.SelectionColor = Color.Red
         Loop
     End Sub
@@ -98,11 +98,11 @@ Public Class TroisiemeCourir
             ch = ch + radical.Text + terminaison(i) + vbCrLf
         Next
         Conjugaison.Text = ch
-        Dim pozice As Integer = 1
+        Dim position As Integer = 1
         Do
-            pozice = InStr(pozice + 1, Conjugaison.Text, vbLf, CompareMethod.Binary)
-            If pozice = 0 Then Exit Do
-            Conjugaison.Select(pozice - 4, 3)
+            position = InStr(position + 1, Conjugaison.Text, vbLf, CompareMethod.Binary)
+            If position = 0 Then Exit Do
+            Conjugaison.Select(position - 4, 3)
             Conjugaison.SelectionColor = Color.Red
 
         Loop
@@ -122,11 +122,11 @@ Public Class TroisiemeCourir
 
         Next
         Conjugaison.Text = ch
-        Dim pozice As Integer = 1
+        Dim position As Integer = 1
         Do
-            pozice = InStr(pozice + 1, Conjugaison.Text, vbLf, CompareMethod.Binary)
-            If pozice = 0 Then Exit Do
-            Conjugaison.Select(pozice - 6, 5)
+            position = InStr(position + 1, Conjugaison.Text, vbLf, CompareMethod.Binary)
+            If position = 0 Then Exit Do
+            Conjugaison.Select(position - 6, 5)
             Conjugaison.SelectionColor = Color.Red
 
         Loop
@@ -142,15 +142,15 @@ Public Class TroisiemeCourir
             ch = ch + pronom_compose(i) + vbTab + terminaison(i) + participe.Text + vbCrLf
         Next i
         Conjugaison.Text = ch
-        Dim pozice As Integer = 1
+        Dim position As Integer = 1
         Dim délka As Integer
         For i = 0 To 5
             ' Searches run forward from just past the previous match, so the i-th auxiliary is
             ' found on the i-th line. The trailing space matters: a plain "a" would first match
             ' the "a" of "parcouru" on the "tu" line.
-            pozice = InStr(pozice + 1, Conjugaison.Text, terminaison(i), CompareMethod.Binary)
+            position = InStr(position + 1, Conjugaison.Text, terminaison(i), CompareMethod.Binary)
             délka = terminaison(i).Length
-            Conjugaison.Select(pozice - 1, délka)
+            Conjugaison.Select(position - 1, délka)
             Conjugaison.SelectionColor = Color.Blue
         Next i
     End Sub
@@ -163,12 +163,12 @@ Public Class TroisiemeCourir
             ch = ch + pronom_compose(i) + vbTab + terminaison(i) + participe.Text + vbCrLf
         Next i
         Conjugaison.Text = ch
-        Dim pozice As Integer = 1
+        Dim position As Integer = 1
         Dim délka As Integer
         For i = 0 To 5
-            pozice = InStr(pozice + 1, Conjugaison.Text, terminaison(i), CompareMethod.Binary)
+            position = InStr(position + 1, Conjugaison.Text, terminaison(i), CompareMethod.Binary)
             délka = terminaison(i).Length
-            Conjugaison.Select(pozice - 1, délka)
+            Conjugaison.Select(position - 1, délka)
             Conjugaison.SelectionColor = Color.Blue
         Next i
     End Sub
@@ -181,12 +181,12 @@ Public Class TroisiemeCourir
             ch = ch + pronom_compose(i) + vbTab + terminaison(i) + participe.Text + vbCrLf
         Next i
         Conjugaison.Text = ch
-        Dim pozice As Integer = 1
+        Dim position As Integer = 1
         Dim délka As Integer
         For i = 0 To 5
-            pozice = InStr(pozice + 1, Conjugaison.Text, terminaison(i), CompareMethod.Binary)
+            position = InStr(position + 1, Conjugaison.Text, terminaison(i), CompareMethod.Binary)
             délka = terminaison(i).Length
-            Conjugaison.Select(pozice - 1, délka)
+            Conjugaison.Select(position - 1, délka)
             Conjugaison.SelectionColor = Color.Blue
         Next i
     End Sub
@@ -199,12 +199,12 @@ Public Class TroisiemeCourir
             ch = ch + pronom_compose(i) + vbTab + terminaison(i) + participe.Text + vbCrLf
         Next i
         Conjugaison.Text = ch
-        Dim pozice As Integer = 1
+        Dim position As Integer = 1
         Dim délka As Integer
         For i = 0 To 5
-            pozice = InStr(pozice + 1, Conjugaison.Text, terminaison(i), CompareMethod.Binary)
+            position = InStr(position + 1, Conjugaison.Text, terminaison(i), CompareMethod.Binary)
             délka = terminaison(i).Length
-            Conjugaison.Select(pozice - 1, délka)
+            Conjugaison.Select(position - 1, délka)
             Conjugaison.SelectionColor = Color.Blue
         Next i
     End Sub

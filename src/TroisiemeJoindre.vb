@@ -17,9 +17,9 @@ Public Class TroisiemeJoindre
         Dim terminaison As String() = {"ns   ", "ns   ", "nt   ", "gnons", "gnez ", "gnent"}
         Dim j As Integer
         Dim lba As String
-        Dim renvoi As Integer
+        Dim position As Integer
         lba = ""
-        renvoi = 0
+        position = 0
         For j = 0 To 5
             ' Only the first row (je) is elided, and only for the listed vowels.
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And j = 0 Then
@@ -29,26 +29,26 @@ Public Class TroisiemeJoindre
             End If
         Next j
         Conjugaison.Text = lba
-        renvoi = 1
-        Do While renvoi <> 0
+        position = 1
+        Do While position <> 0
             ' The offsets count each line break as one character, since the RichTextBox keeps only
             ' the LF of vbCrLf. For a line break at position p, the ending sits at zero-based p-6
             ' to p-2.
-            renvoi = InStr(renvoi + 1, Conjugaison.Text, vbLf)
-            If renvoi = 0 Then Exit Sub
-            Conjugaison.Select(renvoi - 6, 5)
+            position = InStr(position + 1, Conjugaison.Text, vbLf)
+            If position = 0 Then Exit Sub
+            Conjugaison.Select(position - 6, 5)
             Conjugaison.SelectionColor = Color.Red
         Loop
     End Sub
     Private Sub imparfait_Click(sender As Object, e As EventArgs) Handles imparfait.Click
-        ' Padded to 7 characters to match Select(renvoi - 8, 7) below. Any change to this width
+        ' Padded to 7 characters to match Select(position - 8, 7) below. Any change to this width
         ' must also change both numbers there.
         Dim terminaison As String() = {"gnais  ", "gnais  ", "gnait  ", "gnions ", "gniez  ", "gnaient"}
         Dim j As Integer
         Dim lba As String
-        Dim renvoi As Integer
+        Dim position As Integer
         lba = ""
-        renvoi = 0
+        position = 0
         For j = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And j = 0 Then
                 lba = lba & pronom(6) & vbTab & radical.Text & terminaison(j) & vbCrLf
@@ -57,23 +57,23 @@ Public Class TroisiemeJoindre
             End If
         Next j
         Conjugaison.Text = lba
-        renvoi = 1
-        Do While renvoi <> 0
-            renvoi = InStr(renvoi + 1, Conjugaison.Text, vbLf)
-            If renvoi = 0 Then Exit Sub
-            Conjugaison.Select(renvoi - 8, 7)
+        position = 1
+        Do While position <> 0
+            position = InStr(position + 1, Conjugaison.Text, vbLf)
+            If position = 0 Then Exit Sub
+            Conjugaison.Select(position - 8, 7)
             Conjugaison.SelectionColor = Color.Red
         Loop
     End Sub
 
     Private Sub futur_Click(sender As Object, e As EventArgs) Handles futur.Click
-        ' Padded to 6 characters, which matches Select(renvoi - 7, 6).
+        ' Padded to 6 characters, which matches Select(position - 7, 6).
         Dim terminaison As String() = {"ndrai ", "ndras ", "ndra  ", "ndrons", "ndrez ", "ndront"}
         Dim j As Integer
         Dim lba As String
-        Dim renvoi As Integer
+        Dim position As Integer
         lba = ""
-        renvoi = 0
+        position = 0
         For j = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And j = 0 Then
                 lba = lba & pronom(6) & vbTab & radical.Text & terminaison(j) & vbCrLf
@@ -82,11 +82,11 @@ Public Class TroisiemeJoindre
             End If
         Next j
         Conjugaison.Text = lba
-        renvoi = 1
-        Do While renvoi <> 0
-            renvoi = InStr(renvoi + 1, Conjugaison.Text, vbLf)
-            If renvoi = 0 Then Exit Sub
-            Conjugaison.Select(renvoi - 7, 6)
+        position = 1
+        Do While position <> 0
+            position = InStr(position + 1, Conjugaison.Text, vbLf)
+            If position = 0 Then Exit Sub
+            Conjugaison.Select(position - 7, 6)
             Conjugaison.SelectionColor = Color.Red
         Loop
     End Sub
@@ -98,9 +98,9 @@ Public Class TroisiemeJoindre
         Dim terminaison As String() = {"ns   ", "gnons", "gnez "}
         Dim j As Integer
         Dim lba As String
-        Dim renvoi As Integer
+        Dim position As Integer
         lba = ""
-        renvoi = 0
+        position = 0
 
         For j = 0 To 2
             lba = lba & radical.Text & terminaison(j) & vbCrLf
@@ -108,12 +108,12 @@ Public Class TroisiemeJoindre
 
         Conjugaison.Text = lba
 
-        renvoi = 1
+        position = 1
 
-        Do While renvoi <> 0
-            renvoi = InStr(renvoi + 1, Conjugaison.Text, vbLf)
-            If renvoi = 0 Then Exit Sub
-            Conjugaison.Select(renvoi - 6, 5)
+        Do While position <> 0
+            position = InStr(position + 1, Conjugaison.Text, vbLf)
+            If position = 0 Then Exit Sub
+            Conjugaison.Select(position - 6, 5)
             Conjugaison.SelectionColor = Color.Red
         Loop
     End Sub
@@ -121,15 +121,15 @@ Public Class TroisiemeJoindre
     Private Sub PasseSimple_Click(sender As Object, e As EventArgs) Handles PasseSimple.Click
 
         ' The endings carry the "gn", so "joi" & "gnîmes" gives "joignîmes". Width 7 matches
-        ' Select(renvoi - 8, 7).
+        ' Select(position - 8, 7).
         Dim terminaison As String() = {"gnis   ", "gnis   ", "gnit   ", "gnîmes ", "gnîtes ", "gnirent"}
         Dim j As Integer
         Dim radicalC As String
         radicalC = radical.Text.Substring(0, Len(radical.Text) - 1)
         Dim lba As String
-        Dim renvoi As Integer
+        Dim position As Integer
         lba = ""
-        renvoi = 0
+        position = 0
         For j = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And j = 0 Then
                 lba = lba & pronom(6) & vbTab & radical.Text & terminaison(j) & vbCrLf
@@ -138,11 +138,11 @@ Public Class TroisiemeJoindre
             End If
         Next j
         Conjugaison.Text = lba
-        renvoi = 1
-        Do While renvoi <> 0
-            renvoi = InStr(renvoi + 1, Conjugaison.Text, vbLf)
-            If renvoi = 0 Then Exit Sub
-            Conjugaison.Select(renvoi - 8, 7)
+        position = 1
+        Do While position <> 0
+            position = InStr(position + 1, Conjugaison.Text, vbLf)
+            If position = 0 Then Exit Sub
+            Conjugaison.Select(position - 8, 7)
             Conjugaison.SelectionColor = Color.Red
         Loop
 
@@ -155,20 +155,20 @@ Public Class TroisiemeJoindre
         Dim pronom As String() = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
         Dim i As Integer
         Dim lba As String
-        Dim renvoi As Integer
+        Dim position As Integer
         lba = ""
         For i = 0 To 5
             lba = lba & pronom(i) & vbTab & terminaison(i) & participe.Text & vbCrLf
         Next i
         Conjugaison.Text = lba
-        renvoi = 1
+        position = 1
         Dim terminaisonLen As Integer
         For i = 0 To 5
             ' Each search starts just past the previous match, so the i-th auxiliary found is the
             ' one on row i. The trailing space stops "a " from matching inside "avons".
-            renvoi = InStr(renvoi + 1, Conjugaison.Text, terminaison(i))
+            position = InStr(position + 1, Conjugaison.Text, terminaison(i))
             terminaisonLen = terminaison(i).Length
-            Conjugaison.Select(renvoi - 1, terminaisonLen)
+            Conjugaison.Select(position - 1, terminaisonLen)
             Conjugaison.SelectionColor = Color.Blue
         Next i
     End Sub
@@ -178,18 +178,18 @@ Public Class TroisiemeJoindre
         Dim pronom As String() = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
         Dim i As Integer
         Dim lba As String
-        Dim renvoi As Integer
+        Dim position As Integer
         lba = ""
         For i = 0 To 5
             lba = lba & pronom(i) & vbTab & terminaison(i) & participe.Text & vbCrLf
         Next i
         Conjugaison.Text = lba
-        renvoi = 1
+        position = 1
         Dim terminaisonLen As Integer
         For i = 0 To 5
-            renvoi = InStr(renvoi + 1, Conjugaison.Text, terminaison(i))
+            position = InStr(position + 1, Conjugaison.Text, terminaison(i))
             terminaisonLen = terminaison(i).Length
-            Conjugaison.Select(renvoi - 1, terminaisonLen)
+            Conjugaison.Select(position - 1, terminaisonLen)
             Conjugaison.SelectionColor = Color.Blue
         Next i
     End Sub
@@ -199,18 +199,18 @@ Public Class TroisiemeJoindre
         Dim pronom As String() = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
         Dim i As Integer
         Dim lba As String
-        Dim renvoi As Integer
+        Dim position As Integer
         lba = ""
         For i = 0 To 5
             lba = lba & pronom(i) & vbTab & terminaison(i) & participe.Text & vbCrLf
         Next i
         Conjugaison.Text = lba
-        renvoi = 1
+        position = 1
         Dim terminaisonLen As Integer
         For i = 0 To 5
-            renvoi = InStr(renvoi + 1, Conjugaison.Text, terminaison(i))
+            position = InStr(position + 1, Conjugaison.Text, terminaison(i))
             terminaisonLen = terminaison(i).Length
-            Conjugaison.Select(renvoi - 1, terminaisonLen)
+            Conjugaison.Select(position - 1, terminaisonLen)
             Conjugaison.SelectionColor = Color.Blue
         Next i
     End Sub
@@ -220,18 +220,18 @@ Public Class TroisiemeJoindre
         Dim pronom As String() = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
         Dim i As Integer
         Dim lba As String
-        Dim renvoi As Integer
+        Dim position As Integer
         lba = ""
         For i = 0 To 5
             lba = lba & pronom(i) & vbTab & terminaison(i) & participe.Text & vbCrLf
         Next i
         Conjugaison.Text = lba
-        renvoi = 1
+        position = 1
         Dim terminaisonLen As Integer
         For i = 0 To 5
-            renvoi = InStr(renvoi + 1, Conjugaison.Text, terminaison(i))
+            position = InStr(position + 1, Conjugaison.Text, terminaison(i))
             terminaisonLen = terminaison(i).Length
-            Conjugaison.Select(renvoi - 1, terminaisonLen)
+            Conjugaison.Select(position - 1, terminaisonLen)
             Conjugaison.SelectionColor = Color.Blue
         Next i
     End Sub

@@ -31,15 +31,15 @@ Public Class TroisiemeValoir
             End If
         Next i
         Conjugaison.Text = nombre
-        Dim myint As Integer
-        myint = 1
+        Dim position As Integer
+        position = 1
         ' The loop relies on the box holding each line end as a single LF. For a LF at 1-based
         ' position p, the 4 characters before it start at 0-based p-5. This selects "ux  " in
         ' "vaux  ".
-        While myint
-            myint = InStr(myint + 1, Conjugaison.Text, vbLf)
-            If myint = 0 Then Exit While
-            Conjugaison.Select(myint - 5, 4)
+        While position
+            position = InStr(position + 1, Conjugaison.Text, vbLf)
+            If position = 0 Then Exit While
+            Conjugaison.Select(position - 5, 4)
             Conjugaison.SelectionColor = Color.Red
         End While
 
@@ -47,7 +47,7 @@ Public Class TroisiemeValoir
 
     Private Sub imparfait_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles imparfait.Click
 
-        ' These endings are padded to 6 characters, which matches Select(myint - 7, 6) below.
+        ' These endings are padded to 6 characters, which matches Select(position - 7, 6) below.
         Dim voyelle As String() = {"lais  ", "lais  ", "lait  ", "lions ", "liez  ", "laient"}
         Dim nombre As String
         nombre = ""
@@ -60,12 +60,12 @@ Public Class TroisiemeValoir
             End If
         Next i
         Conjugaison.Text = nombre
-        Dim myint As Integer
-        myint = 1
-        While myint
-            myint = InStr(myint + 1, Conjugaison.Text, vbLf)
-            If myint = 0 Then Exit While
-            Conjugaison.Select(myint - 7, 6)
+        Dim position As Integer
+        position = 1
+        While position
+            position = InStr(position + 1, Conjugaison.Text, vbLf)
+            If position = 0 Then Exit While
+            Conjugaison.Select(position - 7, 6)
             Conjugaison.SelectionColor = Color.Red
         End While
 
@@ -85,12 +85,12 @@ Public Class TroisiemeValoir
             End If
         Next i
         Conjugaison.Text = nombre
-        Dim myint As Integer
-        myint = 1
-        While myint
-            myint = InStr(myint + 1, Conjugaison.Text, vbLf)
-            If myint = 0 Then Exit While
-            Conjugaison.Select(myint - 7, 6)
+        Dim position As Integer
+        position = 1
+        While position
+            position = InStr(position + 1, Conjugaison.Text, vbLf)
+            If position = 0 Then Exit While
+            Conjugaison.Select(position - 7, 6)
             Conjugaison.SelectionColor = Color.Red
         End While
 
@@ -109,12 +109,12 @@ Public Class TroisiemeValoir
             nombre = nombre & radical.Text & voyelle(i) & vbNewLine
         Next i
         Conjugaison.Text = nombre
-        Dim myint As Integer
-        myint = 1
-        While myint
-            myint = InStr(myint + 1, Conjugaison.Text, vbLf)
-            If myint = 0 Then Exit While
-            Conjugaison.Select(myint - 5, 4)
+        Dim position As Integer
+        position = 1
+        While position
+            position = InStr(position + 1, Conjugaison.Text, vbLf)
+            If position = 0 Then Exit While
+            Conjugaison.Select(position - 5, 4)
             Conjugaison.SelectionColor = Color.Red
         End While
 
@@ -139,12 +139,12 @@ Public Class TroisiemeValoir
             End If
         Next i
         Conjugaison.Text = nombre
-        Dim myint As Integer
-        myint = 1
-        While myint
-            myint = InStr(myint + 1, Conjugaison.Text, vbLf)
-            If myint = 0 Then Exit While
-            Conjugaison.Select(myint - 7, 6)
+        Dim position As Integer
+        position = 1
+        While position
+            position = InStr(position + 1, Conjugaison.Text, vbLf)
+            If position = 0 Then Exit While
+            Conjugaison.Select(position - 7, 6)
             Conjugaison.SelectionColor = Color.Red
         End While
 
@@ -167,16 +167,16 @@ Public Class TroisiemeValoir
             nombre = nombre & pronom(i) & vbTab & voyelle(i) & participe.Text & vbNewLine
         Next i
         Conjugaison.Text = nombre
-        Dim myint As Integer
-        myint = 1
+        Dim position As Integer
+        position = 1
         Dim longueur As Integer
         ' Each search starts just past the previous match, so the auxiliaries are found in line
         ' order. The trailing space keeps "a " from matching inside "avons". vbBinaryCompare makes
         ' the search case-sensitive.
         For i = 0 To 5
-            myint = InStr(myint + 1, Conjugaison.Text, voyelle(i), vbBinaryCompare)
+            position = InStr(position + 1, Conjugaison.Text, voyelle(i), vbBinaryCompare)
             longueur = voyelle(i).Length
-            Conjugaison.Select(myint - 1, longueur)
+            Conjugaison.Select(position - 1, longueur)
             Conjugaison.SelectionColor = Color.Blue
         Next i
 
@@ -196,13 +196,13 @@ Public Class TroisiemeValoir
             nombre = nombre & pronom(i) & vbTab & voyelle(i) & participe.Text & vbNewLine
         Next i
         Conjugaison.Text = nombre
-        Dim myint As Integer
-        myint = 1
+        Dim position As Integer
+        position = 1
         Dim longueur As Integer
         For i = 0 To 5
-            myint = InStr(myint + 1, Conjugaison.Text, voyelle(i), vbBinaryCompare)
+            position = InStr(position + 1, Conjugaison.Text, voyelle(i), vbBinaryCompare)
             longueur = voyelle(i).Length
-            Conjugaison.Select(myint - 1, longueur)
+            Conjugaison.Select(position - 1, longueur)
             Conjugaison.SelectionColor = Color.Blue
         Next i
 
@@ -222,13 +222,13 @@ Public Class TroisiemeValoir
             nombre = nombre & pronom(i) & vbTab & voyelle(i) & participe.Text & vbNewLine
         Next i
         Conjugaison.Text = nombre
-        Dim myint As Integer
-        myint = 1
+        Dim position As Integer
+        position = 1
         Dim longueur As Integer
         For i = 0 To 5
-            myint = InStr(myint + 1, Conjugaison.Text, voyelle(i), vbBinaryCompare)
+            position = InStr(position + 1, Conjugaison.Text, voyelle(i), vbBinaryCompare)
             longueur = voyelle(i).Length
-            Conjugaison.Select(myint - 1, longueur)
+            Conjugaison.Select(position - 1, longueur)
             Conjugaison.SelectionColor = Color.Blue
         Next i
 
@@ -247,13 +247,13 @@ Public Class TroisiemeValoir
             nombre = nombre & pronom(i) & vbTab & voyelle(i) & participe.Text & vbNewLine
         Next i
         Conjugaison.Text = nombre
-        Dim myint As Integer
-        myint = 1
+        Dim position As Integer
+        position = 1
         Dim longueur As Integer
         For i = 0 To 5
-            myint = InStr(myint + 1, Conjugaison.Text, voyelle(i), vbBinaryCompare)
+            position = InStr(position + 1, Conjugaison.Text, voyelle(i), vbBinaryCompare)
             longueur = voyelle(i).Length
-            Conjugaison.Select(myint - 1, longueur)
+            Conjugaison.Select(position - 1, longueur)
             Conjugaison.SelectionColor = Color.Blue
         Next i
 
