@@ -23,19 +23,19 @@ Public Class PremierGroupeETerExceptions
         terminaison(4) = "etez "
         terminaison(5) = "ètent"
 
-        Dim Coj As String = ""
+        Dim texte As String = ""
         Dim index As Integer = 0
         Do
             ' Only the first-person row elides, and only when the infinitive starts with a vowel
             ' or h. premiereL is empty until a verb is loaded, which keeps plain "je".
             If ((premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é" Or premiereL = "h") And index = 0) Then
-                Coj = Coj & pronom(6) & vbTab & radical.Text & terminaison(index) & vbCrLf
+                texte = texte & pronom(6) & vbTab & radical.Text & terminaison(index) & vbCrLf
             Else
-                Coj = Coj & pronom(index) & vbTab & radical.Text & terminaison(index) & vbCrLf
+                texte = texte & pronom(index) & vbTab & radical.Text & terminaison(index) & vbCrLf
             End If
             index += 1
         Loop Until index = 6
-        Conjugaison.Text = Coj
+        Conjugaison.Text = texte
         index = 1
         Do
             ' Each pass finds the next line break, searching past the previous one. InStr returns
@@ -65,17 +65,17 @@ Public Class PremierGroupeETerExceptions
         terminaison(5) = "etaient"
 
 
-        Dim Coj As String = ""
+        Dim texte As String = ""
         Dim index As Integer = 0
         Do
             If ((premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é" Or premiereL = "h") And index = 0) Then
-                Coj = Coj & pronom(6) & vbTab & radical.Text & terminaison(index) & vbCrLf
+                texte = texte & pronom(6) & vbTab & radical.Text & terminaison(index) & vbCrLf
             Else
-                Coj = Coj & pronom(index) & vbTab & radical.Text & terminaison(index) & vbCrLf
+                texte = texte & pronom(index) & vbTab & radical.Text & terminaison(index) & vbCrLf
             End If
             index += 1
         Loop Until index = 6
-        Conjugaison.Text = Coj
+        Conjugaison.Text = texte
         index = 1
         Do
             index = InStr(index + 1, Conjugaison.Text, vbLf, CompareMethod.Binary)
@@ -101,17 +101,17 @@ Public Class PremierGroupeETerExceptions
         terminaison(5) = "èteront"
 
 
-        Dim Coj As String = ""
+        Dim texte As String = ""
         Dim index As Integer = 0
         Do
             If ((premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é" Or premiereL = "h") And index = 0) Then
-                Coj = Coj & pronom(6) & vbTab & radical.Text & terminaison(index) & vbCrLf
+                texte = texte & pronom(6) & vbTab & radical.Text & terminaison(index) & vbCrLf
             Else
-                Coj = Coj & pronom(index) & vbTab & radical.Text & terminaison(index) & vbCrLf
+                texte = texte & pronom(index) & vbTab & radical.Text & terminaison(index) & vbCrLf
             End If
             index += 1
         Loop Until index = 6
-        Conjugaison.Text = Coj
+        Conjugaison.Text = texte
         index = 1
         Do
             index = InStr(index + 1, Conjugaison.Text, vbLf, CompareMethod.Binary)
@@ -134,13 +134,13 @@ Public Class PremierGroupeETerExceptions
         terminaison(1) = "etons"
         terminaison(2) = "etez "
 
-        Dim Coj As String = ""
+        Dim texte As String = ""
         Dim index As Integer = 0
         Do
-            Coj = Coj & radical.Text & terminaison(index) & vbCrLf
+            texte = texte & radical.Text & terminaison(index) & vbCrLf
             index += 1
         Loop Until index = 3
-        Conjugaison.Text = Coj
+        Conjugaison.Text = texte
         index = 1
         Do
             index = InStr(index + 1, Conjugaison.Text, vbLf, CompareMethod.Binary)
@@ -165,17 +165,17 @@ Public Class PremierGroupeETerExceptions
         terminaison(4) = "etâtes "
         terminaison(5) = "etèrent"
 
-        Dim Coj As String = ""
+        Dim texte As String = ""
         Dim index As Integer = 0
         Do
             If ((premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é" Or premiereL = "h") And index = 0) Then
-                Coj = Coj & pronom(6) & vbTab & radical.Text & terminaison(index) & vbCrLf
+                texte = texte & pronom(6) & vbTab & radical.Text & terminaison(index) & vbCrLf
             Else
-                Coj = Coj & pronom(index) & vbTab & radical.Text & terminaison(index) & vbCrLf
+                texte = texte & pronom(index) & vbTab & radical.Text & terminaison(index) & vbCrLf
             End If
             index += 1
         Loop Until index = 6
-        Conjugaison.Text = Coj
+        Conjugaison.Text = texte
         index = 1
         Do
             index = InStr(index + 1, Conjugaison.Text, vbLf, CompareMethod.Binary)
@@ -210,13 +210,13 @@ Public Class PremierGroupeETerExceptions
         pro(4) = "vous " & vbTab
         pro(5) = "ils, elles " & vbTab
 
-        Dim Coj As String = ""
+        Dim texte As String = ""
         Dim index As Integer = 0
         Do
-            Coj = Coj & pro(index) & vbTab & terminaison(index) & participe.Text & vbCrLf
+            texte = texte & pro(index) & vbTab & terminaison(index) & participe.Text & vbCrLf
             index += 1
         Loop Until index = 6
-        Conjugaison.Text = Coj
+        Conjugaison.Text = texte
         index = 1
         Dim i As Integer
         For ind As Integer = 0 To 5
@@ -247,13 +247,13 @@ Public Class PremierGroupeETerExceptions
         pro(3) = "nous " & vbTab
         pro(4) = "vous " & vbTab
         pro(5) = "ils, elles " & vbTab
-        Dim Coj As String = ""
+        Dim texte As String = ""
         Dim index As Integer = 0
         Do
-            Coj = Coj & pro(index) & vbTab & terminaison(index) & participe.Text & vbCrLf
+            texte = texte & pro(index) & vbTab & terminaison(index) & participe.Text & vbCrLf
             index += 1
         Loop Until index = 6
-        Conjugaison.Text = Coj
+        Conjugaison.Text = texte
         index = 1
         Dim leng As Integer
         For ind = 0 To 5
@@ -281,13 +281,13 @@ Public Class PremierGroupeETerExceptions
         pro(3) = "nous " & vbTab
         pro(4) = "vous " & vbTab
         pro(5) = "ils, elles " & vbTab
-        Dim Coj As String = ""
+        Dim texte As String = ""
         Dim index As Integer = 0
         Do
-            Coj = Coj & pro(index) & vbTab & terminaison(index) & participe.Text & vbCrLf
+            texte = texte & pro(index) & vbTab & terminaison(index) & participe.Text & vbCrLf
             index += 1
         Loop Until index = 6
-        Conjugaison.Text = Coj
+        Conjugaison.Text = texte
         index = 1
         Dim leng As Integer
         For ind = 0 To 5
@@ -315,13 +315,13 @@ Public Class PremierGroupeETerExceptions
         pro(3) = "nous " & vbTab
         pro(4) = "vous " & vbTab
         pro(5) = "ils, elles " & vbTab
-        Dim Coj As String = ""
+        Dim texte As String = ""
         Dim index As Integer = 0
         Do
-            Coj = Coj & pro(index) & vbTab & terminaison(index) & participe.Text & vbCrLf
+            texte = texte & pro(index) & vbTab & terminaison(index) & participe.Text & vbCrLf
             index += 1
         Loop Until index = 6
-        Conjugaison.Text = Coj
+        Conjugaison.Text = texte
         index = 1
         Dim leng As Integer
         For ind = 0 To 5

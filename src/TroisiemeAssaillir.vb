@@ -11,19 +11,19 @@ Public Class TroisiemeAssaillir
         ' Every ending is padded to three characters so one fixed selection width fits all rows.
         ' The padding spaces are coloured too.
         Dim tableau() As String = {"e  ", "es ", "e  ", "ons", "ez ", "ent"}
-        Dim CompleteS As String
+        Dim texte As String
         Dim position As Integer
-        CompleteS = ""
+        texte = ""
         For I = 0 To 5
             ' Only the first row elides, using "j'" from pronom(6). Only the lowercase vowels
             ' listed here count.
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And I = 0 Then
-                CompleteS = CompleteS & pronom(6) & "	" & radical.Text & tableau(I) & vbCrLf
+                texte = texte & pronom(6) & "	" & radical.Text & tableau(I) & vbCrLf
             Else
-                CompleteS = CompleteS & pronom(I) & "	" & radical.Text & tableau(I) & vbCrLf
+                texte = texte & pronom(I) & "	" & radical.Text & tableau(I) & vbCrLf
             End If
         Next
-        Conjugaison.Text = CompleteS
+        Conjugaison.Text = texte
         position = 1
         Do While Not position = 0
             ' RichTextBox keeps a single line feed per line here, so each row's padded ending sits
@@ -39,17 +39,17 @@ Public Class TroisiemeAssaillir
         ' Endings are padded to five characters to match Select(position - 6, 5) below.
         Dim tableau() As String = {"ais  ", "ais  ", "ait  ", "ions ", "iez  ", "aient"}
 
-        Dim CompleteS As String
+        Dim texte As String
         Dim position As Integer
-        CompleteS = ""
+        texte = ""
         For I = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And I = 0 Then
-                CompleteS = CompleteS & pronom(6) & "	" & radical.Text & tableau(I) & vbCrLf
+                texte = texte & pronom(6) & "	" & radical.Text & tableau(I) & vbCrLf
             Else
-                CompleteS = CompleteS & pronom(I) & "	" & radical.Text & tableau(I) & vbCrLf
+                texte = texte & pronom(I) & "	" & radical.Text & tableau(I) & vbCrLf
             End If
         Next
-        Conjugaison.Text = CompleteS
+        Conjugaison.Text = texte
         position = 1
         Do While Not position = 0
             position = InStr(position + 1, Conjugaison.Text, vbLf)
@@ -61,17 +61,17 @@ Public Class TroisiemeAssaillir
     Private Sub futur_Click(sender As Object, e As EventArgs) Handles futur.Click
         Dim tableau() As String = {"irai ", "iras ", "ira  ", "irons", "irez ", "iront"}
 
-        Dim CompleteS As String
+        Dim texte As String
         Dim position As Integer
-        CompleteS = ""
+        texte = ""
         For I = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And I = 0 Then
-                CompleteS = CompleteS & pronom(6) & "	" & radical.Text & tableau(I) & vbCrLf
+                texte = texte & pronom(6) & "	" & radical.Text & tableau(I) & vbCrLf
             Else
-                CompleteS = CompleteS & pronom(I) & "	" & radical.Text & tableau(I) & vbCrLf
+                texte = texte & pronom(I) & "	" & radical.Text & tableau(I) & vbCrLf
             End If
         Next
-        Conjugaison.Text = CompleteS
+        Conjugaison.Text = texte
         position = 1
         Do While Not position = 0
             position = InStr(position + 1, Conjugaison.Text, vbLf)
@@ -83,14 +83,14 @@ Public Class TroisiemeAssaillir
     Private Sub imperatif_Click(sender As Object, e As EventArgs) Handles imperatif.Click
         Dim tableau() As String = {"e  ", "ons", "ez "}
 
-        Dim CompleteS As String
+        Dim texte As String
         Dim position As Integer
-        CompleteS = ""
+        texte = ""
         ' The imperative has only three persons and no pronouns.
         For I = 0 To 2
-            CompleteS = CompleteS & radical.Text & tableau(I) & vbCrLf
+            texte = texte & radical.Text & tableau(I) & vbCrLf
         Next
-        Conjugaison.Text = CompleteS
+        Conjugaison.Text = texte
         position = 1
         Do While Not position = 0
             position = InStr(position + 1, Conjugaison.Text, vbLf)
@@ -103,19 +103,19 @@ Public Class TroisiemeAssaillir
     Private Sub PasseSimple_Click(sender As Object, e As EventArgs) Handles PasseSimple.Click
         Dim tableau() As String = {"is   ", "is   ", "it   ", "îmes ", "îtes ", "irent"}
 
-        Dim CompleteS As String
+        Dim texte As String
         Dim Racine As String
         Dim position As Integer
         Racine = radical.Text.Substring(0, Len(radical.Text) - 1)
-        CompleteS = ""
+        texte = ""
         For I = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And I = 0 Then
-                CompleteS = CompleteS & pronom(6) & "	" & radical.Text & tableau(I) & vbCrLf
+                texte = texte & pronom(6) & "	" & radical.Text & tableau(I) & vbCrLf
             Else
-                CompleteS = CompleteS & pronom(I) & "	" & radical.Text & tableau(I) & vbCrLf
+                texte = texte & pronom(I) & "	" & radical.Text & tableau(I) & vbCrLf
             End If
         Next
-        Conjugaison.Text = CompleteS
+        Conjugaison.Text = texte
         position = 1
         Do While Not position = 0
             position = InStr(position + 1, Conjugaison.Text, vbLf)
@@ -130,13 +130,13 @@ Public Class TroisiemeAssaillir
         ' This local list shadows the field and begins with "j'" because every auxiliary shown
         ' starts with a vowel.
         Dim pronom() As String = {"j' 		", "tu 		", "il, elle, on ", "nous 	", "vous 	", "ils, elles 	"}
-        Dim CompleteS As String
+        Dim texte As String
         Dim Longueur, position As Integer
-        CompleteS = ""
+        texte = ""
         For I = 0 To 5
-            CompleteS = CompleteS & pronom(I) & "	" & tableau(I) & participe.Text & vbCrLf
+            texte = texte & pronom(I) & "	" & tableau(I) & participe.Text & vbCrLf
         Next
-        Conjugaison.Text = CompleteS
+        Conjugaison.Text = texte
         position = 1
         For I = 0 To 5
             ' Each search starts just past the previous match, so the auxiliaries are found in row
@@ -151,13 +151,13 @@ Public Class TroisiemeAssaillir
     Private Sub PlusParfait_Click(sender As Object, e As EventArgs) Handles PlusParfait.Click
         Dim tableau() As String = {"avais ", "avais ", "avait ", "avions ", "aviez ", "avaient "}
         Dim pronom() As String = {"j' 		", "tu 		", "il, elle, on ", "nous 	", "vous 	", "ils, elles 	"}
-        Dim CompleteS As String
+        Dim texte As String
         Dim Longueur, position As Integer
-        CompleteS = ""
+        texte = ""
         For I = 0 To 5
-            CompleteS = CompleteS & pronom(I) & "	" & tableau(I) & participe.Text & vbCrLf
+            texte = texte & pronom(I) & "	" & tableau(I) & participe.Text & vbCrLf
         Next
-        Conjugaison.Text = CompleteS
+        Conjugaison.Text = texte
         position = 1
         For I = 0 To 5
             position = InStr(position + 1, Conjugaison.Text, tableau(I))
@@ -170,13 +170,13 @@ Public Class TroisiemeAssaillir
     Private Sub PasseAnterieur_Click(sender As Object, e As EventArgs) Handles PasseAnterieur.Click
         Dim tableau() As String = {"eus ", "eus ", "eut ", "eûmes ", "eûtes ", "eurent "}
         Dim pronom() As String = {"j' 		", "tu 		", "il, elle, on ", "nous 	", "vous 	", "ils, elles 	"}
-        Dim CompleteS As String
+        Dim texte As String
         Dim Longueur, position As Integer
-        CompleteS = ""
+        texte = ""
         For I = 0 To 5
-            CompleteS = CompleteS & pronom(I) & "	" & tableau(I) & participe.Text & vbCrLf
+            texte = texte & pronom(I) & "	" & tableau(I) & participe.Text & vbCrLf
         Next
-        Conjugaison.Text = CompleteS
+        Conjugaison.Text = texte
         position = 1
         For I = 0 To 5
             position = InStr(position + 1, Conjugaison.Text, tableau(I))
@@ -189,13 +189,13 @@ Public Class TroisiemeAssaillir
     Private Sub FuturAnterieur_Click(sender As Object, e As EventArgs) Handles FuturAnterieur.Click
         Dim tableau() As String = {"aurai ", "auras ", "aura ", "aurons ", "aurez ", "auront "}
         Dim pronom() As String = {"j' 		", "tu 		", "il, elle, on ", "nous 	", "vous 	", "ils, elles 	"}
-        Dim CompleteS As String
+        Dim texte As String
         Dim Longueur, position As Integer
-        CompleteS = ""
+        texte = ""
         For I = 0 To 5
-            CompleteS = CompleteS & pronom(I) & "	" & tableau(I) & participe.Text & vbCrLf
+            texte = texte & pronom(I) & "	" & tableau(I) & participe.Text & vbCrLf
         Next
-        Conjugaison.Text = CompleteS
+        Conjugaison.Text = texte
         position = 1
         For I = 0 To 5
             position = InStr(position + 1, Conjugaison.Text, tableau(I))

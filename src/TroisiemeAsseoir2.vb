@@ -8,22 +8,22 @@ Public Class TroisiemeAsseoir2
     Dim pronom As String() = {"je " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab, "j' " & vbTab & vbTab}
 
     Private Sub present_Click(sender As Object, e As EventArgs) Handles present.Click
-        Dim radicalP As String
+        Dim texte As String
         ' Every ending is padded to 5 characters so the fixed-width colouring below covers exactly
         ' the ending. Keep that width if an ending changes.
         Dim pronomC As String() = {"ieds ", "ieds ", "ied  ", "eyons", "eyez ", "eyent"}
 
-        radicalP = ""
+        texte = ""
         For e1 As Integer = 0 To 5
             ' Only the first person singular takes the elided pronoun, and only when the
             ' infinitive starts with one of these letters. "h" is not in the list.
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And e1 = 0 Then
-                radicalP = radicalP & pronom(6) & vbTab & radical.Text & pronomC(e1) & vbNewLine
+                texte = texte & pronom(6) & vbTab & radical.Text & pronomC(e1) & vbNewLine
             Else
-                radicalP = radicalP & pronom(e1) & vbTab & radical.Text & pronomC(e1) & vbNewLine
+                texte = texte & pronom(e1) & vbTab & radical.Text & pronomC(e1) & vbNewLine
             End If
         Next
-        Conjugaison.Text = radicalP
+        Conjugaison.Text = texte
 
         Dim position As Integer = 1
         Do Until position = 0
@@ -39,19 +39,19 @@ Public Class TroisiemeAsseoir2
     End Sub
 
     Private Sub imparfait_Click(sender As Object, e As EventArgs) Handles imparfait.Click
-        Dim radicalP As String
+        Dim texte As String
         ' Padded to 7 characters, the length of "eyaient", to match Select(position - 8, 7).
         Dim pronomC As String() = {"eyais  ", "eyais  ", "eyait  ", "eyions ", "eyiez  ", "eyaient"}
 
-        radicalP = ""
+        texte = ""
         For e1 As Integer = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And e1 = 0 Then
-                radicalP = radicalP & pronom(6) & vbTab & radical.Text & pronomC(e1) & vbNewLine
+                texte = texte & pronom(6) & vbTab & radical.Text & pronomC(e1) & vbNewLine
             Else
-                radicalP = radicalP & pronom(e1) & vbTab & radical.Text & pronomC(e1) & vbNewLine
+                texte = texte & pronom(e1) & vbTab & radical.Text & pronomC(e1) & vbNewLine
             End If
         Next
-        Conjugaison.Text = radicalP
+        Conjugaison.Text = texte
 
         Dim position As Integer = 1
         Do Until position = 0
@@ -64,19 +64,19 @@ Public Class TroisiemeAsseoir2
     End Sub
 
     Private Sub futur_Click(sender As Object, e As EventArgs) Handles futur.Click
-        Dim radicalP As String
+        Dim texte As String
         ' Padded to 6 characters to match Select(position - 7, 6).
         Dim pronomC As String() = {"iérai ", "iéras ", "iéra  ", "iérons", "iérez ", "iéront"}
 
-        radicalP = ""
+        texte = ""
         For e1 As Integer = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And e1 = 0 Then
-                radicalP = radicalP & pronom(6) & vbTab & radical.Text & pronomC(e1) & vbNewLine
+                texte = texte & pronom(6) & vbTab & radical.Text & pronomC(e1) & vbNewLine
             Else
-                radicalP = radicalP & pronom(e1) & vbTab & radical.Text & pronomC(e1) & vbNewLine
+                texte = texte & pronom(e1) & vbTab & radical.Text & pronomC(e1) & vbNewLine
             End If
         Next
-        Conjugaison.Text = radicalP
+        Conjugaison.Text = texte
 
         Dim position As Integer = 1
         Do Until position = 0
@@ -89,15 +89,15 @@ Public Class TroisiemeAsseoir2
     End Sub
 
     Private Sub imperatif_Click(sender As Object, e As EventArgs) Handles imperatif.Click
-        Dim radicalP As String
+        Dim texte As String
         Dim pronomC As String() = {"ieds ", "eyons", "eyez "}
 
-        radicalP = ""
+        texte = ""
         ' The imperative has no pronoun and only the tu, nous and vous forms.
         For e1 As Integer = 0 To 2
-            radicalP = radicalP & radical.Text & pronomC(e1) & vbNewLine
+            texte = texte & radical.Text & pronomC(e1) & vbNewLine
         Next
-        Conjugaison.Text = radicalP
+        Conjugaison.Text = texte
 
         Dim position As Integer = 1
         Do Until position = 0
@@ -111,20 +111,20 @@ Public Class TroisiemeAsseoir2
 
     Private Sub PasseSimple_Click(sender As Object, e As EventArgs) Handles PasseSimple.Click
         Dim radical2 As String
-        Dim radicalP As String
+        Dim texte As String
         Dim pronomC As String() = {"is   ", "is   ", "it   ", "îmes ", "îtes ", "irent"}
 
         radical2 = radical.Text.Substring(0, Len(radical.Text) - 1)
 
-        radicalP = ""
+        texte = ""
         For e1 As Integer = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And e1 = 0 Then
-                radicalP = radicalP & pronom(6) & vbTab & radical.Text & pronomC(e1) & vbNewLine
+                texte = texte & pronom(6) & vbTab & radical.Text & pronomC(e1) & vbNewLine
             Else
-                radicalP = radicalP & pronom(e1) & vbTab & radical.Text & pronomC(e1) & vbNewLine
+                texte = texte & pronom(e1) & vbTab & radical.Text & pronomC(e1) & vbNewLine
             End If
         Next
-        Conjugaison.Text = radicalP
+        Conjugaison.Text = texte
 
         Dim position As Integer = 1
         Do Until position = 0
@@ -138,7 +138,7 @@ Public Class TroisiemeAsseoir2
 
     Private Sub PasseCompose_Click(sender As Object, e As EventArgs) Handles PasseCompose.Click
 
-        Dim radicalP As String
+        Dim texte As String
         ' Each auxiliary keeps its trailing space so that "a " cannot match the start of the
         ' participle "assis" on the line above.
         Dim pronomC As String() = {"ai ", "as ", "a ", "avons ", "avez ", "ont "}
@@ -146,12 +146,12 @@ Public Class TroisiemeAsseoir2
         Dim pronomD As String() = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
 
 
-        radicalP = ""
+        texte = ""
         For e1 As Integer = 0 To 5
-            radicalP = radicalP & pronomD(e1) & vbTab & pronomC(e1) & participe.Text & vbNewLine
+            texte = texte & pronomD(e1) & vbTab & pronomC(e1) & participe.Text & vbNewLine
         Next
 
-        Conjugaison.Text = radicalP
+        Conjugaison.Text = texte
 
         Dim position As Integer = 1
         Dim ligne As Integer
@@ -167,16 +167,16 @@ Public Class TroisiemeAsseoir2
     End Sub
 
     Private Sub PlusParfait_Click(sender As Object, e As EventArgs) Handles PlusParfait.Click
-        Dim radicalP As String
+        Dim texte As String
         Dim pronomC As String() = {"avais ", "avais ", "avait ", "avions ", "aviez ", "avaient "}
         Dim pronomD As String() = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
 
-        radicalP = ""
+        texte = ""
         For e1 As Integer = 0 To 5
-            radicalP = radicalP & pronomD(e1) & vbTab & pronomC(e1) & participe.Text & vbNewLine
+            texte = texte & pronomD(e1) & vbTab & pronomC(e1) & participe.Text & vbNewLine
         Next
 
-        Conjugaison.Text = radicalP
+        Conjugaison.Text = texte
 
         Dim position As Integer = 1
         Dim ligne As Integer
@@ -190,16 +190,16 @@ Public Class TroisiemeAsseoir2
     End Sub
 
     Private Sub PasseAnterieur_Click(sender As Object, e As EventArgs) Handles PasseAnterieur.Click
-        Dim radicalP As String
+        Dim texte As String
         Dim pronomC As String() = {"eus ", "eus ", "eut ", "eûmes ", "eûtes ", "eurent "}
         Dim pronomD As String() = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
 
-        radicalP = ""
+        texte = ""
         For e1 As Integer = 0 To 5
-            radicalP = radicalP & pronomD(e1) & vbTab & pronomC(e1) & participe.Text & vbNewLine
+            texte = texte & pronomD(e1) & vbTab & pronomC(e1) & participe.Text & vbNewLine
         Next
 
-        Conjugaison.Text = radicalP
+        Conjugaison.Text = texte
 
         Dim position As Integer = 1
         Dim ligne As Integer
@@ -214,16 +214,16 @@ Public Class TroisiemeAsseoir2
 
     Private Sub FuturAnterieur_Click(sender As Object, e As EventArgs) Handles FuturAnterieur.Click
 
-        Dim radicalP As String
+        Dim texte As String
         Dim pronomC As String() = {"aurai ", "auras ", "aura ", "aurons ", "aurez ", "auront "}
         Dim pronomD As String() = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
 
-        radicalP = ""
+        texte = ""
         For e1 As Integer = 0 To 5
-            radicalP = radicalP & pronomD(e1) & vbTab & pronomC(e1) & participe.Text & vbNewLine
+            texte = texte & pronomD(e1) & vbTab & pronomC(e1) & participe.Text & vbNewLine
         Next
 
-        Conjugaison.Text = radicalP
+        Conjugaison.Text = texte
 
         Dim position As Integer = 1
         Dim ligne As Integer

@@ -11,17 +11,17 @@ Public Class TroisiemeBouillir
         ' The singular endings go straight onto the stem ("bou" + "s" = "bous"). Every ending is
         ' padded to six characters for the colouring step.
         Dim pronoms() As String = {"s     ", "s     ", "t     ", "illons", "illez ", "illent"}
-        Dim normal As String = ""
+        Dim texte As String = ""
         For i = 0 To 5
             ' Only the first person elides, and only before these lowercase letters; the
             ' comparison is case-sensitive.
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                normal = normal + pronom(6) + Chr(9) + radical.Text + pronoms(i) + Chr(13) + Chr(10)
+                texte = texte + pronom(6) + Chr(9) + radical.Text + pronoms(i) + Chr(13) + Chr(10)
             Else
-                normal = normal + pronom(i) + Chr(9) + radical.Text + pronoms(i) + Chr(13) + Chr(10)
+                texte = texte + pronom(i) + Chr(9) + radical.Text + pronoms(i) + Chr(13) + Chr(10)
             End If
         Next
-        Conjugaison.Text = normal
+        Conjugaison.Text = texte
         ' mise en couleur
         Dim depart As Integer
         depart = 1
@@ -40,15 +40,15 @@ Public Class TroisiemeBouillir
 
     Private Sub imparfait_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles imparfait.Click
         Dim pronoms() As String = {"illais  ", "illais  ", "illait  ", "illions ", "illiez  ", "illaient"}
-        Dim normal As String = ""
+        Dim texte As String = ""
         For i = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                normal = normal + pronom(6) + Chr(9) + radical.Text + pronoms(i) + Chr(13) + Chr(10)
+                texte = texte + pronom(6) + Chr(9) + radical.Text + pronoms(i) + Chr(13) + Chr(10)
             Else
-                normal = normal + pronom(i) + Chr(9) + radical.Text + pronoms(i) + Chr(13) + Chr(10)
+                texte = texte + pronom(i) + Chr(9) + radical.Text + pronoms(i) + Chr(13) + Chr(10)
             End If
         Next
-        Conjugaison.Text = normal
+        Conjugaison.Text = texte
         ' mise en couleur
         Dim depart As Integer
         depart = 1
@@ -63,15 +63,15 @@ Public Class TroisiemeBouillir
 
     Private Sub futur_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles futur.Click
         Dim pronoms() As String = {"illirai ", "illiras ", "illira  ", "illirons", "illirez ", "illiront"}
-        Dim normal As String = ""
+        Dim texte As String = ""
         For i = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                normal = normal + pronom(6) + Chr(9) + radical.Text + pronoms(i) + Chr(13) + Chr(10)
+                texte = texte + pronom(6) + Chr(9) + radical.Text + pronoms(i) + Chr(13) + Chr(10)
             Else
-                normal = normal + pronom(i) + Chr(9) + radical.Text + pronoms(i) + Chr(13) + Chr(10)
+                texte = texte + pronom(i) + Chr(9) + radical.Text + pronoms(i) + Chr(13) + Chr(10)
             End If
         Next
-        Conjugaison.Text = normal
+        Conjugaison.Text = texte
         ' mise en couleur
         Dim depart As Integer
         depart = 1
@@ -86,11 +86,11 @@ Public Class TroisiemeBouillir
     Private Sub imperatif_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles imperatif.Click
         ' The imperative has three persons and no pronoun column.
         Dim pronoms() As String = {"s     ", "illons", "illez "}
-        Dim normal As String = ""
+        Dim texte As String = ""
         For i = 0 To 2
-            normal = normal + radical.Text + pronoms(i) + Chr(13) + Chr(10)
+            texte = texte + radical.Text + pronoms(i) + Chr(13) + Chr(10)
         Next
-        Conjugaison.Text = normal
+        Conjugaison.Text = texte
         ' mise en couleur
         Dim depart As Integer
         depart = 1
@@ -106,15 +106,15 @@ Public Class TroisiemeBouillir
         ' The endings go onto the full stem, e.g. "bou" + "illis" = "bouillis".
         Dim pronoms() As String = {"illis   ", "illis   ", "illit   ", "illîmes ", "illîtes ", "illirent"}
         Dim radicalss As String = radical.Text.Substring(0, Len(radical.Text) - 1)
-        Dim normal As String = ""
+        Dim texte As String = ""
         For i = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                normal = normal + pronom(6) + Chr(9) + radical.Text + pronoms(i) + Chr(13) + Chr(10)
+                texte = texte + pronom(6) + Chr(9) + radical.Text + pronoms(i) + Chr(13) + Chr(10)
             Else
-                normal = normal + pronom(i) + Chr(9) + radical.Text + pronoms(i) + Chr(13) + Chr(10)
+                texte = texte + pronom(i) + Chr(9) + radical.Text + pronoms(i) + Chr(13) + Chr(10)
             End If
         Next
-        Conjugaison.Text = normal
+        Conjugaison.Text = texte
         ' mise en couleur
         Dim depart As Integer
         depart = 1
@@ -131,12 +131,12 @@ Public Class TroisiemeBouillir
         ' This local array hides the class field and always starts with "j' ", since the auxiliary
         ' begins with a vowel.
         Dim pronom() As String = {"j' 		", "tu 		", "il, elle, on ", "nous 	", "vous 	", "ils, elles 	"}
-        Dim normal As String = ""
+        Dim texte As String = ""
         For i = 0 To 5
-            normal = normal + pronom(i) + Chr(9) + pronoms(i) + participe.Text + Chr(13) + Chr(10)
+            texte = texte + pronom(i) + Chr(9) + pronoms(i) + participe.Text + Chr(13) + Chr(10)
         Next
         Dim depart As Integer
-        Conjugaison.Text = normal
+        Conjugaison.Text = texte
         ' mise en couleur
         Dim longeur As Integer
         depart = 1
@@ -153,12 +153,12 @@ Public Class TroisiemeBouillir
     Private Sub PlusParfait_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PlusParfait.Click
         Dim pronoms() As String = {"avais ", "avais ", "avait ", "avions ", "aviez ", "avaient "}
         Dim pronom() As String = {"j' 		", "tu 		", "il, elle, on ", "nous 	", "vous 	", "ils, elles 	"}
-        Dim normal As String = ""
+        Dim texte As String = ""
         For i = 0 To 5
-            normal = normal + pronom(i) + Chr(9) + pronoms(i) + participe.Text + Chr(13) + Chr(10)
+            texte = texte + pronom(i) + Chr(9) + pronoms(i) + participe.Text + Chr(13) + Chr(10)
         Next
         Dim depart As Integer
-        Conjugaison.Text = normal
+        Conjugaison.Text = texte
         ' mise en couleur
         Dim longeur As Integer
         depart = 1
@@ -173,12 +173,12 @@ Public Class TroisiemeBouillir
     Private Sub PasseAnterieur_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasseAnterieur.Click
         Dim pronoms() As String = {"eus ", "eus ", "eut ", "eûmes ", "eûtes ", "eurent "}
         Dim pronom() As String = {"j' 		", "tu 		", "il, elle, on ", "nous 	", "vous 	", "ils, elles 	"}
-        Dim normal As String = ""
+        Dim texte As String = ""
         For i = 0 To 5
-            normal = normal + pronom(i) + Chr(9) + pronoms(i) + participe.Text + Chr(13) + Chr(10)
+            texte = texte + pronom(i) + Chr(9) + pronoms(i) + participe.Text + Chr(13) + Chr(10)
         Next
         Dim depart As Integer
-        Conjugaison.Text = normal
+        Conjugaison.Text = texte
         ' mise en couleur
         Dim longeur As Integer
         depart = 1
@@ -193,12 +193,12 @@ Public Class TroisiemeBouillir
     Private Sub FuturAnterieur_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FuturAnterieur.Click
         Dim pronoms() As String = {"aurai ", "auras ", "aura ", "aurons ", "aurez ", "auront "}
         Dim pronom() As String = {"j' 		", "tu 		", "il, elle, on ", "nous 	", "vous 	", "ils, elles 	"}
-        Dim normal As String = ""
+        Dim texte As String = ""
         For i = 0 To 5
-            normal = normal + pronom(i) + Chr(9) + pronoms(i) + participe.Text + Chr(13) + Chr(10)
+            texte = texte + pronom(i) + Chr(9) + pronoms(i) + participe.Text + Chr(13) + Chr(10)
         Next
         Dim depart As Integer
-        Conjugaison.Text = normal
+        Conjugaison.Text = texte
         ' mise en couleur
         Dim longeur As Integer
         depart = 1

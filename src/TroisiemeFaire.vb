@@ -8,7 +8,7 @@ Public Class TroisiemeFaire
     Dim pronom() As String = {"je " + vbTab + vbTab, "tu " + vbTab + vbTab, "il, elle, on ", "nous " + vbTab, "vous " + vbTab, "ils, elles " + vbTab, "j' " + vbTab + vbTab}
     Private Sub present_Click(sender As Object, e As EventArgs) Handles present.Click
         Dim end_Present(5) As String
-        Dim Terminaisons As String = ""
+        Dim texte As String = ""
         ' Every ending is padded to six characters so that the fixed-width selection below covers
         ' exactly the ending on each line.
         end_Present = {"ais   ", "ais   ", "ait   ", "aisons", "aites ", "ont   "}
@@ -18,14 +18,14 @@ Public Class TroisiemeFaire
 
             ' Elision only concerns the first person singular, hence the test on n = 0.
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And n = 0 Then
-                Terminaisons = Terminaisons + pronom(6) + vbTab + radical.Text + end_Present(n) + vbCrLf
+                texte = texte + pronom(6) + vbTab + radical.Text + end_Present(n) + vbCrLf
             Else
-                Terminaisons = Terminaisons + pronom(n) + vbTab + radical.Text + end_Present(n) + vbCrLf
+                texte = texte + pronom(n) + vbTab + radical.Text + end_Present(n) + vbCrLf
             End If
 
         Next n
 
-        Conjugaison.Text = Terminaisons
+        Conjugaison.Text = texte
 
         Dim u As Integer
         u = 1
@@ -45,19 +45,19 @@ Public Class TroisiemeFaire
     End Sub
     Private Sub imparfait_Click(sender As Object, e As EventArgs) Handles imparfait.Click
         Dim end_Imp(5) As String
-        Dim Terminaisons As String = ""
+        Dim texte As String = ""
         ' Endings are padded to eight characters, the length of "aisaient", to match the selection
         ' width below.
         end_Imp = {"aisais  ", "aisais  ", "aisait  ", "aisions ", "aisiez  ", "aisaient"}
         For n As Integer = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And n = 0 Then
-                Terminaisons = Terminaisons + pronom(6) + vbTab + radical.Text + end_Imp(n) + vbCrLf
+                texte = texte + pronom(6) + vbTab + radical.Text + end_Imp(n) + vbCrLf
             Else
-                Terminaisons = Terminaisons + pronom(n) + vbTab + radical.Text + end_Imp(n) + vbCrLf
+                texte = texte + pronom(n) + vbTab + radical.Text + end_Imp(n) + vbCrLf
             End If
         Next n
 
-        Conjugaison.Text = Terminaisons
+        Conjugaison.Text = texte
 
         Dim u As Integer
         u = 1
@@ -72,19 +72,19 @@ Public Class TroisiemeFaire
     End Sub
     Private Sub futur_Click(sender As Object, e As EventArgs) Handles futur.Click
         Dim end_Futur(5) As String
-        Dim Terminaisons As String = ""
+        Dim texte As String = ""
         ' Endings are padded to five characters, the length of "erons" and "eront".
         end_Futur = {"erai ", "eras ", "era  ", "erons", "erez ", "eront"}
 
         For n As Integer = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And n = 0 Then
-                Terminaisons = Terminaisons + pronom(6) + vbTab + radical.Text + end_Futur(n) + vbCrLf
+                texte = texte + pronom(6) + vbTab + radical.Text + end_Futur(n) + vbCrLf
             Else
-                Terminaisons = Terminaisons + pronom(n) + vbTab + radical.Text + end_Futur(n) + vbCrLf
+                texte = texte + pronom(n) + vbTab + radical.Text + end_Futur(n) + vbCrLf
             End If
         Next n
 
-        Conjugaison.Text = Terminaisons
+        Conjugaison.Text = texte
 
         Dim u As Integer
         u = 1
@@ -100,16 +100,16 @@ Public Class TroisiemeFaire
     End Sub
     Private Sub imperatif_Click(sender As Object, e As EventArgs) Handles imperatif.Click
         Dim end_Imper(2) As String
-        Dim Terminaisons As String = ""
+        Dim texte As String = ""
         end_Imper = {"ais   ", "aisons", "aites "}
 
         For n As Integer = 0 To 2
             ' The imperative lines have no pronoun, but the ending still closes each line, so the
             ' same six-character offset applies.
-            Terminaisons = Terminaisons + radical.Text + end_Imper(n) + vbCrLf
+            texte = texte + radical.Text + end_Imper(n) + vbCrLf
         Next n
 
-        Conjugaison.Text = Terminaisons
+        Conjugaison.Text = texte
 
         Dim u As Integer
         u = 1
@@ -125,7 +125,7 @@ Public Class TroisiemeFaire
     End Sub
     Private Sub PasseSimple_Click(sender As Object, e As EventArgs) Handles PasseSimple.Click
         Dim end_PS(5) As String
-        Dim Terminaisons As String = ""
+        Dim texte As String = ""
         ' Five-character endings, the length of "irent".
         end_PS = {"is   ", "is   ", "it   ", "îmes ", "îtes ", "irent"}
         Dim radical_PS As String
@@ -133,13 +133,13 @@ Public Class TroisiemeFaire
 
         For n As Integer = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And n = 0 Then
-                Terminaisons = Terminaisons + pronom(6) + vbTab + radical.Text + end_PS(n) + vbCrLf
+                texte = texte + pronom(6) + vbTab + radical.Text + end_PS(n) + vbCrLf
             Else
-                Terminaisons = Terminaisons + pronom(n) + vbTab + radical.Text + end_PS(n) + vbCrLf
+                texte = texte + pronom(n) + vbTab + radical.Text + end_PS(n) + vbCrLf
             End If
         Next n
 
-        Conjugaison.Text = Terminaisons
+        Conjugaison.Text = texte
 
         Dim u As Integer
         u = 1
@@ -156,15 +156,15 @@ Public Class TroisiemeFaire
     Private Sub PasseCompose_Click(sender As Object, e As EventArgs) Handles PasseCompose.Click
         Dim end_PC(5) As String
         Dim pronom(5) As String
-        Dim Terminaisons As String = ""
+        Dim texte As String = ""
         end_PC = {"ai ", "as ", "a ", "avons ", "avez ", "ont "}
         ' This local list hides the field: every auxiliary starts with a vowel, so the first
         ' person is always "j'".
         pronom = {"j' " + vbTab + vbTab, "tu " + vbTab + vbTab, "il, elle, on ", "nous " + vbTab, "vous " + vbTab, "ils, elles " + vbTab}
         For n As Integer = 0 To 5
-            Terminaisons = Terminaisons + pronom(n) + vbTab + end_PC(n) + participe.Text + vbCrLf
+            texte = texte + pronom(n) + vbTab + end_PC(n) + participe.Text + vbCrLf
         Next n
-        Conjugaison.Text = Terminaisons
+        Conjugaison.Text = texte
         Dim u As Integer
         Dim len1 As Integer
         u = 1
@@ -184,13 +184,13 @@ Public Class TroisiemeFaire
     Private Sub PlusParfait_Click(sender As Object, e As EventArgs) Handles PlusParfait.Click
         Dim end_PP(5) As String
         Dim pronom(5) As String
-        Dim Terminaisons As String = ""
+        Dim texte As String = ""
         end_PP = {"avais ", "avais ", "avait ", "avions ", "aviez ", "avaient "}
         pronom = {"j' " + vbTab + vbTab, "tu " + vbTab + vbTab, "il, elle, on ", "nous " + vbTab, "vous " + vbTab, "ils, elles " + vbTab}
         For n As Integer = 0 To 5
-            Terminaisons = Terminaisons + pronom(n) + vbTab + end_PP(n) + participe.Text + vbCrLf
+            texte = texte + pronom(n) + vbTab + end_PP(n) + participe.Text + vbCrLf
         Next n
-        Conjugaison.Text = Terminaisons
+        Conjugaison.Text = texte
         Dim u As Integer
         Dim len1 As Integer
         u = 1
@@ -206,13 +206,13 @@ Public Class TroisiemeFaire
     Private Sub PasseAnterieur_Click(sender As Object, e As EventArgs) Handles PasseAnterieur.Click
         Dim end_PA(5) As String
         Dim pronom(5) As String
-        Dim Terminaisons As String = ""
+        Dim texte As String = ""
         end_PA = {"eus ", "eus ", "eut ", "eûmes ", "eûtes ", "eurent "}
         pronom = {"j' " + vbTab + vbTab, "tu " + vbTab + vbTab, "il, elle, on ", "nous " + vbTab, "vous " + vbTab, "ils, elles " + vbTab}
         For n As Integer = 0 To 5
-            Terminaisons = Terminaisons + pronom(n) + vbTab + end_PA(n) + participe.Text + vbCrLf
+            texte = texte + pronom(n) + vbTab + end_PA(n) + participe.Text + vbCrLf
         Next n
-        Conjugaison.Text = Terminaisons
+        Conjugaison.Text = texte
         Dim u As Integer
         Dim len1 As Integer
         u = 1
@@ -228,13 +228,13 @@ Public Class TroisiemeFaire
     Private Sub FuturAnterieur_Click(sender As Object, e As EventArgs) Handles FuturAnterieur.Click
         Dim end_FA(5) As String
         Dim pronom(5) As String
-        Dim Terminaisons As String = ""
+        Dim texte As String = ""
         end_FA = {"aurai ", "auras ", "aura ", "aurons ", "aurez ", "auront "}
         pronom = {"j' " + vbTab + vbTab, "tu " + vbTab + vbTab, "il, elle, on ", "nous " + vbTab, "vous " + vbTab, "ils, elles " + vbTab}
         For n As Integer = 0 To 5
-            Terminaisons = Terminaisons + pronom(n) + vbTab + end_FA(n) + participe.Text + vbCrLf
+            texte = texte + pronom(n) + vbTab + end_FA(n) + participe.Text + vbCrLf
         Next n
-        Conjugaison.Text = Terminaisons
+        Conjugaison.Text = texte
         Dim u As Integer
         Dim len1 As Integer
         u = 1

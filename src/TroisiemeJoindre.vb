@@ -16,19 +16,19 @@ Public Class TroisiemeJoindre
         ' before each line break, e.g. "joi" & "gnons" gives "joignons".
         Dim terminaison As String() = {"ns   ", "ns   ", "nt   ", "gnons", "gnez ", "gnent"}
         Dim j As Integer
-        Dim lba As String
+        Dim texte As String
         Dim position As Integer
-        lba = ""
+        texte = ""
         position = 0
         For j = 0 To 5
             ' Only the first row (je) is elided, and only for the listed vowels.
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And j = 0 Then
-                lba = lba & pronom(6) & vbTab & radical.Text & terminaison(j) & vbCrLf
+                texte = texte & pronom(6) & vbTab & radical.Text & terminaison(j) & vbCrLf
             Else
-                lba = lba & pronom(j) & vbTab & radical.Text & terminaison(j) & vbCrLf
+                texte = texte & pronom(j) & vbTab & radical.Text & terminaison(j) & vbCrLf
             End If
         Next j
-        Conjugaison.Text = lba
+        Conjugaison.Text = texte
         position = 1
         Do While position <> 0
             ' The offsets count each line break as one character, since the RichTextBox keeps only
@@ -45,18 +45,18 @@ Public Class TroisiemeJoindre
         ' must also change both numbers there.
         Dim terminaison As String() = {"gnais  ", "gnais  ", "gnait  ", "gnions ", "gniez  ", "gnaient"}
         Dim j As Integer
-        Dim lba As String
+        Dim texte As String
         Dim position As Integer
-        lba = ""
+        texte = ""
         position = 0
         For j = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And j = 0 Then
-                lba = lba & pronom(6) & vbTab & radical.Text & terminaison(j) & vbCrLf
+                texte = texte & pronom(6) & vbTab & radical.Text & terminaison(j) & vbCrLf
             Else
-                lba = lba & pronom(j) & vbTab & radical.Text & terminaison(j) & vbCrLf
+                texte = texte & pronom(j) & vbTab & radical.Text & terminaison(j) & vbCrLf
             End If
         Next j
-        Conjugaison.Text = lba
+        Conjugaison.Text = texte
         position = 1
         Do While position <> 0
             position = InStr(position + 1, Conjugaison.Text, vbLf)
@@ -70,18 +70,18 @@ Public Class TroisiemeJoindre
         ' Padded to 6 characters, which matches Select(position - 7, 6).
         Dim terminaison As String() = {"ndrai ", "ndras ", "ndra  ", "ndrons", "ndrez ", "ndront"}
         Dim j As Integer
-        Dim lba As String
+        Dim texte As String
         Dim position As Integer
-        lba = ""
+        texte = ""
         position = 0
         For j = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And j = 0 Then
-                lba = lba & pronom(6) & vbTab & radical.Text & terminaison(j) & vbCrLf
+                texte = texte & pronom(6) & vbTab & radical.Text & terminaison(j) & vbCrLf
             Else
-                lba = lba & pronom(j) & vbTab & radical.Text & terminaison(j) & vbCrLf
+                texte = texte & pronom(j) & vbTab & radical.Text & terminaison(j) & vbCrLf
             End If
         Next j
-        Conjugaison.Text = lba
+        Conjugaison.Text = texte
         position = 1
         Do While position <> 0
             position = InStr(position + 1, Conjugaison.Text, vbLf)
@@ -97,16 +97,16 @@ Public Class TroisiemeJoindre
         ' ending.
         Dim terminaison As String() = {"ns   ", "gnons", "gnez "}
         Dim j As Integer
-        Dim lba As String
+        Dim texte As String
         Dim position As Integer
-        lba = ""
+        texte = ""
         position = 0
 
         For j = 0 To 2
-            lba = lba & radical.Text & terminaison(j) & vbCrLf
+            texte = texte & radical.Text & terminaison(j) & vbCrLf
         Next j
 
-        Conjugaison.Text = lba
+        Conjugaison.Text = texte
 
         position = 1
 
@@ -126,18 +126,18 @@ Public Class TroisiemeJoindre
         Dim j As Integer
         Dim radicalC As String
         radicalC = radical.Text.Substring(0, Len(radical.Text) - 1)
-        Dim lba As String
+        Dim texte As String
         Dim position As Integer
-        lba = ""
+        texte = ""
         position = 0
         For j = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And j = 0 Then
-                lba = lba & pronom(6) & vbTab & radical.Text & terminaison(j) & vbCrLf
+                texte = texte & pronom(6) & vbTab & radical.Text & terminaison(j) & vbCrLf
             Else
-                lba = lba & pronom(j) & vbTab & radical.Text & terminaison(j) & vbCrLf
+                texte = texte & pronom(j) & vbTab & radical.Text & terminaison(j) & vbCrLf
             End If
         Next j
-        Conjugaison.Text = lba
+        Conjugaison.Text = texte
         position = 1
         Do While position <> 0
             position = InStr(position + 1, Conjugaison.Text, vbLf)
@@ -154,13 +154,13 @@ Public Class TroisiemeJoindre
         ' starts with a vowel.
         Dim pronom As String() = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
         Dim i As Integer
-        Dim lba As String
+        Dim texte As String
         Dim position As Integer
-        lba = ""
+        texte = ""
         For i = 0 To 5
-            lba = lba & pronom(i) & vbTab & terminaison(i) & participe.Text & vbCrLf
+            texte = texte & pronom(i) & vbTab & terminaison(i) & participe.Text & vbCrLf
         Next i
-        Conjugaison.Text = lba
+        Conjugaison.Text = texte
         position = 1
         Dim terminaisonLen As Integer
         For i = 0 To 5
@@ -177,13 +177,13 @@ Public Class TroisiemeJoindre
         Dim terminaison As String() = {"avais ", "avais ", "avait ", "avions ", "aviez ", "avaient "}
         Dim pronom As String() = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
         Dim i As Integer
-        Dim lba As String
+        Dim texte As String
         Dim position As Integer
-        lba = ""
+        texte = ""
         For i = 0 To 5
-            lba = lba & pronom(i) & vbTab & terminaison(i) & participe.Text & vbCrLf
+            texte = texte & pronom(i) & vbTab & terminaison(i) & participe.Text & vbCrLf
         Next i
-        Conjugaison.Text = lba
+        Conjugaison.Text = texte
         position = 1
         Dim terminaisonLen As Integer
         For i = 0 To 5
@@ -198,13 +198,13 @@ Public Class TroisiemeJoindre
         Dim terminaison As String() = {"eus ", "eus ", "eut ", "eûmes ", "eûtes ", "eurent "}
         Dim pronom As String() = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
         Dim i As Integer
-        Dim lba As String
+        Dim texte As String
         Dim position As Integer
-        lba = ""
+        texte = ""
         For i = 0 To 5
-            lba = lba & pronom(i) & vbTab & terminaison(i) & participe.Text & vbCrLf
+            texte = texte & pronom(i) & vbTab & terminaison(i) & participe.Text & vbCrLf
         Next i
-        Conjugaison.Text = lba
+        Conjugaison.Text = texte
         position = 1
         Dim terminaisonLen As Integer
         For i = 0 To 5
@@ -219,13 +219,13 @@ Public Class TroisiemeJoindre
         Dim terminaison As String() = {"aurai ", "auras ", "aura ", "aurons ", "aurez ", "auront "}
         Dim pronom As String() = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
         Dim i As Integer
-        Dim lba As String
+        Dim texte As String
         Dim position As Integer
-        lba = ""
+        texte = ""
         For i = 0 To 5
-            lba = lba & pronom(i) & vbTab & terminaison(i) & participe.Text & vbCrLf
+            texte = texte & pronom(i) & vbTab & terminaison(i) & participe.Text & vbCrLf
         Next i
-        Conjugaison.Text = lba
+        Conjugaison.Text = texte
         position = 1
         Dim terminaisonLen As Integer
         For i = 0 To 5

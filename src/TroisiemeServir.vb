@@ -17,7 +17,7 @@ Public Class TroisiemeServir
     Dim pronom() As String = {"je " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab, "j' " & vbTab & vbTab}
 
     Private Sub present_Click(sender As Object, e As EventArgs) Handles present.Click
-        Dim Distr As String
+        Dim texte As String
         ' Every ending is padded with spaces to exactly four characters. The colouring loop below
         ' selects a fixed width of 4 before each line break, so a longer ending would be only
         ' partly coloured.
@@ -31,19 +31,19 @@ Public Class TroisiemeServir
         terminaison(4) = "vez "
         terminaison(5) = "vent"
 
-        Distr = ""
+        texte = ""
         For i = 0 To 5
 
             ' Only the first line can change pronoun, and only for these initial letters.
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" _
                           Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                Distr = Distr & pronom(6) & vbTab & radical.Text & terminaison(i) & vbCrLf
+                texte = texte & pronom(6) & vbTab & radical.Text & terminaison(i) & vbCrLf
             Else
-                Distr = Distr & pronom(i) & vbTab & radical.Text & terminaison(i) & vbCrLf
+                texte = texte & pronom(i) & vbTab & radical.Text & terminaison(i) & vbCrLf
             End If
 
         Next i
-        Conjugaison.Text = Distr
+        Conjugaison.Text = texte
 
         Dim c1 As Integer = 1
         Do While c1 <> 0
@@ -59,7 +59,7 @@ Public Class TroisiemeServir
     End Sub
     Private Sub imparfait_Click(sender As Object, e As EventArgs) Handles imparfait.Click
 
-        Dim Distr As String
+        Dim texte As String
         ' The imparfait endings are padded to six characters, matching Select(c1 - 7, 6) below.
         Dim terminaison(5) As String
 
@@ -71,18 +71,18 @@ Public Class TroisiemeServir
         terminaison(4) = "viez  "
         terminaison(5) = "vaient"
 
-        Distr = ""
+        texte = ""
         For i = 0 To 5
 
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" _
                     Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                Distr = Distr & pronom(6) & vbTab & radical.Text & terminaison(i) & vbCrLf
+                texte = texte & pronom(6) & vbTab & radical.Text & terminaison(i) & vbCrLf
             Else
-                Distr = Distr & pronom(i) & vbTab & radical.Text & terminaison(i) & vbCrLf
+                texte = texte & pronom(i) & vbTab & radical.Text & terminaison(i) & vbCrLf
             End If
 
         Next i
-        Conjugaison.Text = Distr
+        Conjugaison.Text = texte
 
         Dim c1 As Integer = 1
         Do While c1 <> 0
@@ -95,7 +95,7 @@ Public Class TroisiemeServir
     End Sub
     Private Sub futur_Click(sender As Object, e As EventArgs) Handles futur.Click
 
-        Dim Distr As String
+        Dim texte As String
         ' The futur endings are padded to six characters to match the six-character selection.
         Dim terminaison(5) As String
 
@@ -107,18 +107,18 @@ Public Class TroisiemeServir
         terminaison(4) = "virez "
         terminaison(5) = "viront"
 
-        Distr = ""
+        texte = ""
         For i = 0 To 5
 
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" _
                     Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                Distr = Distr & pronom(6) & vbTab & radical.Text & terminaison(i) & vbCrLf
+                texte = texte & pronom(6) & vbTab & radical.Text & terminaison(i) & vbCrLf
             Else
-                Distr = Distr & pronom(i) & vbTab & radical.Text & terminaison(i) & vbCrLf
+                texte = texte & pronom(i) & vbTab & radical.Text & terminaison(i) & vbCrLf
             End If
 
         Next i
-        Conjugaison.Text = Distr
+        Conjugaison.Text = texte
 
         Dim c1 As Integer = 1
         Do While c1 <> 0
@@ -131,7 +131,7 @@ Public Class TroisiemeServir
     End Sub
     Private Sub imperatif_Click(sender As Object, e As EventArgs) Handles imperatif.Click
 
-        Dim Distr As String
+        Dim texte As String
         ' The imperative has no pronouns. The endings are four characters wide, like the present.
         Dim terminaison(2) As String
 
@@ -140,11 +140,11 @@ Public Class TroisiemeServir
         terminaison(2) = "vez "
 
 
-        Distr = ""
+        texte = ""
         For i = 0 To 2
-            Distr = Distr & radical.Text & terminaison(i) & vbCrLf
+            texte = texte & radical.Text & terminaison(i) & vbCrLf
         Next i
-        Conjugaison.Text = Distr
+        Conjugaison.Text = texte
 
         Dim c1 As Integer = 1
         Do While c1 <> 0
@@ -156,7 +156,7 @@ Public Class TroisiemeServir
 
     End Sub
     Private Sub PasseSimple_Click(sender As Object, e As EventArgs) Handles PasseSimple.Click
-        Dim Distr As String
+        Dim texte As String
         ' The passé simple endings are padded to six characters to match the six-character
         ' selection.
         Dim terminaison(5) As String
@@ -171,18 +171,18 @@ Public Class TroisiemeServir
         terminaison(5) = "virent"
 
 
-        Distr = ""
+        texte = ""
         For i = 0 To 5
 
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" _
                     Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                Distr = Distr & pronom(6) & vbTab & radical.Text & terminaison(i) & vbCrLf
+                texte = texte & pronom(6) & vbTab & radical.Text & terminaison(i) & vbCrLf
             Else
-                Distr = Distr & pronom(i) & vbTab & radical.Text & terminaison(i) & vbCrLf
+                texte = texte & pronom(i) & vbTab & radical.Text & terminaison(i) & vbCrLf
             End If
 
         Next i
-        Conjugaison.Text = Distr
+        Conjugaison.Text = texte
 
         Dim c1 As Integer = 1
         Do While c1 <> 0
@@ -195,7 +195,7 @@ Public Class TroisiemeServir
     End Sub
     Private Sub PasseCompose_Click(sender As Object, e As EventArgs) Handles PasseCompose.Click
 
-        Dim Distr As String
+        Dim texte As String
         Dim terminaison(5) As String
         Dim pronom(5) As String
 
@@ -216,12 +216,12 @@ Public Class TroisiemeServir
         pronom(4) = "vous " & vbTab
         pronom(5) = "ils, elles " & vbTab
 
-        Distr = ""
+        texte = ""
         For i = 0 To 5
-            Distr = Distr & pronom(i) & vbTab & terminaison(i) & participe.Text & vbCrLf
+            texte = texte & pronom(i) & vbTab & terminaison(i) & participe.Text & vbCrLf
         Next i
 
-        Conjugaison.Text = Distr
+        Conjugaison.Text = texte
 
         Dim c1 As Integer = 1
         Dim lon As Integer
@@ -239,7 +239,7 @@ Public Class TroisiemeServir
 
     Private Sub PlusParfait_Click(sender As Object, e As EventArgs) Handles PlusParfait.Click
 
-        Dim Distr As String
+        Dim texte As String
         Dim terminaison(5) As String
         Dim pronom(5) As String
 
@@ -258,12 +258,12 @@ Public Class TroisiemeServir
         pronom(4) = "vous " & vbTab
         pronom(5) = "ils, elles " & vbTab
 
-        Distr = ""
+        texte = ""
         For i = 0 To 5
-            Distr = Distr & pronom(i) & vbTab & terminaison(i) & participe.Text & vbCrLf
+            texte = texte & pronom(i) & vbTab & terminaison(i) & participe.Text & vbCrLf
         Next i
 
-        Conjugaison.Text = Distr
+        Conjugaison.Text = texte
 
         Dim c1 As Integer = 1
         Dim lon As Integer
@@ -276,7 +276,7 @@ Public Class TroisiemeServir
     End Sub
     Private Sub PasseAnterieur_Click(sender As Object, e As EventArgs) Handles PasseAnterieur.Click
 
-        Dim Distr As String
+        Dim texte As String
         Dim terminaison(5) As String
         Dim pronom(5) As String
 
@@ -295,12 +295,12 @@ Public Class TroisiemeServir
         pronom(4) = "vous " & vbTab
         pronom(5) = "ils, elles " & vbTab
 
-        Distr = ""
+        texte = ""
         For i = 0 To 5
-            Distr = Distr & pronom(i) & vbTab & terminaison(i) & participe.Text & vbCrLf
+            texte = texte & pronom(i) & vbTab & terminaison(i) & participe.Text & vbCrLf
         Next i
 
-        Conjugaison.Text = Distr
+        Conjugaison.Text = texte
 
         Dim c1 As Integer = 1
         Dim lon As Integer
@@ -313,7 +313,7 @@ Public Class TroisiemeServir
     End Sub
 
     Private Sub FuturAnterieur_Click(sender As Object, e As EventArgs) Handles FuturAnterieur.Click
-        Dim Distr As String
+        Dim texte As String
         Dim terminaison(5) As String
         Dim pronom(5) As String
 
@@ -332,12 +332,12 @@ Public Class TroisiemeServir
         pronom(4) = "vous " & vbTab
         pronom(5) = "ils, elles " & vbTab
 
-        Distr = ""
+        texte = ""
         For i = 0 To 5
-            Distr = Distr & pronom(i) & vbTab & terminaison(i) & participe.Text & vbCrLf
+            texte = texte & pronom(i) & vbTab & terminaison(i) & participe.Text & vbCrLf
         Next i
 
-        Conjugaison.Text = Distr
+        Conjugaison.Text = texte
 
         Dim c1 As Integer = 1
         Dim lon As Integer

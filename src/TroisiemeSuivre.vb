@@ -17,18 +17,18 @@ Public Class TroisiemeSuivre
         ' Every ending is padded to 4 characters so that one fixed-width selection before each
         ' line break covers the whole ending.
         Dim sufixe() As String = {"s   ", "s   ", "t   ", "vons", "vez ", "vent"}
-        Dim sCon As String
-        sCon = ""
+        Dim texte As String
+        texte = ""
         Dim i As Integer : For i = 0 To 5
             ' Only "je" elides, so the vowel test applies only when i = 0.
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or
                         premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                sCon = sCon & pronom(6) & vbTab & radical.Text & sufixe(i) & vbCrLf
+                texte = texte & pronom(6) & vbTab & radical.Text & sufixe(i) & vbCrLf
             Else
-                sCon = sCon & pronom(i) & vbTab & radical.Text & sufixe(i) & vbCrLf
+                texte = texte & pronom(i) & vbTab & radical.Text & sufixe(i) & vbCrLf
             End If
         Next
-        Conjugaison.Text = sCon
+        Conjugaison.Text = texte
         ' The search starts at 2, and each later search starts just past the previous line break.
         ' The loop ends when InStr returns 0.
         Dim position As Integer = 1
@@ -52,17 +52,17 @@ Public Class TroisiemeSuivre
         ' Padded to 6 characters, the length of "vaient", which is why the selection below uses -7
         ' and 6.
         Dim sufixe() As String = {"vais  ", "vais  ", "vait  ", "vions ", "viez  ", "vaient"}
-        Dim sCon As String
-        sCon = ""
+        Dim texte As String
+        texte = ""
         Dim i As Integer : For i = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or
                         premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                sCon = sCon & pronom(6) & vbTab & radical.Text & sufixe(i) & vbCrLf
+                texte = texte & pronom(6) & vbTab & radical.Text & sufixe(i) & vbCrLf
             Else
-                sCon = sCon & pronom(i) & vbTab & radical.Text & sufixe(i) & vbCrLf
+                texte = texte & pronom(i) & vbTab & radical.Text & sufixe(i) & vbCrLf
             End If
         Next
-        Conjugaison.Text = sCon
+        Conjugaison.Text = texte
         Dim position As Integer = 1
         'Change la couleur de tous les verbes
         Do While position <> 0
@@ -81,17 +81,17 @@ Public Class TroisiemeSuivre
     Private Sub futur_Click(sender As Object, e As EventArgs) Handles futur.Click
         ' Padded to 5 characters ("vrons", "vront"), matching the -6 and 5 in the selection below.
         Dim sufixe() As String = {"vrai ", "vras ", "vra  ", "vrons", "vrez ", "vront"}
-        Dim sCon As String
-        sCon = ""
+        Dim texte As String
+        texte = ""
         Dim i As Integer : For i = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or
                         premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                sCon = sCon & pronom(6) & vbTab & radical.Text & sufixe(i) & vbCrLf
+                texte = texte & pronom(6) & vbTab & radical.Text & sufixe(i) & vbCrLf
             Else
-                sCon = sCon & pronom(i) & vbTab & radical.Text & sufixe(i) & vbCrLf
+                texte = texte & pronom(i) & vbTab & radical.Text & sufixe(i) & vbCrLf
             End If
         Next
-        Conjugaison.Text = sCon
+        Conjugaison.Text = texte
         Dim position As Integer = 1
         'Change la couleur de tous les verbes
         Do While position <> 0
@@ -111,12 +111,12 @@ Public Class TroisiemeSuivre
         ' The imperative has only three persons and no pronoun, and uses the same 4-character
         ' padding as the present.
         Dim sufixe() As String = {"s   ", "vons", "vez "}
-        Dim sCon As String
-        sCon = ""
+        Dim texte As String
+        texte = ""
         Dim i As Integer : For i = 0 To 2
-            sCon = sCon & radical.Text & sufixe(i) & vbCrLf
+            texte = texte & radical.Text & sufixe(i) & vbCrLf
         Next
-        Conjugaison.Text = sCon
+        Conjugaison.Text = texte
         Dim position As Integer = 1
         'Change la couleur de tous les verbes
         Do While position <> 0
@@ -137,17 +137,17 @@ Public Class TroisiemeSuivre
         Dim sufixe() As String = {"vis   ", "vis   ", "vit   ", "vîmes ", "vîtes ", "virent"}
         Dim introduction As String
         introduction = radical.Text.Substring(0, Len(radical.Text) - 1)
-        Dim sCon As String
-        sCon = ""
+        Dim texte As String
+        texte = ""
         Dim i As Integer : For i = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or
                         premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                sCon = sCon & pronom(6) & vbTab & radical.Text & sufixe(i) & vbCrLf
+                texte = texte & pronom(6) & vbTab & radical.Text & sufixe(i) & vbCrLf
             Else
-                sCon = sCon & pronom(i) & vbTab & radical.Text & sufixe(i) & vbCrLf
+                texte = texte & pronom(i) & vbTab & radical.Text & sufixe(i) & vbCrLf
             End If
         Next
-        Conjugaison.Text = sCon
+        Conjugaison.Text = texte
         Dim position As Integer = 1
         'Change la couleur de tous les verbes
         Do While position <> 0
@@ -171,12 +171,12 @@ Public Class TroisiemeSuivre
         ' form begins with a vowel.
         Dim pronom() As String = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab,
                                       "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
-        Dim sCon As String
-        sCon = ""
+        Dim texte As String
+        texte = ""
         Dim i As Integer : For i = 0 To 5
-            sCon = sCon & pronom(i) & vbTab & sufixe(i) & participe.Text & vbCrLf
+            texte = texte & pronom(i) & vbTab & sufixe(i) & participe.Text & vbCrLf
         Next
-        Conjugaison.Text = sCon
+        Conjugaison.Text = texte
         Dim position As Integer = 1
         Dim n As Integer
         Dim j As Integer
@@ -196,12 +196,12 @@ Public Class TroisiemeSuivre
         Dim sufixe() As String = {"avais ", "avais ", "avait ", "avions ", "aviez ", "avaient "}
         Dim pronom() As String = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab,
                                       "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
-        Dim sCon As String
-        sCon = ""
+        Dim texte As String
+        texte = ""
         Dim i As Integer : For i = 0 To 5
-            sCon = sCon & pronom(i) & vbTab & sufixe(i) & participe.Text & vbCrLf
+            texte = texte & pronom(i) & vbTab & sufixe(i) & participe.Text & vbCrLf
         Next
-        Conjugaison.Text = sCon
+        Conjugaison.Text = texte
         Dim position As Integer = 1
         Dim n As Integer
         Dim j As Integer
@@ -219,12 +219,12 @@ Public Class TroisiemeSuivre
         Dim sufixe() As String = {"eus ", "eus ", "eut ", "eûmes ", "eûtes ", "eurent "}
         Dim pronom() As String = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab,
                                       "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
-        Dim sCon As String
-        sCon = ""
+        Dim texte As String
+        texte = ""
         Dim i As Integer : For i = 0 To 5
-            sCon = sCon & pronom(i) & vbTab & sufixe(i) & participe.Text & vbCrLf
+            texte = texte & pronom(i) & vbTab & sufixe(i) & participe.Text & vbCrLf
         Next
-        Conjugaison.Text = sCon
+        Conjugaison.Text = texte
         Dim position As Integer = 1
         Dim n As Integer
         Dim j As Integer
@@ -242,12 +242,12 @@ Public Class TroisiemeSuivre
         Dim sufixe() As String = {"aurai ", "auras ", "aura ", "aurons ", "aurez ", "auront "}
         Dim pronom() As String = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab,
                                       "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
-        Dim sCon As String
-        sCon = ""
+        Dim texte As String
+        texte = ""
         Dim i As Integer : For i = 0 To 5
-            sCon = sCon & pronom(i) & vbTab & sufixe(i) & participe.Text & vbCrLf
+            texte = texte & pronom(i) & vbTab & sufixe(i) & participe.Text & vbCrLf
         Next
-        Conjugaison.Text = sCon
+        Conjugaison.Text = texte
         Dim position As Integer = 1
         Dim n As Integer
         Dim j As Integer

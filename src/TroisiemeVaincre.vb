@@ -15,7 +15,7 @@ Public Class TroisiemeVaincre
         Dim terminaison(5) As String
         Dim l As Integer
         Dim j As Integer
-        Dim req As String
+        Dim texte As String
         ' Every ending is padded with spaces to exactly 5 characters because the colouring below
         ' selects a fixed width from each line end.
         terminaison(0) = "cs" & Microsoft.VisualBasic.Space(3)
@@ -24,17 +24,17 @@ Public Class TroisiemeVaincre
         terminaison(3) = "quons"
         terminaison(4) = "quez "
         terminaison(5) = "quent"
-        req = ""
+        texte = ""
         For i = 0 To 5
             ' A verb starting with a vowel or "é" takes the elided "j'" for the first person only;
             ' the test is case-sensitive, so capitals never elide.
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                req = req & pronom(6) & vbTab & radical.Text & terminaison(i) & vbCrLf
+                texte = texte & pronom(6) & vbTab & radical.Text & terminaison(i) & vbCrLf
             Else
-                req = req & pronom(i) & vbTab & radical.Text & terminaison(i) & vbCrLf
+                texte = texte & pronom(i) & vbTab & radical.Text & terminaison(i) & vbCrLf
             End If
         Next i
-        Conjugaison.Text = req
+        Conjugaison.Text = texte
         'La procedure du souligné
         i = 1
         While i <> 0
@@ -54,7 +54,7 @@ Public Class TroisiemeVaincre
         Dim terminaison(5) As String
         Dim l As Integer
         Dim j As Integer
-        Dim req As String
+        Dim texte As String
         ' Endings here are padded to exactly 7 characters to match the 7-character selection
         ' below; changing one length shifts the red highlight.
         terminaison(0) = "quais" & Microsoft.VisualBasic.Space(2)
@@ -63,15 +63,15 @@ Public Class TroisiemeVaincre
         terminaison(3) = "quions "
         terminaison(4) = "quiez" & Microsoft.VisualBasic.Space(2)
         terminaison(5) = "quaient"
-        req = ""
+        texte = ""
         For i = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                req = req & pronom(6) & vbTab & radical.Text & terminaison(i) & vbCrLf
+                texte = texte & pronom(6) & vbTab & radical.Text & terminaison(i) & vbCrLf
             Else
-                req = req & pronom(i) & vbTab & radical.Text & terminaison(i) & vbCrLf
+                texte = texte & pronom(i) & vbTab & radical.Text & terminaison(i) & vbCrLf
             End If
         Next i
-        Conjugaison.Text = req
+        Conjugaison.Text = texte
         ' La procedure du souligné
         i = 1
         While i <> 0
@@ -87,7 +87,7 @@ Public Class TroisiemeVaincre
         Dim terminaison(5) As String
         Dim l As Integer
         Dim j As Integer
-        Dim req As String
+        Dim texte As String
         ' Future endings keep the same 5-character width as the present so the same fixed
         ' selection applies.
         terminaison(0) = "crai" & Microsoft.VisualBasic.Space(1)
@@ -96,15 +96,15 @@ Public Class TroisiemeVaincre
         terminaison(3) = "crons"
         terminaison(4) = "crez" & Microsoft.VisualBasic.Space(1)
         terminaison(5) = "cront"
-        req = ""
+        texte = ""
         For i = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                req = req & pronom(6) & vbTab & radical.Text & terminaison(i) & vbCrLf
+                texte = texte & pronom(6) & vbTab & radical.Text & terminaison(i) & vbCrLf
             Else
-                req = req & pronom(i) & vbTab & radical.Text & terminaison(i) & vbCrLf
+                texte = texte & pronom(i) & vbTab & radical.Text & terminaison(i) & vbCrLf
             End If
         Next i
-        Conjugaison.Text = req
+        Conjugaison.Text = texte
         'La procedure du souligné
         i = 1
         While i <> 0
@@ -119,16 +119,16 @@ Public Class TroisiemeVaincre
         Dim terminaison(2) As String
         Dim l As Integer
         Dim j As Integer
-        Dim req As String
+        Dim texte As String
         terminaison(0) = "cs" & Microsoft.VisualBasic.Space(3)
         terminaison(1) = "quons"
         terminaison(2) = "quez "
-        req = ""
+        texte = ""
         ' The imperative has only the tu, nous and vous forms and shows no pronouns.
         For i = 0 To 2
-            req = req & radical.Text & terminaison(i) & vbCrLf
+            texte = texte & radical.Text & terminaison(i) & vbCrLf
         Next i
-        Conjugaison.Text = req
+        Conjugaison.Text = texte
         'La procedure du souligné
         i = 1
         While i <> 0
@@ -143,7 +143,7 @@ Public Class TroisiemeVaincre
         Dim terminaison(5) As String
         Dim l As Integer
         Dim j As Integer
-        Dim req As String
+        Dim texte As String
         Dim radical2 As String
         ' Padded to 7 characters like the imperfect; "quirent" sets the width.
         terminaison(0) = "quis" & Microsoft.VisualBasic.Space(3)
@@ -153,15 +153,15 @@ Public Class TroisiemeVaincre
         terminaison(4) = "quîtes" & Microsoft.VisualBasic.Space(1)
         terminaison(5) = "quirent"
         radical2 = radical.Text.Substring(0, Len(radical.Text) - 1)
-        req = ""
+        texte = ""
         For i = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                req = req & pronom(6) & vbTab & radical.Text & terminaison(i) & vbCrLf
+                texte = texte & pronom(6) & vbTab & radical.Text & terminaison(i) & vbCrLf
             Else
-                req = req & pronom(i) & vbTab & radical.Text & terminaison(i) & vbCrLf
+                texte = texte & pronom(i) & vbTab & radical.Text & terminaison(i) & vbCrLf
             End If
         Next i
-        Conjugaison.Text = req
+        Conjugaison.Text = texte
         ' La procedure du souligné
         i = 1
         While i <> 0
@@ -181,7 +181,7 @@ Public Class TroisiemeVaincre
         ' Always "j'" because every auxiliary form of avoir starts with a vowel.
         Dim pronomCompose() As String = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
         Dim j As Integer
-        Dim req As String
+        Dim texte As String
         Dim radical2 As String
         terminaison(0) = "ai "
         terminaison(1) = "as "
@@ -189,11 +189,11 @@ Public Class TroisiemeVaincre
         terminaison(3) = "avons "
         terminaison(4) = "avez "
         terminaison(5) = "ont "
-        req = ""
+        texte = ""
         For i = 0 To 5
-            req = req & pronomCompose(i) & vbTab & terminaison(i) & participe.Text & vbCrLf
+            texte = texte & pronomCompose(i) & vbTab & terminaison(i) & participe.Text & vbCrLf
         Next i
-        Conjugaison.Text = req
+        Conjugaison.Text = texte
         'On ecrit le souligne
         j = 1
         For i = 0 To 5
@@ -215,7 +215,7 @@ Public Class TroisiemeVaincre
         Dim terminaison(5) As String
         Dim pronomCompose() As String = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
         Dim j As Integer
-        Dim req As String
+        Dim texte As String
         Dim radical2 As String
         terminaison(0) = "avais "
         terminaison(1) = "avais "
@@ -223,11 +223,11 @@ Public Class TroisiemeVaincre
         terminaison(3) = "avions "
         terminaison(4) = "aviez "
         terminaison(5) = "avaient "
-        req = ""
+        texte = ""
         For i = 0 To 5
-            req = req & pronomCompose(i) & vbTab & terminaison(i) & participe.Text & vbCrLf
+            texte = texte & pronomCompose(i) & vbTab & terminaison(i) & participe.Text & vbCrLf
         Next i
-        Conjugaison.Text = req
+        Conjugaison.Text = texte
         'On ecrit le souligne
         j = 1
         For i = 0 To 5
@@ -245,7 +245,7 @@ Public Class TroisiemeVaincre
         Dim terminaison(5) As String
         Dim pronomCompose() As String = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
         Dim j As Integer
-        Dim req As String
+        Dim texte As String
         Dim radical2 As String
         terminaison(0) = "eus "
         terminaison(1) = "eus "
@@ -253,11 +253,11 @@ Public Class TroisiemeVaincre
         terminaison(3) = "eûmes "
         terminaison(4) = "eûtes "
         terminaison(5) = "eurent "
-        req = ""
+        texte = ""
         For i = 0 To 5
-            req = req & pronomCompose(i) & vbTab & terminaison(i) & participe.Text & vbCrLf
+            texte = texte & pronomCompose(i) & vbTab & terminaison(i) & participe.Text & vbCrLf
         Next i
-        Conjugaison.Text = req
+        Conjugaison.Text = texte
         'On ecrit le souligne
         j = 1
         For i = 0 To 5
@@ -275,7 +275,7 @@ Public Class TroisiemeVaincre
         Dim terminaison(5) As String
         Dim pronomCompose() As String = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
         Dim j As Integer
-        Dim req As String
+        Dim texte As String
         Dim radical2 As String
         terminaison(0) = "aurai "
         terminaison(1) = "auras "
@@ -283,11 +283,11 @@ Public Class TroisiemeVaincre
         terminaison(3) = "aurons "
         terminaison(4) = "aurez "
         terminaison(5) = "auront "
-        req = ""
+        texte = ""
         For i = 0 To 5
-            req = req & pronomCompose(i) & vbTab & terminaison(i) & participe.Text & vbCrLf
+            texte = texte & pronomCompose(i) & vbTab & terminaison(i) & participe.Text & vbCrLf
         Next i
-        Conjugaison.Text = req
+        Conjugaison.Text = texte
         'On ecrit le souligne
         j = 1
         For i = 0 To 5

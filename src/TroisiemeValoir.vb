@@ -18,19 +18,19 @@ Public Class TroisiemeValoir
         ' Every ending is padded to the same width (4 here) so that the colouring loop can use a
         ' fixed offset back from each line end.
         Dim voyelle As String() = {"ux  ", "ux  ", "ut  ", "lons", "lez ", "lent"}
-        Dim nombre As String
-        nombre = ""
+        Dim texte As String
+        texte = ""
         Dim i As Integer
         For i = 0 To 5
             ' Only the first person singular elides, and only for a, e, i, o, u or é. For example,
             ' "équivaloir" gives "j'".
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                nombre = nombre & pronom(6) & vbTab & radical.Text & voyelle(i) & vbNewLine
+                texte = texte & pronom(6) & vbTab & radical.Text & voyelle(i) & vbNewLine
             Else
-                nombre = nombre & pronom(i) & vbTab & radical.Text & voyelle(i) & vbNewLine
+                texte = texte & pronom(i) & vbTab & radical.Text & voyelle(i) & vbNewLine
             End If
         Next i
-        Conjugaison.Text = nombre
+        Conjugaison.Text = texte
         Dim position As Integer
         position = 1
         ' The loop relies on the box holding each line end as a single LF. For a LF at 1-based
@@ -49,17 +49,17 @@ Public Class TroisiemeValoir
 
         ' These endings are padded to 6 characters, which matches Select(position - 7, 6) below.
         Dim voyelle As String() = {"lais  ", "lais  ", "lait  ", "lions ", "liez  ", "laient"}
-        Dim nombre As String
-        nombre = ""
+        Dim texte As String
+        texte = ""
         Dim i As Integer
         For i = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                nombre = nombre & pronom(6) & vbTab & radical.Text & voyelle(i) & vbNewLine
+                texte = texte & pronom(6) & vbTab & radical.Text & voyelle(i) & vbNewLine
             Else
-                nombre = nombre & pronom(i) & vbTab & radical.Text & voyelle(i) & vbNewLine
+                texte = texte & pronom(i) & vbTab & radical.Text & voyelle(i) & vbNewLine
             End If
         Next i
-        Conjugaison.Text = nombre
+        Conjugaison.Text = texte
         Dim position As Integer
         position = 1
         While position
@@ -74,17 +74,17 @@ Public Class TroisiemeValoir
     Private Sub futur_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles futur.Click
 
         Dim voyelle As String() = {"udrai ", "udras ", "udra  ", "udrons", "udrez ", "udront"}
-        Dim nombre As String
-        nombre = ""
+        Dim texte As String
+        texte = ""
         Dim i As Integer
         For i = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                nombre = nombre & pronom(6) & vbTab & radical.Text & voyelle(i) & vbNewLine
+                texte = texte & pronom(6) & vbTab & radical.Text & voyelle(i) & vbNewLine
             Else
-                nombre = nombre & pronom(i) & vbTab & radical.Text & voyelle(i) & vbNewLine
+                texte = texte & pronom(i) & vbTab & radical.Text & voyelle(i) & vbNewLine
             End If
         Next i
-        Conjugaison.Text = nombre
+        Conjugaison.Text = texte
         Dim position As Integer
         position = 1
         While position
@@ -102,13 +102,13 @@ Public Class TroisiemeValoir
         ' The imperative has no pronoun, so each line holds only the verb form, for example
         ' "valons".
         Dim voyelle As String() = {"ux  ", "lons", "lez "}
-        Dim nombre As String
-        nombre = ""
+        Dim texte As String
+        texte = ""
         Dim i As Integer
         For i = 0 To 2
-            nombre = nombre & radical.Text & voyelle(i) & vbNewLine
+            texte = texte & radical.Text & voyelle(i) & vbNewLine
         Next i
-        Conjugaison.Text = nombre
+        Conjugaison.Text = texte
         Dim position As Integer
         position = 1
         While position
@@ -126,19 +126,19 @@ Public Class TroisiemeValoir
 
 
         Dim voyelle As String() = {"lus   ", "lus   ", "lut   ", "lûmes ", "lûtes ", "lurent"}
-        Dim nombre As String
+        Dim texte As String
         Dim radicalsimple As String
         radicalsimple = radical.Text.Substring(0, Len(radical.Text) - 1)
-        nombre = ""
+        texte = ""
         Dim i As Integer
         For i = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                nombre = nombre & pronom(6) & vbTab & radical.Text & voyelle(i) & vbNewLine
+                texte = texte & pronom(6) & vbTab & radical.Text & voyelle(i) & vbNewLine
             Else
-                nombre = nombre & pronom(i) & vbTab & radical.Text & voyelle(i) & vbNewLine
+                texte = texte & pronom(i) & vbTab & radical.Text & voyelle(i) & vbNewLine
             End If
         Next i
-        Conjugaison.Text = nombre
+        Conjugaison.Text = texte
         Dim position As Integer
         position = 1
         While position
@@ -160,13 +160,13 @@ Public Class TroisiemeValoir
         ' starts with a vowel.
         Dim pronom As String() = {"j' 		", "tu 		", "il, elle, on ", "nous 	", "vous 	", "ils, elles 	"}
 
-        Dim nombre As String
-        nombre = ""
+        Dim texte As String
+        texte = ""
         Dim i As Integer
         For i = 0 To 5
-            nombre = nombre & pronom(i) & vbTab & voyelle(i) & participe.Text & vbNewLine
+            texte = texte & pronom(i) & vbTab & voyelle(i) & participe.Text & vbNewLine
         Next i
-        Conjugaison.Text = nombre
+        Conjugaison.Text = texte
         Dim position As Integer
         position = 1
         Dim longueur As Integer
@@ -189,13 +189,13 @@ Public Class TroisiemeValoir
         Dim voyelle As String() = {"avais ", "avais ", "avait ", "avions ", "aviez ", "avaient "}
         Dim pronom As String() = {"j' 		", "tu 		", "il, elle, on ", "nous 	", "vous 	", "ils, elles 	"}
 
-        Dim nombre As String
-        nombre = ""
+        Dim texte As String
+        texte = ""
         Dim i As Integer
         For i = 0 To 5
-            nombre = nombre & pronom(i) & vbTab & voyelle(i) & participe.Text & vbNewLine
+            texte = texte & pronom(i) & vbTab & voyelle(i) & participe.Text & vbNewLine
         Next i
-        Conjugaison.Text = nombre
+        Conjugaison.Text = texte
         Dim position As Integer
         position = 1
         Dim longueur As Integer
@@ -215,13 +215,13 @@ Public Class TroisiemeValoir
         Dim voyelle As String() = {"eus ", "eus ", "eut ", "eûmes ", "eûtes ", "eurent "}
         Dim pronom As String() = {"j' 		", "tu 		", "il, elle, on ", "nous 	", "vous 	", "ils, elles 	"}
 
-        Dim nombre As String
-        nombre = ""
+        Dim texte As String
+        texte = ""
         Dim i As Integer
         For i = 0 To 5
-            nombre = nombre & pronom(i) & vbTab & voyelle(i) & participe.Text & vbNewLine
+            texte = texte & pronom(i) & vbTab & voyelle(i) & participe.Text & vbNewLine
         Next i
-        Conjugaison.Text = nombre
+        Conjugaison.Text = texte
         Dim position As Integer
         position = 1
         Dim longueur As Integer
@@ -240,13 +240,13 @@ Public Class TroisiemeValoir
         Dim voyelle As String() = {"aurai ", "auras ", "aura ", "aurons ", "aurez ", "auront "}
         Dim pronom As String() = {"j' 		", "tu 		", "il, elle, on ", "nous 	", "vous 	", "ils, elles 	"}
 
-        Dim nombre As String
-        nombre = ""
+        Dim texte As String
+        texte = ""
         Dim i As Integer
         For i = 0 To 5
-            nombre = nombre & pronom(i) & vbTab & voyelle(i) & participe.Text & vbNewLine
+            texte = texte & pronom(i) & vbTab & voyelle(i) & participe.Text & vbNewLine
         Next i
-        Conjugaison.Text = nombre
+        Conjugaison.Text = texte
         Dim position As Integer
         position = 1
         Dim longueur As Integer

@@ -14,7 +14,7 @@ Public Class TroisiemeVivre
     Private Sub present_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles present.Click
 
         Dim terminaisons(5) As String
-        Dim preche As String
+        Dim texte As String
         ' Every ending is padded with spaces to five characters because the colouring loop below
         ' selects a fixed width before each line break.
         terminaisons(0) = "is   "
@@ -24,22 +24,22 @@ Public Class TroisiemeVivre
         terminaisons(4) = "ivez "
         terminaisons(5) = "ivent"
 
-        preche = ""
+        texte = ""
         Dim m As Integer = 0
         While m <= 5
 
             ' Only the first person elides, so the test also needs m = 0. "é" is listed with the
             ' vowels so that a verb starting with it still gets "j'".
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And m = 0 Then
-                preche = preche & pronom(6) & ChrW(9) & radical.Text & terminaisons(m) & vbNewLine
+                texte = texte & pronom(6) & ChrW(9) & radical.Text & terminaisons(m) & vbNewLine
             Else
 
-                preche = preche & pronom(m) & ChrW(9) & radical.Text & terminaisons(m) & vbNewLine
+                texte = texte & pronom(m) & ChrW(9) & radical.Text & terminaisons(m) & vbNewLine
             End If
             m = m + 1
 
         End While
-        Conjugaison.Text = preche
+        Conjugaison.Text = texte
         Dim chaine As Integer = 1
         ' These offsets assume the RichTextBox gives back each line break as a single Chr(10). For
         ' "je \t\t\tvis   ", InStr counts from 1 and finds the line feed at 13, so Select(7, 5)
@@ -56,7 +56,7 @@ Public Class TroisiemeVivre
     Private Sub imparfait_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles imparfait.Click
 
         Dim terminaisons(5) As String
-        Dim preche As String
+        Dim texte As String
         ' These are padded to seven characters to match Select(chaine - 8, 7).
         terminaisons(0) = "ivais  "
         terminaisons(1) = "ivais  "
@@ -65,20 +65,20 @@ Public Class TroisiemeVivre
         terminaisons(4) = "iviez  "
         terminaisons(5) = "ivaient"
 
-        preche = ""
+        texte = ""
         Dim m As Integer = 0
         While m <= 5
 
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And m = 0 Then
-                preche = preche & pronom(6) & ChrW(9) & radical.Text & terminaisons(m) & vbNewLine
+                texte = texte & pronom(6) & ChrW(9) & radical.Text & terminaisons(m) & vbNewLine
             Else
 
-                preche = preche & pronom(m) & ChrW(9) & radical.Text & terminaisons(m) & vbNewLine
+                texte = texte & pronom(m) & ChrW(9) & radical.Text & terminaisons(m) & vbNewLine
             End If
             m = m + 1
 
         End While
-        Conjugaison.Text = preche
+        Conjugaison.Text = texte
         Dim chaine As Integer = 1
         While (chaine <> 0)
             chaine = InStr(chaine + 1, Conjugaison.Text, Chr(10))
@@ -91,7 +91,7 @@ Public Class TroisiemeVivre
     Private Sub futur_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles futur.Click
 
         Dim terminaisons(5) As String
-        Dim preche As String
+        Dim texte As String
         ' These are padded to six characters to match Select(chaine - 7, 6).
         terminaisons(0) = "ivrai "
         terminaisons(1) = "ivras "
@@ -100,20 +100,20 @@ Public Class TroisiemeVivre
         terminaisons(4) = "ivrez "
         terminaisons(5) = "ivront"
 
-        preche = ""
+        texte = ""
         Dim m As Integer = 0
         While m <= 5
 
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And m = 0 Then
-                preche = preche & pronom(6) & ChrW(9) & radical.Text & terminaisons(m) & vbNewLine
+                texte = texte & pronom(6) & ChrW(9) & radical.Text & terminaisons(m) & vbNewLine
             Else
 
-                preche = preche & pronom(m) & ChrW(9) & radical.Text & terminaisons(m) & vbNewLine
+                texte = texte & pronom(m) & ChrW(9) & radical.Text & terminaisons(m) & vbNewLine
             End If
             m = m + 1
 
         End While
-        Conjugaison.Text = preche
+        Conjugaison.Text = texte
         Dim chaine As Integer = 1
         While (chaine <> 0)
             chaine = InStr(chaine + 1, Conjugaison.Text, Chr(10))
@@ -125,21 +125,21 @@ Public Class TroisiemeVivre
 
     Private Sub imperatif_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles imperatif.Click
         Dim terminaisons(2) As String
-        Dim preche As String
+        Dim texte As String
         terminaisons(0) = "is   "
         terminaisons(1) = "ivons"
         terminaisons(2) = "ivez "
 
 
-        preche = ""
+        texte = ""
         Dim m As Integer = 0
         While m <= 2
             ' The imperative has no pronoun column, so each line holds only the stem and the
             ' ending. The five-character width still matches Select(chaine - 6, 5).
-            preche = preche & radical.Text & terminaisons(m) & vbNewLine
+            texte = texte & radical.Text & terminaisons(m) & vbNewLine
             m = m + 1
         End While
-        Conjugaison.Text = preche
+        Conjugaison.Text = texte
         Dim chaine As Integer = 1
         While (chaine <> 0)
             chaine = InStr(chaine + 1, Conjugaison.Text, Chr(10))
@@ -152,7 +152,7 @@ Public Class TroisiemeVivre
     Private Sub PasseSimple_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasseSimple.Click
 
         Dim terminaisons(5) As String
-        Dim preche As String
+        Dim texte As String
         Dim r As String = radical.Text.Substring(0, Len(radical.Text) - 1)
         ' The "é" of "vécu" belongs to these endings, so each form is radical.Text plus the
         ' ending, and "v" gives "vécus". They are padded to seven characters to match
@@ -164,18 +164,18 @@ Public Class TroisiemeVivre
         terminaisons(4) = "écûtes "
         terminaisons(5) = "écurent"
 
-        preche = ""
+        texte = ""
         Dim m As Integer = 0
         While m <= 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And m = 0 Then
-                preche = preche & pronom(6) & ChrW(9) & radical.Text & terminaisons(m) & vbNewLine
+                texte = texte & pronom(6) & ChrW(9) & radical.Text & terminaisons(m) & vbNewLine
             Else
 
-                preche = preche & pronom(m) & ChrW(9) & radical.Text & terminaisons(m) & vbNewLine
+                texte = texte & pronom(m) & ChrW(9) & radical.Text & terminaisons(m) & vbNewLine
             End If
             m = m + 1
         End While
-        Conjugaison.Text = preche
+        Conjugaison.Text = texte
         Dim chaine As Integer = 1
         While (chaine <> 0)
             chaine = InStr(chaine + 1, Conjugaison.Text, Chr(10))
@@ -187,7 +187,7 @@ Public Class TroisiemeVivre
 
     Private Sub PasseCompose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasseCompose.Click
         Dim auxiliaires(5) As String
-        Dim preche As String
+        Dim texte As String
         Dim pronoms(5) As String
         Dim longueur As Integer
         auxiliaires(0) = "ai "
@@ -206,13 +206,13 @@ Public Class TroisiemeVivre
         pronoms(4) = "vous " & ChrW(9)
         pronoms(5) = "ils, elles " & ChrW(9)
 
-        preche = ""
+        texte = ""
         Dim m As Integer = 0
         While m <= 5
-            preche = preche & pronoms(m) & ChrW(9) & auxiliaires(m) & participe.Text & vbNewLine
+            texte = texte & pronoms(m) & ChrW(9) & auxiliaires(m) & participe.Text & vbNewLine
             m = m + 1
         End While
-        Conjugaison.Text = preche
+        Conjugaison.Text = texte
         Dim chaine As Integer = 1
         Dim auxiliaire As Integer = 0
         ' Each auxiliary is searched for after the previous match, so identical forms, such as
@@ -230,7 +230,7 @@ Public Class TroisiemeVivre
     'PARTICIPE PASSE
     Private Sub PlusParfait_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PlusParfait.Click
         Dim auxiliaires(5) As String
-        Dim preche As String
+        Dim texte As String
         Dim pronoms(5) As String
         Dim longueur As Integer
         auxiliaires(0) = "avais "
@@ -247,13 +247,13 @@ Public Class TroisiemeVivre
         pronoms(4) = "vous " & ChrW(9)
         pronoms(5) = "ils, elles " & ChrW(9)
 
-        preche = ""
+        texte = ""
         Dim m As Integer = 0
         While m <= 5
-            preche = preche & pronoms(m) & ChrW(9) & auxiliaires(m) & participe.Text & vbNewLine
+            texte = texte & pronoms(m) & ChrW(9) & auxiliaires(m) & participe.Text & vbNewLine
             m = m + 1
         End While
-        Conjugaison.Text = preche
+        Conjugaison.Text = texte
         Dim chaine As Integer = 1
         Dim auxiliaire As Integer = 0
         While (auxiliaire <= 5)
@@ -269,7 +269,7 @@ Public Class TroisiemeVivre
     Private Sub PasseAnterieur_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
         Handles PasseAnterieur.Click
         Dim auxiliaires(5) As String
-        Dim preche As String
+        Dim texte As String
         Dim pronoms(5) As String
         Dim longueur As Integer
         auxiliaires(0) = "eus "
@@ -286,13 +286,13 @@ Public Class TroisiemeVivre
         pronoms(4) = "vous " & ChrW(9)
         pronoms(5) = "ils, elles " & ChrW(9)
 
-        preche = ""
+        texte = ""
         Dim m As Integer = 0
         While m <= 5
-            preche = preche & pronoms(m) & ChrW(9) & auxiliaires(m) & participe.Text & vbNewLine
+            texte = texte & pronoms(m) & ChrW(9) & auxiliaires(m) & participe.Text & vbNewLine
             m = m + 1
         End While
-        Conjugaison.Text = preche
+        Conjugaison.Text = texte
         Dim chaine As Integer = 1
         Dim auxiliaire As Integer = 0
         While (auxiliaire <= 5)
@@ -310,7 +310,7 @@ Public Class TroisiemeVivre
     Private Sub FuturAnterieur_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
         Handles FuturAnterieur.Click
         Dim auxiliaires(5) As String
-        Dim preche As String
+        Dim texte As String
         Dim pronoms(5) As String
         Dim longueur As Integer
         auxiliaires(0) = "aurai "
@@ -327,13 +327,13 @@ Public Class TroisiemeVivre
         pronoms(4) = "vous " & ChrW(9)
         pronoms(5) = "ils, elles " & ChrW(9)
 
-        preche = ""
+        texte = ""
         Dim m As Integer = 0
         While m <= 5
-            preche = preche & pronoms(m) & ChrW(9) & auxiliaires(m) & participe.Text & vbNewLine
+            texte = texte & pronoms(m) & ChrW(9) & auxiliaires(m) & participe.Text & vbNewLine
             m = m + 1
         End While
-        Conjugaison.Text = preche
+        Conjugaison.Text = texte
         Dim chaine As Integer = 1
         Dim auxiliaire As Integer = 0
         While (auxiliaire <= 5)
