@@ -11,16 +11,16 @@ Public Class TroisiemeAsseoir2
         Dim texte As String
         ' Every ending is padded to 5 characters so the fixed-width colouring below covers exactly
         ' the ending. Keep that width if an ending changes.
-        Dim pronomC As String() = {"ieds ", "ieds ", "ied  ", "eyons", "eyez ", "eyent"}
+        Dim terminaison As String() = {"ieds ", "ieds ", "ied  ", "eyons", "eyez ", "eyent"}
 
         texte = ""
         For e1 As Integer = 0 To 5
             ' Only the first person singular takes the elided pronoun, and only when the
             ' infinitive starts with one of these letters. "h" is not in the list.
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And e1 = 0 Then
-                texte = texte & pronom(6) & vbTab & radical.Text & pronomC(e1) & vbNewLine
+                texte = texte & pronom(6) & vbTab & radical.Text & terminaison(e1) & vbNewLine
             Else
-                texte = texte & pronom(e1) & vbTab & radical.Text & pronomC(e1) & vbNewLine
+                texte = texte & pronom(e1) & vbTab & radical.Text & terminaison(e1) & vbNewLine
             End If
         Next
         Conjugaison.Text = texte
@@ -41,14 +41,14 @@ Public Class TroisiemeAsseoir2
     Private Sub imparfait_Click(sender As Object, e As EventArgs) Handles imparfait.Click
         Dim texte As String
         ' Padded to 7 characters, the length of "eyaient", to match Select(position - 8, 7).
-        Dim pronomC As String() = {"eyais  ", "eyais  ", "eyait  ", "eyions ", "eyiez  ", "eyaient"}
+        Dim terminaison As String() = {"eyais  ", "eyais  ", "eyait  ", "eyions ", "eyiez  ", "eyaient"}
 
         texte = ""
         For e1 As Integer = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And e1 = 0 Then
-                texte = texte & pronom(6) & vbTab & radical.Text & pronomC(e1) & vbNewLine
+                texte = texte & pronom(6) & vbTab & radical.Text & terminaison(e1) & vbNewLine
             Else
-                texte = texte & pronom(e1) & vbTab & radical.Text & pronomC(e1) & vbNewLine
+                texte = texte & pronom(e1) & vbTab & radical.Text & terminaison(e1) & vbNewLine
             End If
         Next
         Conjugaison.Text = texte
@@ -66,14 +66,14 @@ Public Class TroisiemeAsseoir2
     Private Sub futur_Click(sender As Object, e As EventArgs) Handles futur.Click
         Dim texte As String
         ' Padded to 6 characters to match Select(position - 7, 6).
-        Dim pronomC As String() = {"iérai ", "iéras ", "iéra  ", "iérons", "iérez ", "iéront"}
+        Dim terminaison As String() = {"iérai ", "iéras ", "iéra  ", "iérons", "iérez ", "iéront"}
 
         texte = ""
         For e1 As Integer = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And e1 = 0 Then
-                texte = texte & pronom(6) & vbTab & radical.Text & pronomC(e1) & vbNewLine
+                texte = texte & pronom(6) & vbTab & radical.Text & terminaison(e1) & vbNewLine
             Else
-                texte = texte & pronom(e1) & vbTab & radical.Text & pronomC(e1) & vbNewLine
+                texte = texte & pronom(e1) & vbTab & radical.Text & terminaison(e1) & vbNewLine
             End If
         Next
         Conjugaison.Text = texte
@@ -90,12 +90,12 @@ Public Class TroisiemeAsseoir2
 
     Private Sub imperatif_Click(sender As Object, e As EventArgs) Handles imperatif.Click
         Dim texte As String
-        Dim pronomC As String() = {"ieds ", "eyons", "eyez "}
+        Dim terminaison As String() = {"ieds ", "eyons", "eyez "}
 
         texte = ""
         ' The imperative has no pronoun and only the tu, nous and vous forms.
         For e1 As Integer = 0 To 2
-            texte = texte & radical.Text & pronomC(e1) & vbNewLine
+            texte = texte & radical.Text & terminaison(e1) & vbNewLine
         Next
         Conjugaison.Text = texte
 
@@ -112,16 +112,16 @@ Public Class TroisiemeAsseoir2
     Private Sub PasseSimple_Click(sender As Object, e As EventArgs) Handles PasseSimple.Click
         Dim radical2 As String
         Dim texte As String
-        Dim pronomC As String() = {"is   ", "is   ", "it   ", "îmes ", "îtes ", "irent"}
+        Dim terminaison As String() = {"is   ", "is   ", "it   ", "îmes ", "îtes ", "irent"}
 
         radical2 = radical.Text.Substring(0, Len(radical.Text) - 1)
 
         texte = ""
         For e1 As Integer = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And e1 = 0 Then
-                texte = texte & pronom(6) & vbTab & radical.Text & pronomC(e1) & vbNewLine
+                texte = texte & pronom(6) & vbTab & radical.Text & terminaison(e1) & vbNewLine
             Else
-                texte = texte & pronom(e1) & vbTab & radical.Text & pronomC(e1) & vbNewLine
+                texte = texte & pronom(e1) & vbTab & radical.Text & terminaison(e1) & vbNewLine
             End If
         Next
         Conjugaison.Text = texte
@@ -141,14 +141,14 @@ Public Class TroisiemeAsseoir2
         Dim texte As String
         ' Each auxiliary keeps its trailing space so that "a " cannot match the start of the
         ' participle "assis" on the line above.
-        Dim pronomC As String() = {"ai ", "as ", "a ", "avons ", "avez ", "ont "}
+        Dim terminaison As String() = {"ai ", "as ", "a ", "avons ", "avez ", "ont "}
         ' Always "j'", since every auxiliary here starts with a vowel.
         Dim pronomD As String() = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
 
 
         texte = ""
         For e1 As Integer = 0 To 5
-            texte = texte & pronomD(e1) & vbTab & pronomC(e1) & participe.Text & vbNewLine
+            texte = texte & pronomD(e1) & vbTab & terminaison(e1) & participe.Text & vbNewLine
         Next
 
         Conjugaison.Text = texte
@@ -158,8 +158,8 @@ Public Class TroisiemeAsseoir2
         For e1 As Integer = 0 To 5
             ' The search resumes just after the previous auxiliary, so each auxiliary is found on
             ' its own line, in order.
-            position = InStr(position + 1, Conjugaison.Text, pronomC(e1))
-            ligne = pronomC(e1).Length
+            position = InStr(position + 1, Conjugaison.Text, terminaison(e1))
+            ligne = terminaison(e1).Length
             Conjugaison.Select(position - 1, ligne)
             Conjugaison.SelectionColor = Color.Blue
         Next
@@ -168,12 +168,12 @@ Public Class TroisiemeAsseoir2
 
     Private Sub PlusParfait_Click(sender As Object, e As EventArgs) Handles PlusParfait.Click
         Dim texte As String
-        Dim pronomC As String() = {"avais ", "avais ", "avait ", "avions ", "aviez ", "avaient "}
+        Dim terminaison As String() = {"avais ", "avais ", "avait ", "avions ", "aviez ", "avaient "}
         Dim pronomD As String() = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
 
         texte = ""
         For e1 As Integer = 0 To 5
-            texte = texte & pronomD(e1) & vbTab & pronomC(e1) & participe.Text & vbNewLine
+            texte = texte & pronomD(e1) & vbTab & terminaison(e1) & participe.Text & vbNewLine
         Next
 
         Conjugaison.Text = texte
@@ -181,8 +181,8 @@ Public Class TroisiemeAsseoir2
         Dim position As Integer = 1
         Dim ligne As Integer
         For e1 As Integer = 0 To 5
-            position = InStr(position + 1, Conjugaison.Text, pronomC(e1))
-            ligne = pronomC(e1).Length
+            position = InStr(position + 1, Conjugaison.Text, terminaison(e1))
+            ligne = terminaison(e1).Length
             Conjugaison.Select(position - 1, ligne)
             Conjugaison.SelectionColor = Color.Blue
         Next
@@ -191,12 +191,12 @@ Public Class TroisiemeAsseoir2
 
     Private Sub PasseAnterieur_Click(sender As Object, e As EventArgs) Handles PasseAnterieur.Click
         Dim texte As String
-        Dim pronomC As String() = {"eus ", "eus ", "eut ", "eûmes ", "eûtes ", "eurent "}
+        Dim terminaison As String() = {"eus ", "eus ", "eut ", "eûmes ", "eûtes ", "eurent "}
         Dim pronomD As String() = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
 
         texte = ""
         For e1 As Integer = 0 To 5
-            texte = texte & pronomD(e1) & vbTab & pronomC(e1) & participe.Text & vbNewLine
+            texte = texte & pronomD(e1) & vbTab & terminaison(e1) & participe.Text & vbNewLine
         Next
 
         Conjugaison.Text = texte
@@ -204,8 +204,8 @@ Public Class TroisiemeAsseoir2
         Dim position As Integer = 1
         Dim ligne As Integer
         For e1 As Integer = 0 To 5
-            position = InStr(position + 1, Conjugaison.Text, pronomC(e1))
-            ligne = pronomC(e1).Length
+            position = InStr(position + 1, Conjugaison.Text, terminaison(e1))
+            ligne = terminaison(e1).Length
             Conjugaison.Select(position - 1, ligne)
             Conjugaison.SelectionColor = Color.Blue
         Next
@@ -215,12 +215,12 @@ Public Class TroisiemeAsseoir2
     Private Sub FuturAnterieur_Click(sender As Object, e As EventArgs) Handles FuturAnterieur.Click
 
         Dim texte As String
-        Dim pronomC As String() = {"aurai ", "auras ", "aura ", "aurons ", "aurez ", "auront "}
+        Dim terminaison As String() = {"aurai ", "auras ", "aura ", "aurons ", "aurez ", "auront "}
         Dim pronomD As String() = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
 
         texte = ""
         For e1 As Integer = 0 To 5
-            texte = texte & pronomD(e1) & vbTab & pronomC(e1) & participe.Text & vbNewLine
+            texte = texte & pronomD(e1) & vbTab & terminaison(e1) & participe.Text & vbNewLine
         Next
 
         Conjugaison.Text = texte
@@ -228,8 +228,8 @@ Public Class TroisiemeAsseoir2
         Dim position As Integer = 1
         Dim ligne As Integer
         For e1 As Integer = 0 To 5
-            position = InStr(position + 1, Conjugaison.Text, pronomC(e1))
-            ligne = pronomC(e1).Length
+            position = InStr(position + 1, Conjugaison.Text, terminaison(e1))
+            ligne = terminaison(e1).Length
             Conjugaison.Select(position - 1, ligne)
             Conjugaison.SelectionColor = Color.Blue
         Next

@@ -10,15 +10,15 @@ Public Class TroisiemeBouillir
     Private Sub present_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles present.Click
         ' The singular endings go straight onto the stem ("bou" + "s" = "bous"). Every ending is
         ' padded to six characters for the colouring step.
-        Dim pronoms() As String = {"s     ", "s     ", "t     ", "illons", "illez ", "illent"}
+        Dim terminaison() As String = {"s     ", "s     ", "t     ", "illons", "illez ", "illent"}
         Dim texte As String = ""
         For i = 0 To 5
             ' Only the first person elides, and only before these lowercase letters; the
             ' comparison is case-sensitive.
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                texte = texte + pronom(6) + Chr(9) + radical.Text + pronoms(i) + Chr(13) + Chr(10)
+                texte = texte + pronom(6) + Chr(9) + radical.Text + terminaison(i) + Chr(13) + Chr(10)
             Else
-                texte = texte + pronom(i) + Chr(9) + radical.Text + pronoms(i) + Chr(13) + Chr(10)
+                texte = texte + pronom(i) + Chr(9) + radical.Text + terminaison(i) + Chr(13) + Chr(10)
             End If
         Next
         Conjugaison.Text = texte
@@ -39,13 +39,13 @@ Public Class TroisiemeBouillir
     End Sub
 
     Private Sub imparfait_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles imparfait.Click
-        Dim pronoms() As String = {"illais  ", "illais  ", "illait  ", "illions ", "illiez  ", "illaient"}
+        Dim terminaison() As String = {"illais  ", "illais  ", "illait  ", "illions ", "illiez  ", "illaient"}
         Dim texte As String = ""
         For i = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                texte = texte + pronom(6) + Chr(9) + radical.Text + pronoms(i) + Chr(13) + Chr(10)
+                texte = texte + pronom(6) + Chr(9) + radical.Text + terminaison(i) + Chr(13) + Chr(10)
             Else
-                texte = texte + pronom(i) + Chr(9) + radical.Text + pronoms(i) + Chr(13) + Chr(10)
+                texte = texte + pronom(i) + Chr(9) + radical.Text + terminaison(i) + Chr(13) + Chr(10)
             End If
         Next
         Conjugaison.Text = texte
@@ -62,13 +62,13 @@ Public Class TroisiemeBouillir
     End Sub
 
     Private Sub futur_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles futur.Click
-        Dim pronoms() As String = {"illirai ", "illiras ", "illira  ", "illirons", "illirez ", "illiront"}
+        Dim terminaison() As String = {"illirai ", "illiras ", "illira  ", "illirons", "illirez ", "illiront"}
         Dim texte As String = ""
         For i = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                texte = texte + pronom(6) + Chr(9) + radical.Text + pronoms(i) + Chr(13) + Chr(10)
+                texte = texte + pronom(6) + Chr(9) + radical.Text + terminaison(i) + Chr(13) + Chr(10)
             Else
-                texte = texte + pronom(i) + Chr(9) + radical.Text + pronoms(i) + Chr(13) + Chr(10)
+                texte = texte + pronom(i) + Chr(9) + radical.Text + terminaison(i) + Chr(13) + Chr(10)
             End If
         Next
         Conjugaison.Text = texte
@@ -85,10 +85,10 @@ Public Class TroisiemeBouillir
 
     Private Sub imperatif_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles imperatif.Click
         ' The imperative has three persons and no pronoun column.
-        Dim pronoms() As String = {"s     ", "illons", "illez "}
+        Dim terminaison() As String = {"s     ", "illons", "illez "}
         Dim texte As String = ""
         For i = 0 To 2
-            texte = texte + radical.Text + pronoms(i) + Chr(13) + Chr(10)
+            texte = texte + radical.Text + terminaison(i) + Chr(13) + Chr(10)
         Next
         Conjugaison.Text = texte
         ' mise en couleur
@@ -104,14 +104,14 @@ Public Class TroisiemeBouillir
 
     Private Sub PasseSimple_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasseSimple.Click
         ' The endings go onto the full stem, e.g. "bou" + "illis" = "bouillis".
-        Dim pronoms() As String = {"illis   ", "illis   ", "illit   ", "illîmes ", "illîtes ", "illirent"}
+        Dim terminaison() As String = {"illis   ", "illis   ", "illit   ", "illîmes ", "illîtes ", "illirent"}
         Dim radicalss As String = radical.Text.Substring(0, Len(radical.Text) - 1)
         Dim texte As String = ""
         For i = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                texte = texte + pronom(6) + Chr(9) + radical.Text + pronoms(i) + Chr(13) + Chr(10)
+                texte = texte + pronom(6) + Chr(9) + radical.Text + terminaison(i) + Chr(13) + Chr(10)
             Else
-                texte = texte + pronom(i) + Chr(9) + radical.Text + pronoms(i) + Chr(13) + Chr(10)
+                texte = texte + pronom(i) + Chr(9) + radical.Text + terminaison(i) + Chr(13) + Chr(10)
             End If
         Next
         Conjugaison.Text = texte
@@ -127,13 +127,13 @@ Public Class TroisiemeBouillir
     End Sub
 
     Private Sub PasseCompose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasseCompose.Click
-        Dim pronoms() As String = {"ai ", "as ", "a ", "avons ", "avez ", "ont "}
+        Dim terminaison() As String = {"ai ", "as ", "a ", "avons ", "avez ", "ont "}
         ' This local array hides the class field and always starts with "j' ", since the auxiliary
         ' begins with a vowel.
         Dim pronom() As String = {"j' 		", "tu 		", "il, elle, on ", "nous 	", "vous 	", "ils, elles 	"}
         Dim texte As String = ""
         For i = 0 To 5
-            texte = texte + pronom(i) + Chr(9) + pronoms(i) + participe.Text + Chr(13) + Chr(10)
+            texte = texte + pronom(i) + Chr(9) + terminaison(i) + participe.Text + Chr(13) + Chr(10)
         Next
         Dim depart As Integer
         Conjugaison.Text = texte
@@ -143,19 +143,19 @@ Public Class TroisiemeBouillir
         For i = 0 To 5
             ' Each search starts past the previous match, so the six auxiliaries are found in line
             ' order; - 1 turns InStr's 1-based result into Select's 0-based start.
-            depart = InStr(depart + 1, Conjugaison.Text, pronoms(i))
-            longeur = pronoms(i).Length
+            depart = InStr(depart + 1, Conjugaison.Text, terminaison(i))
+            longeur = terminaison(i).Length
             Conjugaison.Select(depart - 1, longeur)
             Conjugaison.SelectionColor = Color.Blue
         Next
     End Sub
 
     Private Sub PlusParfait_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PlusParfait.Click
-        Dim pronoms() As String = {"avais ", "avais ", "avait ", "avions ", "aviez ", "avaient "}
+        Dim terminaison() As String = {"avais ", "avais ", "avait ", "avions ", "aviez ", "avaient "}
         Dim pronom() As String = {"j' 		", "tu 		", "il, elle, on ", "nous 	", "vous 	", "ils, elles 	"}
         Dim texte As String = ""
         For i = 0 To 5
-            texte = texte + pronom(i) + Chr(9) + pronoms(i) + participe.Text + Chr(13) + Chr(10)
+            texte = texte + pronom(i) + Chr(9) + terminaison(i) + participe.Text + Chr(13) + Chr(10)
         Next
         Dim depart As Integer
         Conjugaison.Text = texte
@@ -163,19 +163,19 @@ Public Class TroisiemeBouillir
         Dim longeur As Integer
         depart = 1
         For i = 0 To 5
-            depart = InStr(depart + 1, Conjugaison.Text, pronoms(i))
-            longeur = pronoms(i).Length
+            depart = InStr(depart + 1, Conjugaison.Text, terminaison(i))
+            longeur = terminaison(i).Length
             Conjugaison.Select(depart - 1, longeur)
             Conjugaison.SelectionColor = Color.Blue
         Next
     End Sub
 
     Private Sub PasseAnterieur_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasseAnterieur.Click
-        Dim pronoms() As String = {"eus ", "eus ", "eut ", "eûmes ", "eûtes ", "eurent "}
+        Dim terminaison() As String = {"eus ", "eus ", "eut ", "eûmes ", "eûtes ", "eurent "}
         Dim pronom() As String = {"j' 		", "tu 		", "il, elle, on ", "nous 	", "vous 	", "ils, elles 	"}
         Dim texte As String = ""
         For i = 0 To 5
-            texte = texte + pronom(i) + Chr(9) + pronoms(i) + participe.Text + Chr(13) + Chr(10)
+            texte = texte + pronom(i) + Chr(9) + terminaison(i) + participe.Text + Chr(13) + Chr(10)
         Next
         Dim depart As Integer
         Conjugaison.Text = texte
@@ -183,19 +183,19 @@ Public Class TroisiemeBouillir
         Dim longeur As Integer
         depart = 1
         For i = 0 To 5
-            depart = InStr(depart + 1, Conjugaison.Text, pronoms(i))
-            longeur = pronoms(i).Length
+            depart = InStr(depart + 1, Conjugaison.Text, terminaison(i))
+            longeur = terminaison(i).Length
             Conjugaison.Select(depart - 1, longeur)
             Conjugaison.SelectionColor = Color.Blue
         Next
     End Sub
 
     Private Sub FuturAnterieur_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FuturAnterieur.Click
-        Dim pronoms() As String = {"aurai ", "auras ", "aura ", "aurons ", "aurez ", "auront "}
+        Dim terminaison() As String = {"aurai ", "auras ", "aura ", "aurons ", "aurez ", "auront "}
         Dim pronom() As String = {"j' 		", "tu 		", "il, elle, on ", "nous 	", "vous 	", "ils, elles 	"}
         Dim texte As String = ""
         For i = 0 To 5
-            texte = texte + pronom(i) + Chr(9) + pronoms(i) + participe.Text + Chr(13) + Chr(10)
+            texte = texte + pronom(i) + Chr(9) + terminaison(i) + participe.Text + Chr(13) + Chr(10)
         Next
         Dim depart As Integer
         Conjugaison.Text = texte
@@ -203,8 +203,8 @@ Public Class TroisiemeBouillir
         Dim longeur As Integer
         depart = 1
         For i = 0 To 5
-            depart = InStr(depart + 1, Conjugaison.Text, pronoms(i))
-            longeur = pronoms(i).Length
+            depart = InStr(depart + 1, Conjugaison.Text, terminaison(i))
+            longeur = terminaison(i).Length
             Conjugaison.Select(depart - 1, longeur)
             Conjugaison.SelectionColor = Color.Blue
         Next

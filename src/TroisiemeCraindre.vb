@@ -19,7 +19,7 @@ Public Class TroisiemeCraindre
 
         ' Endings are padded with spaces to one width (5) so the coloring loop can select a fixed
         ' count before each line break. For example, "crai" & "gnons" gives "craignons".
-        Dim ph() As String = {"ns   ", "ns   ", "nt   ", "gnons", "gnez ", "gnent"}
+        Dim terminaison() As String = {"ns   ", "ns   ", "nt   ", "gnons", "gnez ", "gnent"}
         Dim i As Integer
         Dim Phrase As String
         Dim Dernier As Integer
@@ -28,9 +28,9 @@ Public Class TroisiemeCraindre
         For i = 0 To 5
             ' Elision applies only to the first person singular, hence the i = 0 test.
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                Phrase = Phrase & pronom(6) & vbTab & radical.Text & ph(i) & vbCrLf
+                Phrase = Phrase & pronom(6) & vbTab & radical.Text & terminaison(i) & vbCrLf
             Else
-                Phrase = Phrase & pronom(i) & vbTab & radical.Text & ph(i) & vbCrLf
+                Phrase = Phrase & pronom(i) & vbTab & radical.Text & terminaison(i) & vbCrLf
             End If
         Next
         Conjugaison.Text = Phrase
@@ -50,7 +50,7 @@ Public Class TroisiemeCraindre
 
     Private Sub imparfait_Click(sender As Object, e As EventArgs) Handles imparfait.Click
         ' Padded to 7 characters, matching Select(Dernier - 8, 7) below.
-        Dim ph() As String = {"gnais  ", "gnais  ", "gnait  ", "gnions ", "gniez  ", "gnaient"}
+        Dim terminaison() As String = {"gnais  ", "gnais  ", "gnait  ", "gnions ", "gniez  ", "gnaient"}
         Dim i As Integer
         Dim Phrase As String
         Dim Dernier As Integer
@@ -58,9 +58,9 @@ Public Class TroisiemeCraindre
         Phrase = ""
         For i = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                Phrase = Phrase & pronom(6) & vbTab & radical.Text & ph(i) & vbCrLf
+                Phrase = Phrase & pronom(6) & vbTab & radical.Text & terminaison(i) & vbCrLf
             Else
-                Phrase = Phrase & pronom(i) & vbTab & radical.Text & ph(i) & vbCrLf
+                Phrase = Phrase & pronom(i) & vbTab & radical.Text & terminaison(i) & vbCrLf
             End If
         Next
 
@@ -78,7 +78,7 @@ Public Class TroisiemeCraindre
 
     Private Sub futur_Click(sender As Object, e As EventArgs) Handles futur.Click
         ' Padded to 6 characters, matching Select(Dernier - 7, 6) below.
-        Dim ph() As String = {"ndrai ", "ndras ", "ndra  ", "ndrons", "ndrez ", "ndront"}
+        Dim terminaison() As String = {"ndrai ", "ndras ", "ndra  ", "ndrons", "ndrez ", "ndront"}
         Dim i As Integer
         Dim Phrase As String
         Dim Dernier As Integer
@@ -86,9 +86,9 @@ Public Class TroisiemeCraindre
         Phrase = ""
         For i = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                Phrase = Phrase & pronom(6) & vbTab & radical.Text & ph(i) & vbCrLf
+                Phrase = Phrase & pronom(6) & vbTab & radical.Text & terminaison(i) & vbCrLf
             Else
-                Phrase = Phrase & pronom(i) & vbTab & radical.Text & ph(i) & vbCrLf
+                Phrase = Phrase & pronom(i) & vbTab & radical.Text & terminaison(i) & vbCrLf
             End If
         Next
 
@@ -107,14 +107,14 @@ Public Class TroisiemeCraindre
     Private Sub imperatif_Click(sender As Object, e As EventArgs) Handles imperatif.Click
         ' The imperative has three persons and no pronoun, so each line is radical plus ending
         ' only.
-        Dim ph() As String = {"ns   ", "gnons", "gnez "}
+        Dim terminaison() As String = {"ns   ", "gnons", "gnez "}
         Dim i As Integer
         Dim Phrase As String
         Dim Dernier As Integer
 
         Phrase = ""
         For i = 0 To 2
-            Phrase = Phrase & radical.Text & ph(i) & vbCrLf
+            Phrase = Phrase & radical.Text & terminaison(i) & vbCrLf
         Next
         Conjugaison.Text = Phrase
 
@@ -132,7 +132,7 @@ Public Class TroisiemeCraindre
     Private Sub PasseSimple_Click(sender As Object, e As EventArgs) Handles PasseSimple.Click
 
         ' Padded to 7 characters, matching Select(Dernier - 8, 7) below.
-        Dim ph() As String = {"gnis   ", "gnis   ", "gnit   ", "gnîmes ", "gnîtes ", "gnirent"}
+        Dim terminaison() As String = {"gnis   ", "gnis   ", "gnit   ", "gnîmes ", "gnîtes ", "gnirent"}
         Dim i As Integer
         Dim Phrase As String
         Dim Dernier As Integer
@@ -144,9 +144,9 @@ Public Class TroisiemeCraindre
         Phrase = ""
         For i = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                Phrase = Phrase & pronom(6) & vbTab & radical.Text & ph(i) & vbCrLf
+                Phrase = Phrase & pronom(6) & vbTab & radical.Text & terminaison(i) & vbCrLf
             Else
-                Phrase = Phrase & pronom(i) & vbTab & radical.Text & ph(i) & vbCrLf
+                Phrase = Phrase & pronom(i) & vbTab & radical.Text & terminaison(i) & vbCrLf
             End If
         Next
 
@@ -164,7 +164,7 @@ Public Class TroisiemeCraindre
     End Sub
 
     Private Sub PasseCompose_Click(sender As Object, e As EventArgs) Handles PasseCompose.Click
-        Dim ph() As String = {"ai ", "as ", "a ", "avons ", "avez ", "ont "}
+        Dim terminaison() As String = {"ai ", "as ", "a ", "avons ", "avez ", "ont "}
         ' This local list shadows the field. Every auxiliary starts with a vowel, so the first
         ' person is always "j'".
         Dim pronom() As String = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
@@ -174,7 +174,7 @@ Public Class TroisiemeCraindre
 
         Phrase = ""
         For i = 0 To 5
-            Phrase = Phrase & pronom(i) & vbTab & ph(i) & participe.Text & vbCrLf
+            Phrase = Phrase & pronom(i) & vbTab & terminaison(i) & participe.Text & vbCrLf
         Next
 
         Conjugaison.Text = Phrase
@@ -184,15 +184,15 @@ Public Class TroisiemeCraindre
         ' Each search starts past the previous match, so the six auxiliaries are found in line
         ' order. Pos - 1 turns InStr's 1-based result into the 0-based start Select expects.
         For i = 0 To 5
-            Pos = InStr(Pos + 1, Conjugaison.Text, ph(i))
-            Len = ph(i).Length
+            Pos = InStr(Pos + 1, Conjugaison.Text, terminaison(i))
+            Len = terminaison(i).Length
             Conjugaison.Select(Pos - 1, Len)
             Conjugaison.SelectionColor = Color.Blue
         Next
     End Sub
 
     Private Sub PlusParfait_Click(sender As Object, e As EventArgs) Handles PlusParfait.Click
-        Dim ph() As String = {"avais ", "avais ", "avait ", "avions ", "aviez ", "avaient "}
+        Dim terminaison() As String = {"avais ", "avais ", "avait ", "avions ", "aviez ", "avaient "}
         Dim pronom() As String = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
         Dim i As Integer
         Dim Phrase As String
@@ -200,7 +200,7 @@ Public Class TroisiemeCraindre
 
         Phrase = ""
         For i = 0 To 5
-            Phrase = Phrase & pronom(i) & vbTab & ph(i) & participe.Text & vbCrLf
+            Phrase = Phrase & pronom(i) & vbTab & terminaison(i) & participe.Text & vbCrLf
         Next
 
         Conjugaison.Text = Phrase
@@ -208,15 +208,15 @@ Public Class TroisiemeCraindre
         ' Couleur
         Pos = 1
         For i = 0 To 5
-            Pos = InStr(Pos + 1, Conjugaison.Text, ph(i))
-            Len = ph(i).Length
+            Pos = InStr(Pos + 1, Conjugaison.Text, terminaison(i))
+            Len = terminaison(i).Length
             Conjugaison.Select(Pos - 1, Len)
             Conjugaison.SelectionColor = Color.Blue
         Next
     End Sub
 
     Private Sub PasseAnterieur_Click(sender As Object, e As EventArgs) Handles PasseAnterieur.Click
-        Dim ph() As String = {"eus ", "eus ", "eut ", "eûmes ", "eûtes ", "eurent "}
+        Dim terminaison() As String = {"eus ", "eus ", "eut ", "eûmes ", "eûtes ", "eurent "}
         Dim pronom() As String = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
         Dim i As Integer
         Dim Phrase As String
@@ -224,7 +224,7 @@ Public Class TroisiemeCraindre
 
         Phrase = ""
         For i = 0 To 5
-            Phrase = Phrase & pronom(i) & vbTab & ph(i) & participe.Text & vbCrLf
+            Phrase = Phrase & pronom(i) & vbTab & terminaison(i) & participe.Text & vbCrLf
         Next
 
         Conjugaison.Text = Phrase
@@ -232,15 +232,15 @@ Public Class TroisiemeCraindre
         ' Couleur
         Pos = 1
         For i = 0 To 5
-            Pos = InStr(Pos + 1, Conjugaison.Text, ph(i))
-            Len = ph(i).Length
+            Pos = InStr(Pos + 1, Conjugaison.Text, terminaison(i))
+            Len = terminaison(i).Length
             Conjugaison.Select(Pos - 1, Len)
             Conjugaison.SelectionColor = Color.Blue
         Next
     End Sub
 
     Private Sub FuturAnterieur_Click(sender As Object, e As EventArgs) Handles FuturAnterieur.Click
-        Dim ph() As String = {"aurai ", "auras ", "aura ", "aurons ", "aurez ", "auront "}
+        Dim terminaison() As String = {"aurai ", "auras ", "aura ", "aurons ", "aurez ", "auront "}
         Dim pronom() As String = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
         Dim i As Integer
         Dim Phrase As String
@@ -248,7 +248,7 @@ Public Class TroisiemeCraindre
 
         Phrase = ""
         For i = 0 To 5
-            Phrase = Phrase & pronom(i) & vbTab & ph(i) & participe.Text & vbCrLf
+            Phrase = Phrase & pronom(i) & vbTab & terminaison(i) & participe.Text & vbCrLf
         Next
 
         Conjugaison.Text = Phrase
@@ -256,8 +256,8 @@ Public Class TroisiemeCraindre
         ' Couleur
         Pos = 1
         For i = 0 To 5
-            Pos = InStr(Pos + 1, Conjugaison.Text, ph(i))
-            Len = ph(i).Length
+            Pos = InStr(Pos + 1, Conjugaison.Text, terminaison(i))
+            Len = terminaison(i).Length
             Conjugaison.Select(Pos - 1, Len)
             Conjugaison.SelectionColor = Color.Blue
         Next

@@ -12,15 +12,15 @@ Public Class TroisiemeCroitre
     Private Sub present_Click(sender As Object, e As EventArgs) Handles present.Click
         ' Every ending is padded to 7 characters so the colouring loop can select it at a fixed
         ' offset before each line break.
-        Dim s() As String = {"oîs    ", "oîs    ", "oît    ", "oissons", "oissez ", "oissent"}
+        Dim terminaison() As String = {"oîs    ", "oîs    ", "oît    ", "oissons", "oissez ", "oissent"}
         Dim texte As String = ""
         For i As Integer = 0 To 5
             ' Only "je" elides, so the vowel test matters only for i = 0; "accroître" gives "j'
             ' accrois".
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then      'est-ce que le verbe commence par une voyelle ?
-                texte = texte & pronom(6) & vbTab & radical.Text & s(i) & vbCrLf
+                texte = texte & pronom(6) & vbTab & radical.Text & terminaison(i) & vbCrLf
             Else
-                texte = texte & pronom(i) & vbTab & radical.Text & s(i) & vbCrLf
+                texte = texte & pronom(i) & vbTab & radical.Text & terminaison(i) & vbCrLf
             End If
         Next
         Conjugaison.Text = texte
@@ -39,13 +39,13 @@ Public Class TroisiemeCroitre
 
     Private Sub imparfait_Click(sender As Object, e As EventArgs) Handles imparfait.Click
         ' Padded to 9 characters, which is the width selected at c - 10.
-        Dim s() As String = {"oissais  ", "oissais  ", "oissait  ", "oissions ", "oissiez  ", "oissaient"}
+        Dim terminaison() As String = {"oissais  ", "oissais  ", "oissait  ", "oissions ", "oissiez  ", "oissaient"}
         Dim texte As String = ""
         For i As Integer = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then      'est-ce que le verbe commence par une voyelle ?
-                texte = texte & pronom(6) & vbTab & radical.Text & s(i) & vbCrLf
+                texte = texte & pronom(6) & vbTab & radical.Text & terminaison(i) & vbCrLf
             Else
-                texte = texte & pronom(i) & vbTab & radical.Text & s(i) & vbCrLf
+                texte = texte & pronom(i) & vbTab & radical.Text & terminaison(i) & vbCrLf
             End If
         Next
         Conjugaison.Text = texte
@@ -60,13 +60,13 @@ Public Class TroisiemeCroitre
 
     Private Sub futur_Click(sender As Object, e As EventArgs) Handles futur.Click
         ' Padded to 7 characters to match the selection at c - 8.
-        Dim s() As String = {"oîtrai ", "oîtras ", "oîtra  ", "oîtrons", "oîtrez ", "oîtront"}
+        Dim terminaison() As String = {"oîtrai ", "oîtras ", "oîtra  ", "oîtrons", "oîtrez ", "oîtront"}
         Dim texte As String = ""
         For i As Integer = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then      'est-ce que le verbe commence par une voyelle ?
-                texte = texte & pronom(6) & vbTab & radical.Text & s(i) & vbCrLf
+                texte = texte & pronom(6) & vbTab & radical.Text & terminaison(i) & vbCrLf
             Else
-                texte = texte & pronom(i) & vbTab & radical.Text & s(i) & vbCrLf
+                texte = texte & pronom(i) & vbTab & radical.Text & terminaison(i) & vbCrLf
             End If
         Next
         Conjugaison.Text = texte
@@ -81,10 +81,10 @@ Public Class TroisiemeCroitre
 
     '---------------Impératif --------------------------'
     Private Sub imperatif_Click(sender As Object, e As EventArgs) Handles imperatif.Click
-        Dim s() As String = {"oîs    ", "oissons", "oissez "}
+        Dim terminaison() As String = {"oîs    ", "oissons", "oissez "}
         Dim texte As String = ""
         For i As Integer = 0 To 2
-            texte = texte & radical.Text & s(i) & vbCrLf
+            texte = texte & radical.Text & terminaison(i) & vbCrLf
         Next
         Conjugaison.Text = texte
         Dim c As Integer = 1
@@ -98,15 +98,15 @@ Public Class TroisiemeCroitre
 
     Private Sub PasseSimple_Click(sender As Object, e As EventArgs) Handles PasseSimple.Click
         ' Padded to 5 characters to match the selection at c - 6; "cr" & "ûs" gives "crûs".
-        Dim s() As String = {"ûs   ", "ûs   ", "ût   ", "ûmes ", "ûtes ", "ûrent"}
+        Dim terminaison() As String = {"ûs   ", "ûs   ", "ût   ", "ûmes ", "ûtes ", "ûrent"}
         Dim p As String
         p = radical.Text.Substring(0, Len(radical.Text) - 1)
         Dim texte As String = ""
         For i As Integer = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then      'est-ce que le verbe commence par une voyelle ?
-                texte = texte & pronom(6) & vbTab & radical.Text & s(i) & vbCrLf
+                texte = texte & pronom(6) & vbTab & radical.Text & terminaison(i) & vbCrLf
             Else
-                texte = texte & pronom(i) & vbTab & radical.Text & s(i) & vbCrLf
+                texte = texte & pronom(i) & vbTab & radical.Text & terminaison(i) & vbCrLf
             End If
         Next
         Conjugaison.Text = texte
@@ -120,13 +120,13 @@ Public Class TroisiemeCroitre
     End Sub
 
     Private Sub PasseCompose_Click(sender As Object, e As EventArgs) Handles PasseCompose.Click
-        Dim s() As String = {"ai ", "as ", "a ", "avons ", "avez ", "ont "}
+        Dim terminaison() As String = {"ai ", "as ", "a ", "avons ", "avez ", "ont "}
         ' Every auxiliary starts with a vowel, so this local list always uses "j'" and has no
         ' index 6.
         Dim pronom() As String = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
         Dim texte As String = ""
         For i As Integer = 0 To 5
-            texte = texte & pronom(i) & vbTab & s(i) & participe.Text & vbCrLf
+            texte = texte & pronom(i) & vbTab & terminaison(i) & participe.Text & vbCrLf
         Next
         Conjugaison.Text = texte
         Dim c, longeur As Integer
@@ -135,8 +135,8 @@ Public Class TroisiemeCroitre
             ' Each search starts one past the previous match, so each auxiliary is found on its
             ' own line only while neither the pronouns nor the participle contain it;
             ' vbBinaryCompare makes it case-sensitive.
-            c = InStr(c + 1, Conjugaison.Text, s(i), vbBinaryCompare)
-            longeur = s(i).Length
+            c = InStr(c + 1, Conjugaison.Text, terminaison(i), vbBinaryCompare)
+            longeur = terminaison(i).Length
             ' Converts InStr's 1-based result to Select's 0-based start.
             Me.Conjugaison.Select(c - 1, longeur)
             Me.Conjugaison.SelectionColor = Color.Blue
@@ -144,54 +144,54 @@ Public Class TroisiemeCroitre
     End Sub
 
     Private Sub PlusParfait_Click(sender As Object, e As EventArgs) Handles PlusParfait.Click
-        Dim s() As String = {"avais ", "avais ", "avait ", "avions ", "aviez ", "avaient "}
+        Dim terminaison() As String = {"avais ", "avais ", "avait ", "avions ", "aviez ", "avaient "}
         Dim pronom() As String = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
         Dim texte As String = ""
         For i As Integer = 0 To 5
-            texte = texte & pronom(i) & vbTab & s(i) & participe.Text & vbCrLf
+            texte = texte & pronom(i) & vbTab & terminaison(i) & participe.Text & vbCrLf
         Next
         Conjugaison.Text = texte
         Dim c, longeur As Integer
         c = 1
         For i As Integer = 0 To 5
-            c = InStr(c + 1, Conjugaison.Text, s(i), vbBinaryCompare)
-            longeur = s(i).Length
+            c = InStr(c + 1, Conjugaison.Text, terminaison(i), vbBinaryCompare)
+            longeur = terminaison(i).Length
             Me.Conjugaison.Select(c - 1, longeur)
             Me.Conjugaison.SelectionColor = Color.Blue
         Next
     End Sub
 
     Private Sub PasseAnterieur_Click(sender As Object, e As EventArgs) Handles PasseAnterieur.Click
-        Dim s() As String = {"eus ", "eus ", "eut ", "eûmes ", "eûtes ", "eurent "}
+        Dim terminaison() As String = {"eus ", "eus ", "eut ", "eûmes ", "eûtes ", "eurent "}
         Dim pronom() As String = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
         Dim texte As String = ""
         For i As Integer = 0 To 5
-            texte = texte & pronom(i) & vbTab & s(i) & participe.Text & vbCrLf
+            texte = texte & pronom(i) & vbTab & terminaison(i) & participe.Text & vbCrLf
         Next
         Conjugaison.Text = texte
         Dim c, longeur As Integer
         c = 1
         For i As Integer = 0 To 5
-            c = InStr(c + 1, Conjugaison.Text, s(i), vbBinaryCompare)
-            longeur = s(i).Length
+            c = InStr(c + 1, Conjugaison.Text, terminaison(i), vbBinaryCompare)
+            longeur = terminaison(i).Length
             Me.Conjugaison.Select(c - 1, longeur)
             Me.Conjugaison.SelectionColor = Color.Blue
         Next
     End Sub
 
     Private Sub FuturAnterieur_Click(sender As Object, e As EventArgs) Handles FuturAnterieur.Click
-        Dim s() As String = {"aurai ", "auras ", "aura ", "aurons ", "aurez ", "auront "}
+        Dim terminaison() As String = {"aurai ", "auras ", "aura ", "aurons ", "aurez ", "auront "}
         Dim pronom() As String = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
         Dim texte As String = ""
         For i As Integer = 0 To 5
-            texte = texte & pronom(i) & vbTab & s(i) & participe.Text & vbCrLf
+            texte = texte & pronom(i) & vbTab & terminaison(i) & participe.Text & vbCrLf
         Next
         Conjugaison.Text = texte
         Dim c, longeur As Integer
         c = 1
         For i As Integer = 0 To 5
-            c = InStr(c + 1, Conjugaison.Text, s(i), vbBinaryCompare)
-            longeur = s(i).Length
+            c = InStr(c + 1, Conjugaison.Text, terminaison(i), vbBinaryCompare)
+            longeur = terminaison(i).Length
             Me.Conjugaison.Select(c - 1, longeur)
             Me.Conjugaison.SelectionColor = Color.Blue
         Next

@@ -8,17 +8,17 @@ Public Class TroisiemeCueillir
         ' Endings are padded to the same width (3) so that a fixed-length selection counted back
         ' from each line break covers exactly one ending. A new ending must keep this width or the
         ' offsets below must change.
-        Dim Broche() As String = {"e  ", "es ", "e  ", "ons", "ez ", "ent"}
+        Dim terminaison() As String = {"e  ", "es ", "e  ", "ons", "ez ", "ent"}
         Dim texte As String = ""
 
         For i = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
                 ' Verbs starting with a vowel or "é" take the elided "j'" (pronom(6)) on the first
                 ' line only. The test is case-sensitive.
-                texte = texte & pronom(6) & vbTab & radical.Text & Broche(i) & vbCrLf
+                texte = texte & pronom(6) & vbTab & radical.Text & terminaison(i) & vbCrLf
 
             Else
-                texte = texte & pronom(i) & vbTab & radical.Text & Broche(i) & vbCrLf
+                texte = texte & pronom(i) & vbTab & radical.Text & terminaison(i) & vbCrLf
 
             End If
         Next
@@ -51,14 +51,14 @@ Public Class TroisiemeCueillir
         Dim i As Integer
 
         ' These endings are padded to width 5, to match Select(i - 6, 5) below.
-        Dim Broche() As String = {"ais  ", "ais  ", "ait  ", "ions ", "iez  ", "aient"}
+        Dim terminaison() As String = {"ais  ", "ais  ", "ait  ", "ions ", "iez  ", "aient"}
         Dim texte As String = ""
         For i = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                texte = texte & pronom(6) & vbTab & radical.Text & Broche(i) & vbCrLf
+                texte = texte & pronom(6) & vbTab & radical.Text & terminaison(i) & vbCrLf
 
             Else
-                texte = texte & pronom(i) & vbTab & radical.Text & Broche(i) & vbCrLf
+                texte = texte & pronom(i) & vbTab & radical.Text & terminaison(i) & vbCrLf
 
             End If
         Next
@@ -87,14 +87,14 @@ Public Class TroisiemeCueillir
         Dim i As Integer
 
         ' The radical plus these endings gives the future, e.g. "cueill" + "erai" = "cueillerai".
-        Dim Broche() As String = {"erai ", "eras ", "era  ", "erons", "erez ", "eront"}
+        Dim terminaison() As String = {"erai ", "eras ", "era  ", "erons", "erez ", "eront"}
         Dim texte As String = ""
         For i = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                texte = texte & pronom(6) & vbTab & radical.Text & Broche(i) & vbCrLf
+                texte = texte & pronom(6) & vbTab & radical.Text & terminaison(i) & vbCrLf
 
             Else
-                texte = texte & pronom(i) & vbTab & radical.Text & Broche(i) & vbCrLf
+                texte = texte & pronom(i) & vbTab & radical.Text & terminaison(i) & vbCrLf
 
             End If
         Next
@@ -121,11 +121,11 @@ Public Class TroisiemeCueillir
 
     Private Sub imperatif_Click(sender As Object, e As EventArgs) Handles imperatif.Click
         Dim i As Integer
-        Dim Broche() As String = {"e  ", "ons", "ez "}
+        Dim terminaison() As String = {"e  ", "ons", "ez "}
         Dim texte As String = ""
         ' The imperative has three forms and no pronouns, so the elision test is not needed.
         For i = 0 To 2
-            texte = texte & radical.Text & Broche(i) & vbCrLf
+            texte = texte & radical.Text & terminaison(i) & vbCrLf
 
         Next
 
@@ -154,14 +154,14 @@ Public Class TroisiemeCueillir
         Dim i As Integer
 
         Dim racinedurad As String = radical.Text.Substring(0, Len(radical.Text) - 1)
-        Dim Broche() As String = {"is   ", "is   ", "it   ", "îmes ", "îtes ", "irent"}
+        Dim terminaison() As String = {"is   ", "is   ", "it   ", "îmes ", "îtes ", "irent"}
         Dim texte As String = ""
         For i = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                texte = texte & pronom(6) & vbTab & radical.Text & Broche(i) & vbCrLf
+                texte = texte & pronom(6) & vbTab & radical.Text & terminaison(i) & vbCrLf
 
             Else
-                texte = texte & pronom(i) & vbTab & radical.Text & Broche(i) & vbCrLf
+                texte = texte & pronom(i) & vbTab & radical.Text & terminaison(i) & vbCrLf
 
             End If
         Next
@@ -190,14 +190,14 @@ Public Class TroisiemeCueillir
 
         Dim i As Integer
         Dim longueur As Integer
-        Dim Broche() As String = {"ai ", "as ", "a ", "avons ", "avez ", "ont "}
+        Dim terminaison() As String = {"ai ", "as ", "a ", "avons ", "avez ", "ont "}
         ' Every auxiliary here starts with a vowel, so the first person is always "j'".
         Dim Pronom() As String = {"j' 		", "tu 		", "il, elle, on ", "nous 	", "vous 	", "ils, elles 	"}
 
         Dim texte As String = ""
         For i = 0 To 5
 
-            texte = texte & Pronom(i) & vbTab & Broche(i) & participe.Text & vbCrLf
+            texte = texte & Pronom(i) & vbTab & terminaison(i) & participe.Text & vbCrLf
 
         Next
 
@@ -209,10 +209,10 @@ Public Class TroisiemeCueillir
         For j As Integer = 0 To 5
             ' Each search starts just past the previous match, so each auxiliary is found on its
             ' own line, in order, and not in earlier text.
-            i = InStr(i + 1, Conjugaison.Text, Broche(j))
+            i = InStr(i + 1, Conjugaison.Text, terminaison(j))
 
 
-            longueur = Broche(j).Length
+            longueur = terminaison(j).Length
             ' InStr returns a 1-based position, and Select takes a 0-based index.
             Conjugaison.Select(i - 1, longueur)
             Conjugaison.SelectionColor = Color.Blue
@@ -224,13 +224,13 @@ Public Class TroisiemeCueillir
     Private Sub PlusParfait_Click(sender As Object, e As EventArgs) Handles PlusParfait.Click
         Dim i As Integer
         Dim longueur As Integer
-        Dim Broche() As String = {"avais ", "avais ", "avait ", "avions ", "aviez ", "avaient "}
+        Dim terminaison() As String = {"avais ", "avais ", "avait ", "avions ", "aviez ", "avaient "}
         Dim Pronom() As String = {"j' 		", "tu 		", "il, elle, on ", "nous 	", "vous 	", "ils, elles 	"}
 
         Dim texte As String = ""
         For i = 0 To 5
 
-            texte = texte & Pronom(i) & vbTab & Broche(i) & participe.Text & vbCrLf
+            texte = texte & Pronom(i) & vbTab & terminaison(i) & participe.Text & vbCrLf
 
         Next
 
@@ -240,10 +240,10 @@ Public Class TroisiemeCueillir
         i = 1
 
         For j As Integer = 0 To 5
-            i = InStr(i + 1, Conjugaison.Text, Broche(j))
+            i = InStr(i + 1, Conjugaison.Text, terminaison(j))
 
 
-            longueur = Broche(j).Length
+            longueur = terminaison(j).Length
             Conjugaison.Select(i - 1, longueur)
             Conjugaison.SelectionColor = Color.Blue
 
@@ -254,13 +254,13 @@ Public Class TroisiemeCueillir
     Private Sub PasseAnterieur_Click(sender As Object, e As EventArgs) Handles PasseAnterieur.Click
         Dim i As Integer
         Dim longueur As Integer
-        Dim Broche() As String = {"eus ", "eus ", "eut ", "eûmes ", "eûtes ", "eurent "}
+        Dim terminaison() As String = {"eus ", "eus ", "eut ", "eûmes ", "eûtes ", "eurent "}
         Dim Pronom() As String = {"j' 		", "tu 		", "il, elle, on ", "nous 	", "vous 	", "ils, elles 	"}
 
         Dim texte As String = ""
         For i = 0 To 5
 
-            texte = texte & Pronom(i) & vbTab & Broche(i) & participe.Text & vbCrLf
+            texte = texte & Pronom(i) & vbTab & terminaison(i) & participe.Text & vbCrLf
 
         Next
 
@@ -270,10 +270,10 @@ Public Class TroisiemeCueillir
         i = 1
 
         For j As Integer = 0 To 5
-            i = InStr(i + 1, Conjugaison.Text, Broche(j))
+            i = InStr(i + 1, Conjugaison.Text, terminaison(j))
 
 
-            longueur = Broche(j).Length
+            longueur = terminaison(j).Length
             Conjugaison.Select(i - 1, longueur)
             Conjugaison.SelectionColor = Color.Blue
 
@@ -284,13 +284,13 @@ Public Class TroisiemeCueillir
     Private Sub FuturAnterieur_Click(sender As Object, e As EventArgs) Handles FuturAnterieur.Click
         Dim i As Integer
         Dim longueur As Integer
-        Dim Broche() As String = {"aurai ", "auras ", "aura ", "aurons ", "aurez ", "auront "}
+        Dim terminaison() As String = {"aurai ", "auras ", "aura ", "aurons ", "aurez ", "auront "}
         Dim Pronom() As String = {"j' 		", "tu 		", "il, elle, on ", "nous 	", "vous 	", "ils, elles 	"}
 
         Dim texte As String = ""
         For i = 0 To 5
 
-            texte = texte & Pronom(i) & vbTab & Broche(i) & participe.Text & vbCrLf
+            texte = texte & Pronom(i) & vbTab & terminaison(i) & participe.Text & vbCrLf
 
         Next
 
@@ -300,10 +300,10 @@ Public Class TroisiemeCueillir
         i = 1
 
         For j As Integer = 0 To 5
-            i = InStr(i + 1, Conjugaison.Text, Broche(j))
+            i = InStr(i + 1, Conjugaison.Text, terminaison(j))
 
 
-            longueur = Broche(j).Length
+            longueur = terminaison(j).Length
             Conjugaison.Select(i - 1, longueur)
             Conjugaison.SelectionColor = Color.Blue
 

@@ -173,7 +173,7 @@ Public Class TroisiemeDevoir
     End Sub
 
     Private Sub PasseCompose_Click(sender As Object, e As EventArgs) Handles PasseCompose.Click
-        Dim AuxEtre() As String = {"ai ", "as ", "a ", "avons ", "avez ", "ont "}
+        Dim auxiliaire() As String = {"ai ", "as ", "a ", "avons ", "avez ", "ont "}
         ' This local array hides the class-level one. Row 0 is always "j'" because every auxiliary
         ' here starts with a vowel.
         Dim pronom() As String = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
@@ -183,7 +183,7 @@ Public Class TroisiemeDevoir
 
         Do
 
-            Texte = Texte & pronom(i) & vbTab & AuxEtre(i) & participe.Text & vbCrLf
+            Texte = Texte & pronom(i) & vbTab & auxiliaire(i) & participe.Text & vbCrLf
 
             i = i + 1
         Loop While i <= 5
@@ -198,8 +198,8 @@ Public Class TroisiemeDevoir
             ' Each search starts just past the previous match, so the rows are found in order.
             ' Without that, repeated forms such as "avais " or "eus " would colour the first row
             ' twice.
-            i = InStr(i + 1, Conjugaison.Text, AuxEtre(j))
-            lngth = AuxEtre(j).Length
+            i = InStr(i + 1, Conjugaison.Text, auxiliaire(j))
+            lngth = auxiliaire(j).Length
 
             ' InStr is 1-based and Select is 0-based, hence the i - 1.
             Conjugaison.Select(i - 1, lngth)
@@ -212,7 +212,7 @@ Public Class TroisiemeDevoir
     End Sub
 
     Private Sub PlusParfait_Click(sender As Object, e As EventArgs) Handles PlusParfait.Click
-        Dim AuxEtre() As String = {"avais ", "avais ", "avait ", "avions ", "aviez ", "avaient "}
+        Dim auxiliaire() As String = {"avais ", "avais ", "avait ", "avions ", "aviez ", "avaient "}
         Dim pronom() As String = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
         Dim Texte As String = ""
         Dim i As Integer = 0
@@ -220,7 +220,7 @@ Public Class TroisiemeDevoir
 
         Do
 
-            Texte = Texte & pronom(i) & vbTab & AuxEtre(i) & participe.Text & vbCrLf
+            Texte = Texte & pronom(i) & vbTab & auxiliaire(i) & participe.Text & vbCrLf
 
             i = i + 1
         Loop While i <= 5
@@ -232,8 +232,8 @@ Public Class TroisiemeDevoir
         Do
 
 
-            i = InStr(i + 1, Conjugaison.Text, AuxEtre(j))
-            lngth = AuxEtre(j).Length
+            i = InStr(i + 1, Conjugaison.Text, auxiliaire(j))
+            lngth = auxiliaire(j).Length
 
             Conjugaison.Select(i - 1, lngth)
             Conjugaison.SelectionColor = Color.Blue
@@ -243,7 +243,7 @@ Public Class TroisiemeDevoir
     End Sub
 
     Private Sub PasseAnterieur_Click(sender As Object, e As EventArgs) Handles PasseAnterieur.Click
-        Dim AuxEtre() As String = {"eus ", "eus ", "eut ", "eûmes ", "eûtes ", "eurent "}
+        Dim auxiliaire() As String = {"eus ", "eus ", "eut ", "eûmes ", "eûtes ", "eurent "}
         Dim pronom() As String = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
         Dim Texte As String = ""
         Dim i As Integer = 0
@@ -251,7 +251,7 @@ Public Class TroisiemeDevoir
 
         Do
 
-            Texte = Texte & pronom(i) & vbTab & AuxEtre(i) & participe.Text & vbCrLf
+            Texte = Texte & pronom(i) & vbTab & auxiliaire(i) & participe.Text & vbCrLf
 
             i = i + 1
         Loop While i <= 5
@@ -263,8 +263,8 @@ Public Class TroisiemeDevoir
         Do
 
 
-            i = InStr(i + 1, Conjugaison.Text, AuxEtre(j))
-            lngth = AuxEtre(j).Length
+            i = InStr(i + 1, Conjugaison.Text, auxiliaire(j))
+            lngth = auxiliaire(j).Length
 
             Conjugaison.Select(i - 1, lngth)
             Conjugaison.SelectionColor = Color.Blue
@@ -274,7 +274,7 @@ Public Class TroisiemeDevoir
     End Sub
 
     Private Sub FuturAnterieur_Click(sender As Object, e As EventArgs) Handles FuturAnterieur.Click
-        Dim AuxEtre() As String = {"aurai ", "auras ", "aura ", "aurons ", "aurez ", "auront "}
+        Dim auxiliaire() As String = {"aurai ", "auras ", "aura ", "aurons ", "aurez ", "auront "}
         Dim pronom() As String = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
         Dim Texte As String = ""
         Dim i As Integer = 0
@@ -282,7 +282,7 @@ Public Class TroisiemeDevoir
 
         Do
 
-            Texte = Texte & pronom(i) & vbTab & AuxEtre(i) & participe.Text & vbCrLf
+            Texte = Texte & pronom(i) & vbTab & auxiliaire(i) & participe.Text & vbCrLf
 
             i = i + 1
         Loop While i <= 5
@@ -294,8 +294,8 @@ Public Class TroisiemeDevoir
         Do
 
 
-            i = InStr(i + 1, Conjugaison.Text, AuxEtre(j))
-            lngth = AuxEtre(j).Length
+            i = InStr(i + 1, Conjugaison.Text, auxiliaire(j))
+            lngth = auxiliaire(j).Length
 
             Conjugaison.Select(i - 1, lngth)
             Conjugaison.SelectionColor = Color.Blue

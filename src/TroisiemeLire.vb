@@ -17,16 +17,16 @@ Public Class TroisiemeLire
      present.Click
         ' Every ending is padded with spaces to exactly 5 characters so that the red selection can
         ' count back from the end of the line by a fixed amount.
-        Dim Modele() As String = {"is   ", "is   ", "it   ", "isons", "isez ", "isent"}
+        Dim terminaison() As String = {"is   ", "is   ", "it   ", "isons", "isez ", "isent"}
         Dim l As String = ""
         Dim position As Integer = 1
         ' Before a vowel, including "é", the first person uses "j' ": "élire" gives "j'élis".
         For i = 0 To pronom.Length - 2
             'traitement devant une voyelle
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                l += pronom(6) + vbTab + radical.Text + Modele(i) + ControlChars.NewLine
+                l += pronom(6) + vbTab + radical.Text + terminaison(i) + ControlChars.NewLine
             Else
-                l += pronom(i) + vbTab + radical.Text + Modele(i) + ControlChars.NewLine
+                l += pronom(i) + vbTab + radical.Text + terminaison(i) + ControlChars.NewLine
             End If
         Next
         Conjugaison.Text = l
@@ -45,15 +45,15 @@ Public Class TroisiemeLire
     'Conjugaison à l'imparfait et mise en rouge des terminaisons.
     Private Sub imparfait_Click(sender As System.Object, e As System.EventArgs) Handles _
      imparfait.Click
-        Dim Modele() As String = {"isais  ", "isais  ", "isait  ", "isions ", "isiez  ", "isaient"}
+        Dim terminaison() As String = {"isais  ", "isais  ", "isait  ", "isions ", "isiez  ", "isaient"}
         Dim l As String = ""
         Dim position As Integer = 1
         For i = 0 To pronom.Length - 2
             'traitement devant une voyelle
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                l += pronom(6) + vbTab + radical.Text + Modele(i) + ControlChars.NewLine
+                l += pronom(6) + vbTab + radical.Text + terminaison(i) + ControlChars.NewLine
             Else
-                l += pronom(i) + vbTab + radical.Text + Modele(i) + ControlChars.NewLine
+                l += pronom(i) + vbTab + radical.Text + terminaison(i) + ControlChars.NewLine
             End If
         Next
         Conjugaison.Text = l
@@ -70,15 +70,15 @@ Public Class TroisiemeLire
     'Conjugaison au futur et mise en rouge des terminaisons.
     Private Sub futur_Click(sender As System.Object, e As System.EventArgs) Handles _
      futur.Click
-        Dim Modele() As String = {"irai ", "iras ", "ira  ", "irons", "irez ", "iront"}
+        Dim terminaison() As String = {"irai ", "iras ", "ira  ", "irons", "irez ", "iront"}
         Dim l As String = ""
         Dim position As Integer = 1
         For i = 0 To pronom.Length - 2
             'traitement devant une voyelle
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                l += pronom(6) + vbTab + radical.Text + Modele(i) + ControlChars.NewLine
+                l += pronom(6) + vbTab + radical.Text + terminaison(i) + ControlChars.NewLine
             Else
-                l += pronom(i) + vbTab + radical.Text + Modele(i) + ControlChars.NewLine
+                l += pronom(i) + vbTab + radical.Text + terminaison(i) + ControlChars.NewLine
             End If
         Next
         Conjugaison.Text = l
@@ -95,11 +95,11 @@ Public Class TroisiemeLire
      imperatif.Click
         ' The imperative has no pronouns, so each line is just stem plus ending, for example
         ' "lis".
-        Dim Modele() As String = {"is   ", "isons", "isez "}
+        Dim terminaison() As String = {"is   ", "isons", "isez "}
         Dim l As String = ""
         Dim position As Integer = 1
-        For i = 0 To Modele.Length - 1
-            l += radical.Text + Modele(i) + ControlChars.NewLine
+        For i = 0 To terminaison.Length - 1
+            l += radical.Text + terminaison(i) + ControlChars.NewLine
         Next
         Conjugaison.Text = l
         'Sélection des terminaisons à mettre en rouge.
@@ -115,7 +115,7 @@ Public Class TroisiemeLire
     Private Sub PasseSimple_Click(sender As System.Object, e As System.EventArgs) Handles _
       PasseSimple.Click
         ' Same 5-character padding as the present: "l" + "us" gives "lus".
-        Dim Modele() As String = {"us   ", "us   ", "ut   ", "ûmes ", "ûtes ", "urent"}
+        Dim terminaison() As String = {"us   ", "us   ", "ut   ", "ûmes ", "ûtes ", "urent"}
         Dim Rad As String = ""
         Dim l As String = "", m As String = ""
         Dim position As Integer = 1
@@ -124,9 +124,9 @@ Public Class TroisiemeLire
         For i = 0 To pronom.Length - 2
             'traitement devant une voyelle
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                l += pronom(6) + vbTab + radical.Text + Modele(i) + ControlChars.NewLine
+                l += pronom(6) + vbTab + radical.Text + terminaison(i) + ControlChars.NewLine
             Else
-                l += pronom(i) + vbTab + radical.Text + Modele(i) + ControlChars.NewLine
+                l += pronom(i) + vbTab + radical.Text + terminaison(i) + ControlChars.NewLine
             End If
         Next
         Conjugaison.Text = l
@@ -142,7 +142,7 @@ Public Class TroisiemeLire
     Private Sub PasseCompose_Click(sender As System.Object, e As System.EventArgs) Handles _
      PasseCompose.Click
         ' The trailing space keeps "a " from matching inside "as " or "avons ".
-        Dim Modele() As String = {"ai ", "as ", "a ", "avons ", "avez ", "ont "}
+        Dim terminaison() As String = {"ai ", "as ", "a ", "avons ", "avez ", "ont "}
         ' This local list shadows the field. Every auxiliary starts with a vowel, so the first
         ' person is always "j' ".
         Dim pronom() As String = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
@@ -151,15 +151,15 @@ Public Class TroisiemeLire
         Dim ind As Integer
         ' On écrit le modèle de conjugaison
         For i = 0 To pronom.Length - 1
-            l += pronom(i) + vbTab + Modele(i) + participe.Text + ControlChars.NewLine
+            l += pronom(i) + vbTab + terminaison(i) + participe.Text + ControlChars.NewLine
         Next
         Conjugaison.Text = l
         ' On met l'auxiliaire en bleu de sorte qu'on le repère facilement sur la fiche
-        For i = 0 To Modele.Length - 1
+        For i = 0 To terminaison.Length - 1
             ' Each search starts just after the previous match, so each auxiliary must appear in
             ' the same order as the lines. Select takes a 0-based start, hence position - 1.
-            position = InStr(position + 1, Conjugaison.Text, Modele(i))
-            ind = Modele(i).Length
+            position = InStr(position + 1, Conjugaison.Text, terminaison(i))
+            ind = terminaison(i).Length
             Conjugaison.Select(position - 1, ind)
             Conjugaison.SelectionColor = Color.Blue
         Next
@@ -168,22 +168,22 @@ Public Class TroisiemeLire
     'Conjugaison au plus-que-parfait et mise en bleu de l'auxiliaire.
     Private Sub PlusParfait_Click(sender As System.Object, e As System.EventArgs) Handles _
      PlusParfait.Click
-        Dim Modele() As String = {"avais ", "avais ", "avait ", "avions ", "aviez ", "avaient "}
+        Dim terminaison() As String = {"avais ", "avais ", "avait ", "avions ", "aviez ", "avaient "}
         Dim pronom() As String = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
         Dim l As String = ""
         Dim position As Integer = 1
         Dim ind As Integer
         ' On écrit le modèle de conjugaison
         For i = 0 To pronom.Length - 1
-            l += pronom(i) + vbTab + Modele(i) + participe.Text + ControlChars.NewLine
+            l += pronom(i) + vbTab + terminaison(i) + participe.Text + ControlChars.NewLine
         Next
         Conjugaison.Text = l
         ' On met l'auxiliaire en bleu
-        For i = 0 To Modele.Length - 1
+        For i = 0 To terminaison.Length - 1
             ' "avais " occurs twice. The second search starts past the first match, so it finds
             ' the one on the "tu" line.
-            position = InStr(position + 1, Conjugaison.Text, Modele(i))
-            ind = Modele(i).Length
+            position = InStr(position + 1, Conjugaison.Text, terminaison(i))
+            ind = terminaison(i).Length
             Conjugaison.Select(position - 1, ind)
             Conjugaison.SelectionColor = Color.Blue
         Next
@@ -192,18 +192,18 @@ Public Class TroisiemeLire
     'Conjugaison au passé antérieur et mise en bleu de l'auxiliaire.
     Private Sub PasseAnterieur_Click(sender As System.Object, e As System.EventArgs) Handles _
      PasseAnterieur.Click
-        Dim Modele() As String = {"eus ", "eus ", "eut ", "eûmes ", "eûtes ", "eurent "}
+        Dim terminaison() As String = {"eus ", "eus ", "eut ", "eûmes ", "eûtes ", "eurent "}
         Dim pronom() As String = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
         Dim l As String = ""
         Dim position As Integer = 1
         Dim ind As Integer
         For i = 0 To pronom.Length - 1
-            l += pronom(i) + vbTab + Modele(i) + participe.Text + ControlChars.NewLine
+            l += pronom(i) + vbTab + terminaison(i) + participe.Text + ControlChars.NewLine
         Next
         Conjugaison.Text = l
-        For i = 0 To Modele.Length - 1
-            position = InStr(position + 1, Conjugaison.Text, Modele(i))
-            ind = Modele(i).Length
+        For i = 0 To terminaison.Length - 1
+            position = InStr(position + 1, Conjugaison.Text, terminaison(i))
+            ind = terminaison(i).Length
             Conjugaison.Select(position - 1, ind)
             Conjugaison.SelectionColor = Color.Blue
         Next
@@ -211,18 +211,18 @@ Public Class TroisiemeLire
 
     Private Sub FuturAnterieur_Click(sender As System.Object, e As System.EventArgs) Handles _
      FuturAnterieur.Click
-        Dim Modele() As String = {"aurai ", "auras ", "aura ", "aurons ", "aurez ", "auront "}
+        Dim terminaison() As String = {"aurai ", "auras ", "aura ", "aurons ", "aurez ", "auront "}
         Dim pronom() As String = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
         Dim l As String = ""
         Dim position As Integer = 1
         Dim ind As Integer
         For i = 0 To pronom.Length - 1
-            l += pronom(i) + vbTab + Modele(i) + participe.Text + ControlChars.NewLine
+            l += pronom(i) + vbTab + terminaison(i) + participe.Text + ControlChars.NewLine
         Next
         Conjugaison.Text = l
-        For i = 0 To Modele.Length - 1
-            position = InStr(position + 1, Conjugaison.Text, Modele(i))
-            ind = Modele(i).Length
+        For i = 0 To terminaison.Length - 1
+            position = InStr(position + 1, Conjugaison.Text, terminaison(i))
+            ind = terminaison(i).Length
             Conjugaison.Select(position - 1, ind)
             Conjugaison.SelectionColor = Color.Blue
         Next

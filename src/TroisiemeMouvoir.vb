@@ -10,15 +10,15 @@ Public Class TroisiemeMouvoir
     Private Sub present_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles present.Click
         ' Each ending is padded with spaces to six characters ("eus" plus 3 spaces), the width the
         ' highlight loop selects.
-        Dim Indicatif() As String = {"eus" & Space(3), "eus" & Space(3), "eut" & Space(3), "ouvons", "ouvez" & Space(1), "euvent"}
+        Dim terminaison() As String = {"eus" & Space(3), "eus" & Space(3), "eut" & Space(3), "ouvons", "ouvez" & Space(1), "euvent"}
         Dim txt As String = ""
         Dim i As Integer = 0
         Do
             ' Only the first person singular elides, hence the i = 0 test.
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                txt = txt & pronom(6) & vbTab + radical.Text & Indicatif(i) & vbNewLine
+                txt = txt & pronom(6) & vbTab + radical.Text & terminaison(i) & vbNewLine
             Else
-                txt = txt & pronom(i) & vbTab + radical.Text & Indicatif(i) & vbNewLine
+                txt = txt & pronom(i) & vbTab + radical.Text & terminaison(i) & vbNewLine
             End If
             i = i + 1
         Loop Until i > 5
@@ -39,14 +39,14 @@ Public Class TroisiemeMouvoir
 
     Private Sub imparfait_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles imparfait.Click
         ' Padded to eight characters, the length of "ouvaient", to match Select(i - 9, 8).
-        Dim Indicatif() As String = {"ouvais" & Space(2), "ouvais" & Space(2), "ouvait" & Space(2), "ouvions" & Space(1), "ouviez" & Space(2), "ouvaient"}
+        Dim terminaison() As String = {"ouvais" & Space(2), "ouvais" & Space(2), "ouvait" & Space(2), "ouvions" & Space(1), "ouviez" & Space(2), "ouvaient"}
         Dim txt As String = ""
         Dim i As Integer = 0
         Do
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                txt = txt & pronom(6) & vbTab + radical.Text & Indicatif(i) & vbNewLine
+                txt = txt & pronom(6) & vbTab + radical.Text & terminaison(i) & vbNewLine
             Else
-                txt = txt & pronom(i) & vbTab + radical.Text & Indicatif(i) & vbNewLine
+                txt = txt & pronom(i) & vbTab + radical.Text & terminaison(i) & vbNewLine
             End If
             i = i + 1
         Loop Until i > 5
@@ -65,14 +65,14 @@ Public Class TroisiemeMouvoir
     Private Sub futur_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles futur.Click
         ' Padded to seven characters, the length of "ouvrons" and "ouvront", to match Select(i -
         ' 8, 7).
-        Dim Indicatif() As String = {"ouvrai" & Space(1), "ouvras" & Space(1), "ouvra" & Space(2), "ouvrons", "ouvrez" & Space(1), "ouvront"}
+        Dim terminaison() As String = {"ouvrai" & Space(1), "ouvras" & Space(1), "ouvra" & Space(2), "ouvrons", "ouvrez" & Space(1), "ouvront"}
         Dim txt As String = ""
         Dim i As Integer = 0
         Do
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                txt = txt & pronom(6) & vbTab + radical.Text & Indicatif(i) & vbNewLine
+                txt = txt & pronom(6) & vbTab + radical.Text & terminaison(i) & vbNewLine
             Else
-                txt = txt & pronom(i) & vbTab + radical.Text & Indicatif(i) & vbNewLine
+                txt = txt & pronom(i) & vbTab + radical.Text & terminaison(i) & vbNewLine
             End If
             i = i + 1
         Loop Until i > 5
@@ -90,11 +90,11 @@ Public Class TroisiemeMouvoir
 
     Private Sub imperatif_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles imperatif.Click
         ' Only three imperative forms and no pronouns, so the loop stops at index 2.
-        Dim Indicatif() As String = {"eus" & Space(3), "ouvons", "ouvez" & Space(1)}
+        Dim terminaison() As String = {"eus" & Space(3), "ouvons", "ouvez" & Space(1)}
         Dim txt As String = ""
         Dim i As Integer = 0
         Do
-            txt = txt & radical.Text & Indicatif(i) & vbNewLine
+            txt = txt & radical.Text & terminaison(i) & vbNewLine
             i = i + 1
         Loop Until i > 2
         Conjugaison.Text = txt
@@ -111,16 +111,16 @@ Public Class TroisiemeMouvoir
 
     Private Sub PasseSimple_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasseSimple.Click
         ' Padded to five characters, the length of "urent", to match Select(i - 6, 5).
-        Dim Indicatif() As String = {"us" & Space(3), "us" & Space(3), "ut" & Space(3), "ûmes" & Space(1), "ûtes" & Space(1), "urent"}
+        Dim terminaison() As String = {"us" & Space(3), "us" & Space(3), "ut" & Space(3), "ûmes" & Space(1), "ûtes" & Space(1), "urent"}
         Dim NvoRad As String = radical.Text.Substring(0, Len(radical.Text) - 1)
         Dim txt As String = ""
         Dim i As Integer = 0
 
         Do
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                txt = txt & pronom(6) & vbTab + radical.Text & Indicatif(i) & vbNewLine
+                txt = txt & pronom(6) & vbTab + radical.Text & terminaison(i) & vbNewLine
             Else
-                txt = txt & pronom(i) & vbTab + radical.Text & Indicatif(i) & vbNewLine
+                txt = txt & pronom(i) & vbTab + radical.Text & terminaison(i) & vbNewLine
 
             End If
             i = i + 1
@@ -138,7 +138,7 @@ Public Class TroisiemeMouvoir
 
     Private Sub PasseCompose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasseCompose.Click
         ' The trailing space separates the auxiliary from the participle and is coloured with it.
-        Dim verbe() As String = {"ai" & Space(1), "as" & Space(1), "a" & Space(1), "avons" & Space(1), "avez" & Space(1), "ont" & Space(1)}
+        Dim terminaison() As String = {"ai" & Space(1), "as" & Space(1), "a" & Space(1), "avons" & Space(1), "avez" & Space(1), "ont" & Space(1)}
         ' This local array hides the field and always starts with "j'", since every auxiliary
         ' begins with a vowel.
         Dim pronom() As String = {"j' " & vbTab + vbTab, "tu " & vbTab + vbTab, "il, elle, on" & Space(1), "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
@@ -148,7 +148,7 @@ Public Class TroisiemeMouvoir
         Dim longueur As Integer
 
         Do
-            txt = txt & pronom(i) & vbTab + verbe(i) & participe.Text & vbNewLine
+            txt = txt & pronom(i) & vbTab + terminaison(i) & participe.Text & vbNewLine
             i = i + 1
         Loop Until i > 5
 
@@ -158,8 +158,8 @@ Public Class TroisiemeMouvoir
             ' The search resumes after the previous match, so auxiliaries are found line by line
             ' in order; n starts at 0. If one is not found, InStr returns 0 and the Select below
             ' gets a start of -1.
-            i = InStr(i + 1, Conjugaison.Text, verbe(n))
-            longueur = verbe(n).Length
+            i = InStr(i + 1, Conjugaison.Text, terminaison(n))
+            longueur = terminaison(n).Length
             Conjugaison.Select(i - 1, longueur)
             Conjugaison.SelectionColor = Color.Blue
             n = n + 1
@@ -168,7 +168,7 @@ Public Class TroisiemeMouvoir
     End Sub
 
     Private Sub PlusParfait_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PlusParfait.Click
-        Dim verbe() As String = {"avais" & Space(1), "avais" & Space(1), "avait" & Space(1), "avions" & Space(1), "aviez" & Space(1), "avaient" & Space(1)}
+        Dim terminaison() As String = {"avais" & Space(1), "avais" & Space(1), "avait" & Space(1), "avions" & Space(1), "aviez" & Space(1), "avaient" & Space(1)}
         Dim pronom() As String = {"j' " & vbTab + vbTab, "tu " & vbTab + vbTab, "il, elle, on" & Space(1), "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
         Dim txt As String = ""
         Dim i As Integer = 0
@@ -176,15 +176,15 @@ Public Class TroisiemeMouvoir
         Dim longueur As Integer
 
         Do
-            txt = txt & pronom(i) & vbTab + verbe(i) & participe.Text & vbNewLine
+            txt = txt & pronom(i) & vbTab + terminaison(i) & participe.Text & vbNewLine
             i = i + 1
         Loop Until i > 5
 
         Conjugaison.Text = txt
         i = 1
         Do
-            i = InStr(i + 1, Conjugaison.Text, verbe(n))
-            longueur = verbe(n).Length
+            i = InStr(i + 1, Conjugaison.Text, terminaison(n))
+            longueur = terminaison(n).Length
             Conjugaison.Select(i - 1, longueur)
             Conjugaison.SelectionColor = Color.Blue
             n = n + 1
@@ -192,7 +192,7 @@ Public Class TroisiemeMouvoir
     End Sub
 
     Private Sub PasseAnterieur_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasseAnterieur.Click
-        Dim verbe() As String = {"eus" & Space(1), "eus" & Space(1), "eut" & Space(1), "eûmes" & Space(1), "eûtes" & Space(1), "eurent" & Space(1)}
+        Dim terminaison() As String = {"eus" & Space(1), "eus" & Space(1), "eut" & Space(1), "eûmes" & Space(1), "eûtes" & Space(1), "eurent" & Space(1)}
         Dim pronom() As String = {"j' " & vbTab + vbTab, "tu " & vbTab + vbTab, "il, elle, on" & Space(1), "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
         Dim txt As String = ""
         Dim i As Integer = 0
@@ -200,15 +200,15 @@ Public Class TroisiemeMouvoir
         Dim longueur As Integer
 
         Do
-            txt = txt & pronom(i) & vbTab + verbe(i) & participe.Text & vbNewLine
+            txt = txt & pronom(i) & vbTab + terminaison(i) & participe.Text & vbNewLine
             i = i + 1
         Loop Until i > 5
 
         Conjugaison.Text = txt
         i = 1
         Do
-            i = InStr(i + 1, Conjugaison.Text, verbe(n))
-            longueur = verbe(n).Length
+            i = InStr(i + 1, Conjugaison.Text, terminaison(n))
+            longueur = terminaison(n).Length
             Conjugaison.Select(i - 1, longueur)
             Conjugaison.SelectionColor = Color.Blue
             n = n + 1
@@ -216,7 +216,7 @@ Public Class TroisiemeMouvoir
     End Sub
 
     Private Sub FuturAnterieur_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FuturAnterieur.Click
-        Dim verbe() As String = {"aurai" & Space(1), "auras" & Space(1), "aura" & Space(1), "aurons" & Space(1), "aurez" & Space(1), "auront" & Space(1)}
+        Dim terminaison() As String = {"aurai" & Space(1), "auras" & Space(1), "aura" & Space(1), "aurons" & Space(1), "aurez" & Space(1), "auront" & Space(1)}
         Dim pronom() As String = {"j' " & vbTab + vbTab, "tu " & vbTab + vbTab, "il, elle, on" & Space(1), "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
         Dim txt As String = ""
         Dim i As Integer = 0
@@ -224,15 +224,15 @@ Public Class TroisiemeMouvoir
         Dim longueur As Integer
 
         Do
-            txt = txt & pronom(i) & vbTab + verbe(i) & participe.Text & vbNewLine
+            txt = txt & pronom(i) & vbTab + terminaison(i) & participe.Text & vbNewLine
             i = i + 1
         Loop Until i > 5
 
         Conjugaison.Text = txt
         i = 1
         Do
-            i = InStr(i + 1, Conjugaison.Text, verbe(n))
-            longueur = verbe(n).Length
+            i = InStr(i + 1, Conjugaison.Text, terminaison(n))
+            longueur = terminaison(n).Length
             Conjugaison.Select(i - 1, longueur)
             Conjugaison.SelectionColor = Color.Blue
             n = n + 1

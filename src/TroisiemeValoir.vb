@@ -17,7 +17,7 @@ Public Class TroisiemeValoir
 
         ' Every ending is padded to the same width (4 here) so that the colouring loop can use a
         ' fixed offset back from each line end.
-        Dim voyelle As String() = {"ux  ", "ux  ", "ut  ", "lons", "lez ", "lent"}
+        Dim terminaison As String() = {"ux  ", "ux  ", "ut  ", "lons", "lez ", "lent"}
         Dim texte As String
         texte = ""
         Dim i As Integer
@@ -25,9 +25,9 @@ Public Class TroisiemeValoir
             ' Only the first person singular elides, and only for a, e, i, o, u or é. For example,
             ' "équivaloir" gives "j'".
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                texte = texte & pronom(6) & vbTab & radical.Text & voyelle(i) & vbNewLine
+                texte = texte & pronom(6) & vbTab & radical.Text & terminaison(i) & vbNewLine
             Else
-                texte = texte & pronom(i) & vbTab & radical.Text & voyelle(i) & vbNewLine
+                texte = texte & pronom(i) & vbTab & radical.Text & terminaison(i) & vbNewLine
             End If
         Next i
         Conjugaison.Text = texte
@@ -48,15 +48,15 @@ Public Class TroisiemeValoir
     Private Sub imparfait_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles imparfait.Click
 
         ' These endings are padded to 6 characters, which matches Select(position - 7, 6) below.
-        Dim voyelle As String() = {"lais  ", "lais  ", "lait  ", "lions ", "liez  ", "laient"}
+        Dim terminaison As String() = {"lais  ", "lais  ", "lait  ", "lions ", "liez  ", "laient"}
         Dim texte As String
         texte = ""
         Dim i As Integer
         For i = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                texte = texte & pronom(6) & vbTab & radical.Text & voyelle(i) & vbNewLine
+                texte = texte & pronom(6) & vbTab & radical.Text & terminaison(i) & vbNewLine
             Else
-                texte = texte & pronom(i) & vbTab & radical.Text & voyelle(i) & vbNewLine
+                texte = texte & pronom(i) & vbTab & radical.Text & terminaison(i) & vbNewLine
             End If
         Next i
         Conjugaison.Text = texte
@@ -73,15 +73,15 @@ Public Class TroisiemeValoir
 
     Private Sub futur_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles futur.Click
 
-        Dim voyelle As String() = {"udrai ", "udras ", "udra  ", "udrons", "udrez ", "udront"}
+        Dim terminaison As String() = {"udrai ", "udras ", "udra  ", "udrons", "udrez ", "udront"}
         Dim texte As String
         texte = ""
         Dim i As Integer
         For i = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                texte = texte & pronom(6) & vbTab & radical.Text & voyelle(i) & vbNewLine
+                texte = texte & pronom(6) & vbTab & radical.Text & terminaison(i) & vbNewLine
             Else
-                texte = texte & pronom(i) & vbTab & radical.Text & voyelle(i) & vbNewLine
+                texte = texte & pronom(i) & vbTab & radical.Text & terminaison(i) & vbNewLine
             End If
         Next i
         Conjugaison.Text = texte
@@ -101,12 +101,12 @@ Public Class TroisiemeValoir
 
         ' The imperative has no pronoun, so each line holds only the verb form, for example
         ' "valons".
-        Dim voyelle As String() = {"ux  ", "lons", "lez "}
+        Dim terminaison As String() = {"ux  ", "lons", "lez "}
         Dim texte As String
         texte = ""
         Dim i As Integer
         For i = 0 To 2
-            texte = texte & radical.Text & voyelle(i) & vbNewLine
+            texte = texte & radical.Text & terminaison(i) & vbNewLine
         Next i
         Conjugaison.Text = texte
         Dim position As Integer
@@ -125,7 +125,7 @@ Public Class TroisiemeValoir
     Private Sub PasseSimple_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasseSimple.Click
 
 
-        Dim voyelle As String() = {"lus   ", "lus   ", "lut   ", "lûmes ", "lûtes ", "lurent"}
+        Dim terminaison As String() = {"lus   ", "lus   ", "lut   ", "lûmes ", "lûtes ", "lurent"}
         Dim texte As String
         Dim radicalsimple As String
         radicalsimple = radical.Text.Substring(0, Len(radical.Text) - 1)
@@ -133,9 +133,9 @@ Public Class TroisiemeValoir
         Dim i As Integer
         For i = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                texte = texte & pronom(6) & vbTab & radical.Text & voyelle(i) & vbNewLine
+                texte = texte & pronom(6) & vbTab & radical.Text & terminaison(i) & vbNewLine
             Else
-                texte = texte & pronom(i) & vbTab & radical.Text & voyelle(i) & vbNewLine
+                texte = texte & pronom(i) & vbTab & radical.Text & terminaison(i) & vbNewLine
             End If
         Next i
         Conjugaison.Text = texte
@@ -155,7 +155,7 @@ Public Class TroisiemeValoir
     Private Sub PasseCompose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasseCompose.Click
 
 
-        Dim voyelle As String() = {"ai ", "as ", "a ", "avons ", "avez ", "ont "}
+        Dim terminaison As String() = {"ai ", "as ", "a ", "avons ", "avez ", "ont "}
         ' This local list hides the field. It always begins with "j'" because every auxiliary
         ' starts with a vowel.
         Dim pronom As String() = {"j' 		", "tu 		", "il, elle, on ", "nous 	", "vous 	", "ils, elles 	"}
@@ -164,7 +164,7 @@ Public Class TroisiemeValoir
         texte = ""
         Dim i As Integer
         For i = 0 To 5
-            texte = texte & pronom(i) & vbTab & voyelle(i) & participe.Text & vbNewLine
+            texte = texte & pronom(i) & vbTab & terminaison(i) & participe.Text & vbNewLine
         Next i
         Conjugaison.Text = texte
         Dim position As Integer
@@ -174,8 +174,8 @@ Public Class TroisiemeValoir
         ' order. The trailing space keeps "a " from matching inside "avons". vbBinaryCompare makes
         ' the search case-sensitive.
         For i = 0 To 5
-            position = InStr(position + 1, Conjugaison.Text, voyelle(i), vbBinaryCompare)
-            longueur = voyelle(i).Length
+            position = InStr(position + 1, Conjugaison.Text, terminaison(i), vbBinaryCompare)
+            longueur = terminaison(i).Length
             Conjugaison.Select(position - 1, longueur)
             Conjugaison.SelectionColor = Color.Blue
         Next i
@@ -186,22 +186,22 @@ Public Class TroisiemeValoir
     Private Sub PlusParfait_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PlusParfait.Click
 
 
-        Dim voyelle As String() = {"avais ", "avais ", "avait ", "avions ", "aviez ", "avaient "}
+        Dim terminaison As String() = {"avais ", "avais ", "avait ", "avions ", "aviez ", "avaient "}
         Dim pronom As String() = {"j' 		", "tu 		", "il, elle, on ", "nous 	", "vous 	", "ils, elles 	"}
 
         Dim texte As String
         texte = ""
         Dim i As Integer
         For i = 0 To 5
-            texte = texte & pronom(i) & vbTab & voyelle(i) & participe.Text & vbNewLine
+            texte = texte & pronom(i) & vbTab & terminaison(i) & participe.Text & vbNewLine
         Next i
         Conjugaison.Text = texte
         Dim position As Integer
         position = 1
         Dim longueur As Integer
         For i = 0 To 5
-            position = InStr(position + 1, Conjugaison.Text, voyelle(i), vbBinaryCompare)
-            longueur = voyelle(i).Length
+            position = InStr(position + 1, Conjugaison.Text, terminaison(i), vbBinaryCompare)
+            longueur = terminaison(i).Length
             Conjugaison.Select(position - 1, longueur)
             Conjugaison.SelectionColor = Color.Blue
         Next i
@@ -212,22 +212,22 @@ Public Class TroisiemeValoir
     Private Sub PasseAnterieur_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasseAnterieur.Click
 
 
-        Dim voyelle As String() = {"eus ", "eus ", "eut ", "eûmes ", "eûtes ", "eurent "}
+        Dim terminaison As String() = {"eus ", "eus ", "eut ", "eûmes ", "eûtes ", "eurent "}
         Dim pronom As String() = {"j' 		", "tu 		", "il, elle, on ", "nous 	", "vous 	", "ils, elles 	"}
 
         Dim texte As String
         texte = ""
         Dim i As Integer
         For i = 0 To 5
-            texte = texte & pronom(i) & vbTab & voyelle(i) & participe.Text & vbNewLine
+            texte = texte & pronom(i) & vbTab & terminaison(i) & participe.Text & vbNewLine
         Next i
         Conjugaison.Text = texte
         Dim position As Integer
         position = 1
         Dim longueur As Integer
         For i = 0 To 5
-            position = InStr(position + 1, Conjugaison.Text, voyelle(i), vbBinaryCompare)
-            longueur = voyelle(i).Length
+            position = InStr(position + 1, Conjugaison.Text, terminaison(i), vbBinaryCompare)
+            longueur = terminaison(i).Length
             Conjugaison.Select(position - 1, longueur)
             Conjugaison.SelectionColor = Color.Blue
         Next i
@@ -237,22 +237,22 @@ Public Class TroisiemeValoir
     Private Sub FuturAnterieur_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FuturAnterieur.Click
 
 
-        Dim voyelle As String() = {"aurai ", "auras ", "aura ", "aurons ", "aurez ", "auront "}
+        Dim terminaison As String() = {"aurai ", "auras ", "aura ", "aurons ", "aurez ", "auront "}
         Dim pronom As String() = {"j' 		", "tu 		", "il, elle, on ", "nous 	", "vous 	", "ils, elles 	"}
 
         Dim texte As String
         texte = ""
         Dim i As Integer
         For i = 0 To 5
-            texte = texte & pronom(i) & vbTab & voyelle(i) & participe.Text & vbNewLine
+            texte = texte & pronom(i) & vbTab & terminaison(i) & participe.Text & vbNewLine
         Next i
         Conjugaison.Text = texte
         Dim position As Integer
         position = 1
         Dim longueur As Integer
         For i = 0 To 5
-            position = InStr(position + 1, Conjugaison.Text, voyelle(i), vbBinaryCompare)
-            longueur = voyelle(i).Length
+            position = InStr(position + 1, Conjugaison.Text, terminaison(i), vbBinaryCompare)
+            longueur = terminaison(i).Length
             Conjugaison.Select(position - 1, longueur)
             Conjugaison.SelectionColor = Color.Blue
         Next i
