@@ -165,20 +165,20 @@ Public Class TroisiemeTraire
     End Sub
 
     Private Sub PasseAnterieur_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasseAnterieur.Click
-        Dim Verbeeurpasanterieur = {"eus ", "eus ", "eut ", "eûmes ", "eûtes ", "eurent "}
+        Dim Verbeavoirpasanterieur = {"eus ", "eus ", "eut ", "eûmes ", "eûtes ", "eurent "}
         Dim pronomavoiranterieur() = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
         Dim i As Integer, texteaafficher As String
         texteaafficher = ""
         For i = 0 To 5
-            texteaafficher = texteaafficher & pronomavoiranterieur(i) & Chr(9) & Verbeeurpasanterieur(i) & participe.Text & vbCrLf
+            texteaafficher = texteaafficher & pronomavoiranterieur(i) & Chr(9) & Verbeavoirpasanterieur(i) & participe.Text & vbCrLf
         Next
         Conjugaison.Text = texteaafficher
         Dim k As Integer, u As Integer
         k = 1
         For u = 0 To 5
-            k = InStr(k + 1, Conjugaison.Text, Verbeeurpasanterieur(u))
+            k = InStr(k + 1, Conjugaison.Text, Verbeavoirpasanterieur(u))
             Dim [long] As Integer
-            [long] = Verbeeurpasanterieur(u).Length
+            [long] = Verbeavoirpasanterieur(u).Length
             Conjugaison.Select(k - 1, [long])
             Conjugaison.SelectionColor = Color.Blue
         Next
@@ -186,20 +186,20 @@ Public Class TroisiemeTraire
 
 
     Private Sub FuturAnterieur_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FuturAnterieur.Click
-        Dim Verbeauzfurantzerieur = {"aurai ", "auras ", "aura ", "aurons ", "aurez ", "auront "}
-        Dim pronomavoirfuturantzerieur() = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
+        Dim Verbeavoirfuturanterieur = {"aurai ", "auras ", "aura ", "aurons ", "aurez ", "auront "}
+        Dim pronomavoirfuturanterieur() = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
         Dim i As Integer, texteaafficher As String
         texteaafficher = ""
         For i = 0 To 5
-            texteaafficher = texteaafficher & pronomavoirfuturantzerieur(i) & Chr(9) & Verbeauzfurantzerieur(i) & participe.Text & vbCrLf
+            texteaafficher = texteaafficher & pronomavoirfuturanterieur(i) & Chr(9) & Verbeavoirfuturanterieur(i) & participe.Text & vbCrLf
         Next
         Conjugaison.Text = texteaafficher
         Dim k As Integer, u As Integer
         k = 1
         For u = 0 To 5
-            k = InStr(k + 1, Conjugaison.Text, Verbeauzfurantzerieur(u))
+            k = InStr(k + 1, Conjugaison.Text, Verbeavoirfuturanterieur(u))
             Dim [long] As Integer
-            [long] = Verbeauzfurantzerieur(u).Length
+            [long] = Verbeavoirfuturanterieur(u).Length
             Conjugaison.Select(k - 1, [long])
             Conjugaison.SelectionColor = Color.Blue
         Next
