@@ -265,15 +265,15 @@ Public Class PremierGroupeEer
     Private Sub PremierGroupeEer_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         If AconjuguerG1 = dernierAconjuguer Then Exit Sub
         dernierAconjuguer = AconjuguerG1
-        Dim radical2 As String
-        radical2 = AconjuguerG1
+        Dim verbe As String
+        verbe = AconjuguerG1
         ' AconjuguerG1 must hold at least one character, and the infinitive at least two, or
         ' Substring throws. A trailing "*" is removed before use.
-        derniereL = radical2.Substring(Len(radical2) - 1, 1)
+        derniereL = verbe.Substring(Len(verbe) - 1, 1)
         If derniereL = "*" Then
-            infinitif.Text = radical2.Substring(0, Len(AconjuguerG1) - 1)
+            infinitif.Text = verbe.Substring(0, Len(AconjuguerG1) - 1)
         Else
-            infinitif.Text = radical2
+            infinitif.Text = verbe
         End If
         ' The stem is the infinitive without its last two letters, "er".
         radical.Text = infinitif.Text.Substring(0, Len(infinitif.Text) - 2)

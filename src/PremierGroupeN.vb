@@ -355,15 +355,15 @@ Public Class PremierGroupeN
     End Sub
 
     Private Sub PremierGroupeN_Activated(sender As Object, e As EventArgs) Handles MyBase.Activated
-        Dim AconjuguerG As String = AconjuguerG1
+        Dim verbe As String = AconjuguerG1
         ' A trailing "*" on the verb marks conjugation with être. It also switches every compound
         ' tense to the 8-line agreement layout.
-        derniereL = AconjuguerG.Substring(Len(AconjuguerG) - 1, 1) ' on vérifie le cas normal ou veten
+        derniereL = verbe.Substring(Len(verbe) - 1, 1) ' on vérifie le cas normal ou veten
         If derniereL = "*" Then
             ' Drop the "*" so the infinitive, stem and participle are built from the bare verb.
-            infinitif.Text = AconjuguerG.Substring(0, Len(AconjuguerG1) - 1) 'T étant veten
+            infinitif.Text = verbe.Substring(0, Len(AconjuguerG1) - 1) 'T étant veten
         Else
-            infinitif.Text = AconjuguerG
+            infinitif.Text = verbe
         End If
 
         ' The stem is the infinitive minus its last two letters, e.g. "chanter" gives "chant" and

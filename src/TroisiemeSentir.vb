@@ -324,12 +324,12 @@ Public Class TroisiemeSentir
     ''' remembered in derniereL.
     ''' </summary>
     Private Sub Verbes_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Verbes.SelectedIndexChanged
-        Dim Textel As String = Verbes.SelectedItem.ToString
-        derniereL = Textel.Substring(Len(Textel) - 1, 1)
+        Dim verbe As String = Verbes.SelectedItem.ToString
+        derniereL = verbe.Substring(Len(verbe) - 1, 1)
         If derniereL = "*" Then
-            infinitif.Text = Textel.Substring(0, Len(Verbes.SelectedItem) - 1)
+            infinitif.Text = verbe.Substring(0, Len(Verbes.SelectedItem) - 1)
         Else
-            infinitif.Text = Textel
+            infinitif.Text = verbe
         End If
         ' The stem drops the last three letters. "sentir" gives "sen" and "partir*" gives "par",
         ' so an infinitive needs at least three characters.
@@ -348,13 +348,13 @@ Public Class TroisiemeSentir
     Private Sub TroisiemeSentir_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
         If Aconjuguer = dernierAconjuguer Then Exit Sub
         dernierAconjuguer = Aconjuguer
-        Dim Textel As String = Aconjuguer
+        Dim verbe As String = Aconjuguer
         ' The value must not be empty, or Substring gets a negative start.
-        derniereL = Textel.Substring(Len(Textel) - 1, 1)
+        derniereL = verbe.Substring(Len(verbe) - 1, 1)
         If derniereL = "*" Then
-            infinitif.Text = Textel.Substring(0, Len(Textel) - 1)
+            infinitif.Text = verbe.Substring(0, Len(verbe) - 1)
         Else
-            infinitif.Text = Textel
+            infinitif.Text = verbe
         End If
         radical.Text = infinitif.Text.Substring(0, Len(infinitif.Text) - 3)
         participe.Text = radical.Text & "ti"

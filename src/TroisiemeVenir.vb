@@ -357,15 +357,15 @@ Public Class TroisiemeVenir
     ''' without the mark, so both auxiliaries can be shown.
     ''' </summary>
     Private Sub Verbes_SelectedIndexChanged(sender As Object, e As EventArgs) Handles Verbes.SelectedIndexChanged
-        Dim Avoireuencore As String
-        Avoireuencore = Verbes.SelectedItem.ToString
+        Dim verbe As String
+        verbe = Verbes.SelectedItem.ToString
         ' This needs a non-empty selected item. An empty string makes Substring throw.
-        derniereL = Avoireuencore.Substring(Len(Avoireuencore) - 1, 1)
+        derniereL = verbe.Substring(Len(verbe) - 1, 1)
         If derniereL = "*" Then
             ' The "*" is stripped so that infinitif, radical and participe never contain it.
-            infinitif.Text = Avoireuencore.Substring(0, Len(Verbes.SelectedItem) - 1)
+            infinitif.Text = verbe.Substring(0, Len(Verbes.SelectedItem) - 1)
         Else
-            infinitif.Text = Avoireuencore
+            infinitif.Text = verbe
         End If
         ' The infinitive must have at least 4 characters, or Substring throws. For example,
         ' "maintenir" gives the radical "maint" and the participle "maintenu", and "venir" gives
@@ -383,15 +383,15 @@ Public Class TroisiemeVenir
     Private Sub TroisiemeVenir_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         If Aconjuguer = dernierAconjuguer Then Exit Sub
         dernierAconjuguer = Aconjuguer
-        Dim Avoireuencore As String
-        Avoireuencore = Aconjuguer
+        Dim verbe As String
+        verbe = Aconjuguer
         ' As in Verbes_SelectedIndexChanged, a trailing "*" marks être. Aconjuguer must hold at
         ' least one character, or Substring throws.
-        derniereL = Avoireuencore.Substring(Len(Avoireuencore) - 1, 1)
+        derniereL = verbe.Substring(Len(verbe) - 1, 1)
         If derniereL = "*" Then
-            infinitif.Text = Avoireuencore.Substring(0, Aconjuguer.Length - 1)
+            infinitif.Text = verbe.Substring(0, Aconjuguer.Length - 1)
         Else
-            infinitif.Text = Avoireuencore
+            infinitif.Text = verbe
         End If
         radical.Text = infinitif.Text.Substring(0, Len(infinitif.Text) - 4) ' On retire "enir"
         participe.Text = radical.Text + "enu"
