@@ -26,7 +26,6 @@ Public Class TroisiemeAbsoudre
         ' each line break.
         Dim desinence() As String = {"us   ", "us   ", "ut   ", "lvons", "lvez ", "lvent"}
         Dim position As Integer
-        Dim taille As Integer
 
         conjugue = ""
         For i = 0 To 5
@@ -61,7 +60,6 @@ Public Class TroisiemeAbsoudre
         ' Padded to 7 characters, the length of "lvaient", so the offset below is 8.
         Dim desinence() As String = {"lvais  ", "lvais  ", "lvait  ", "lvions ", "lviez  ", "lvaient"}
         Dim position As Integer
-        Dim taille As Integer
 
         conjugue = ""
         For i = 0 To 5
@@ -90,7 +88,6 @@ Public Class TroisiemeAbsoudre
         ' Padded to 6 characters, so the offset below is 7.
         Dim desinence() As String = {"udrai ", "udras ", "udra  ", "udrons", "udrez ", "udront"}
         Dim position As Integer
-        Dim taille As Integer
 
         conjugue = ""
         For i = 0 To 5
@@ -118,7 +115,6 @@ Public Class TroisiemeAbsoudre
         Dim conjugue As String
         Dim desinence() As String = {"us   ", "lvons", "lvez "}
         Dim position As Integer
-        Dim taille As Integer
 
         conjugue = ""
         For i = 0 To 2

@@ -136,7 +136,6 @@ Public Class TroisiemeAcquerir
         ' Each ending is 5 characters wide to match the selection below, e.g. "acqu" + "is" gives
         ' "acquis".
         Composant = {"is   ", "is   ", "it   ", "îmes ", "îtes ", "irent"}
-        Dim ou As String = radical.Text.Substring(0, Len(radical.Text) - 1)
 
         Dim first As Integer
         first = 0

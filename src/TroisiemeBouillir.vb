@@ -105,7 +105,6 @@ Public Class TroisiemeBouillir
     Private Sub PasseSimple_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasseSimple.Click
         ' The endings go onto the full stem, e.g. "bou" + "illis" = "bouillis".
         Dim terminaison() As String = {"illis   ", "illis   ", "illit   ", "illîmes ", "illîtes ", "illirent"}
-        Dim radicalss As String = radical.Text.Substring(0, Len(radical.Text) - 1)
         Dim texte As String = ""
         For i = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then

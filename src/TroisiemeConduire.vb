@@ -122,7 +122,6 @@ Public Class TroisiemeConduire
         ' Six-character padding matches Select(Start - 7, 6); "condui" plus "sis" gives
         ' "conduisis".
         Dim terminaison() As String = {"sis   ", "sis   ", "sit   ", "sîmes ", "sîtes ", "sirent"}
-        Dim chainedepart As String = radical.Text.Substring(0, Len(radical.Text) - 1)
         Dim chaine As String = ""
         For cpt As Integer = 0 To 5
 

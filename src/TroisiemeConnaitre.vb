@@ -132,7 +132,6 @@ Public Class TroisiemeConnaitre
 
         ' Padded to five characters to match Select(p - 6, 5).
         Dim terminaisons() As String = {"us   ", "us   ", "ut   ", "ûmes ", "ûtes ", "urent"}
-        Dim arad As String = radical.Text.Substring(0, Len(radical.Text) - 1)
         Dim i As Integer
         Dim p As Integer
         Dim conj As String

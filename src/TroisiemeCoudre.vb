@@ -102,7 +102,6 @@ Public Class TroisiemeCoudre
         ' These endings are padded to 6 characters and added to the full radical, so "cou" gives
         ' "cousis".
         Dim terminaison() As String = {"sis   ", "sis   ", "sit   ", "sîmes ", "sîtes ", "sirent"}
-        Dim radical1 As String = radical.Text.Substring(0, Len(radical.Text) - 1)
         Dim passesimple As String = ""
         For i As Integer = 0 To (6 - 1)
             If ((premiereL = "a") Or (premiereL = "e") Or (premiereL = "i") Or (premiereL = "o") Or (premiereL = "u") Or (premiereL = "é")) And i = 0 Then

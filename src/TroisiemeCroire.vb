@@ -116,7 +116,6 @@ Public Class TroisiemeCroire
     Private Sub PasseSimple_Click(sender As Object, e As EventArgs) Handles PasseSimple.Click
         Dim terminaisons() As String = {"us   ", "us   ", "ut   ", "ûmes ", "ûtes ", "urent"}
         Dim resultat As String = ""
-        Dim Radical1 As String = radical.Text.Substring(0, Len(radical.Text) - 1)
         For i = 0 To 5
             'a, e, i, o, u, é
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or

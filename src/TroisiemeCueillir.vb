@@ -153,7 +153,6 @@ Public Class TroisiemeCueillir
 
         Dim i As Integer
 
-        Dim racinedurad As String = radical.Text.Substring(0, Len(radical.Text) - 1)
         Dim terminaison() As String = {"is   ", "is   ", "it   ", "îmes ", "îtes ", "irent"}
         Dim texte As String = ""
         For i = 0 To 5

@@ -143,7 +143,6 @@ Public Class TroisiemeDevoir
     Private Sub PasseSimple_Click(sender As Object, e As EventArgs) Handles PasseSimple.Click
         ' These endings are padded to 5 characters, matching Select(i - 6, 5) below.
         Dim Terminaison() As String = {"us   ", "us   ", "ut   ", "ûmes ", "ûtes ", "urent"}
-        Dim b As String = radical.Text.Substring(0, Len(radical.Text) - 1)
         Dim Texte As String = ""
         Dim i As Integer = 0
         Do

@@ -123,8 +123,6 @@ Public Class TroisiemeFuir
     End Sub
 
     Private Sub PasseSimple_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasseSimple.Click
-        Dim removize As String
-        removize = radical.Text.Substring(0, Len(radical.Text) - 1)
         Dim Liste(5) As String
         ' Padded to 5 characters to match Select(pos - 6, 5). The endings go onto the whole
         ' radical, so "fu" + "îmes" gives "fuîmes".

@@ -122,7 +122,6 @@ Public Class TroisiemeLuire
   End Sub
 
   Private Sub PasseSimple_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasseSimple.Click
-    Dim RadicalAvecZ As String = radical.Text.Substring(0, Len(radical.Text) - 1)
     ' Seven-character endings, matching Select(debut - 8, 7) below.
     Dim terminaisons() As String = {"isis   ", "isis   ", "isit   ", "isîmes ", "isîtes ", "isirent"}
     Dim cc As String = ""

@@ -112,7 +112,6 @@ Public Class TroisiemeMouvoir
     Private Sub PasseSimple_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasseSimple.Click
         ' Padded to five characters, the length of "urent", to match Select(i - 6, 5).
         Dim terminaison() As String = {"us" & Space(3), "us" & Space(3), "ut" & Space(3), "ûmes" & Space(1), "ûtes" & Space(1), "urent"}
-        Dim NvoRad As String = radical.Text.Substring(0, Len(radical.Text) - 1)
         Dim txt As String = ""
         Dim i As Integer = 0
 

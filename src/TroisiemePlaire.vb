@@ -113,7 +113,6 @@ Public Class TroisiemePlaire
         ' The passé simple endings are padded to five characters, which Select(i - 6, 5) below
         ' relies on. With radical "pl" they give "plus", "plut", "plurent".
         Dim terminaison() As String = {"us   ", "us   ", "ut   ", "ûmes ", "ûtes ", "urent"}
-        Dim Radicall As String = radical.Text.Substring(0, Len(radical.Text) - 1)
         Dim i As Integer
         Listepasse = ""
         For i = 0 To 5
@@ -145,7 +144,7 @@ Public Class TroisiemePlaire
             Listepasse = Listepasse & pronom(i) & Chr(9) & terminaison(i) + participe.Text + vbCrLf
         Next
         Conjugaison.Text = Listepasse
-        Dim longueurF, debutF, j As Integer
+        Dim longueurF, j As Integer
         j = 1
         For i = 0 To 5
             ' Each search starts just past the previous match, so the six auxiliaries are found
@@ -169,7 +168,7 @@ Public Class TroisiemePlaire
             Listepasse = Listepasse & pronom(i) & Chr(9) & terminaison(i) + participe.Text + vbCrLf
         Next
         Conjugaison.Text = Listepasse
-        Dim longueurF, debutF, j As Integer
+        Dim longueurF, j As Integer
         j = 1
         For i = 0 To 5
             j = InStr(j + 1, Conjugaison.Text, terminaison(i), vbBinaryCompare)
@@ -191,7 +190,7 @@ Public Class TroisiemePlaire
             Listepasse = Listepasse & pronom(i) & Chr(9) & terminaison(i) + participe.Text + vbCrLf
         Next
         Conjugaison.Text = Listepasse
-        Dim longueurF, debutF, j As Integer
+        Dim longueurF, j As Integer
         j = 1
         For i = 0 To 5
             j = InStr(j + 1, Conjugaison.Text, terminaison(i), vbBinaryCompare)
@@ -211,7 +210,7 @@ Public Class TroisiemePlaire
             Listepasse = Listepasse & pronom(i) & Chr(9) & terminaison(i) + participe.Text + vbCrLf
         Next
         Conjugaison.Text = Listepasse
-        Dim longueurF, debutF, j As Integer
+        Dim longueurF, j As Integer
         j = 1
         For i = 0 To 5
             j = InStr(j + 1, Conjugaison.Text, terminaison(i), vbBinaryCompare)

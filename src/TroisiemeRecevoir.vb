@@ -134,7 +134,6 @@ Public Class TroisiemeRecevoir
     Private Sub PasseSimple_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasseSimple.Click
         'Conjugaison passé simple
         Dim Ind() As String = {"çus   ", "çus   ", "çut   ", "çûmes ", "çûtes ", "çurent"}
-        Dim EX As String = radical.Text.Substring(0, Len(radical.Text) - 1)
         Dim j As Integer
         Dim Lig As String
         Lig = ""

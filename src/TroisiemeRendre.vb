@@ -101,7 +101,6 @@ Public Class TroisiemeRendre
     Private Sub PasseSimple_Click(sender As Object, e As EventArgs) Handles PasseSimple.Click
         ' The endings are added to the whole stem, so "rend" + "is" gives "rendis".
         Dim terminaisons() As String = {"is   ", "is   ", "it   ", "îmes ", "îtes ", "irent"}
-        Dim tirer As String = radical.Text.Substring(0, Len(radical.Text) - 1)
         Dim i As Integer
         Dim str As String = ""
         For i = 0 To 5

@@ -16,7 +16,6 @@ Public Class TroisiemeRire
         Dim suite(5) As String
         suite = {"is  ", "is  ", "it  ", "ions", "iez ", "ient"}
         Dim conjug As String = ""
-        Dim length As Integer
 
         For i = 0 To 5
             ' Only the first person singular takes the elided pronoun; the other rows always use
@@ -51,7 +50,6 @@ Public Class TroisiemeRire
         Dim suite(5) As String
         suite = {"iais  ", "iais  ", "iait  ", "iions ", "iiez  ", "iaient"}
         Dim conjug As String = ""
-        Dim length As Integer
 
         For i = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
@@ -79,7 +77,6 @@ Public Class TroisiemeRire
         Dim suite(5) As String
         suite = {"irai ", "iras ", "ira  ", "irons", "irez ", "iront"}
         Dim conjug As String = ""
-        Dim length As Integer
 
         For i = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
@@ -107,7 +104,6 @@ Public Class TroisiemeRire
         Dim suite(2) As String
         suite = {"is  ", "ions", "iez "}
         Dim conjug As String = ""
-        Dim length As Integer
 
         For i = 0 To 2
             ' The imperative has no pronouns, so each line is just the radical plus the ending.
@@ -135,7 +131,6 @@ Public Class TroisiemeRire
         reduit = radical.Text.Substring(0, Len(radical.Text) - 1)
 
         Dim conjug As String = ""
-        Dim length As Integer
 
         For i = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then

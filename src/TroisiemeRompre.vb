@@ -113,7 +113,6 @@ Public Class TroisiemeRompre
 
     Private Sub PasseSimple_Click(sender As Object, e As EventArgs) Handles PasseSimple.Click
         Dim terminaison() As String = {"is   ", "is   ", "it   ", "îmes ", "îtes ", "irent"}
-        Dim notRadical As String = radical.Text.Substring(0, Len(radical.Text) - 1)
         Dim val As String
         Dim i As Integer
         val = ""

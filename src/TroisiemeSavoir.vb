@@ -142,7 +142,6 @@ Public Class TroisiemeSavoir
                                     "ûtes ", _
                                     "urent"}
 
-        Dim values As String = radical.Text.Substring(0, Len(radical.Text) - 1)
 
         Dim conjugue As String = ""
         For i As Integer = 0 To terminaisons.Length - 1

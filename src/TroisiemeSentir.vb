@@ -109,7 +109,6 @@ Public Class TroisiemeSentir
     Private Sub PasseSimple_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasseSimple.Click
         ' Padded to six characters so they line up with Select(Indice - 7, 6).
         Dim Term() As String = {"tis   ", "tis   ", "tit   ", "tîmes ", "tîtes ", "tirent"}
-        Dim Reduit As String = radical.Text.Substring(0, Len(radical.Text) - 1)
         Dim TexteFinal As String = ""
         For j As Integer = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or

@@ -160,7 +160,6 @@ Public Class TroisiemeServir
         ' The passé simple endings are padded to six characters to match the six-character
         ' selection.
         Dim terminaison(5) As String
-        Dim rd As String = radical.Text.Substring(0, Len(radical.Text) - 1)
 
         ' Affecter la valeur "e" o "a" au pronom en cas de rencontre d'une voyelle
         terminaison(0) = "vis   "

@@ -13,8 +13,6 @@ Public Class TroisiemeVaincre
     Private Sub present_Click(sender As System.Object, e As System.EventArgs) Handles present.Click
         Dim i As Integer
         Dim terminaison(5) As String
-        Dim l As Integer
-        Dim j As Integer
         Dim texte As String
         ' Every ending is padded with spaces to exactly 5 characters because the colouring below
         ' selects a fixed width from each line end.
@@ -52,8 +50,6 @@ Public Class TroisiemeVaincre
     Private Sub imparfait_Click(sender As System.Object, e As System.EventArgs) Handles imparfait.Click
         Dim i As Integer
         Dim terminaison(5) As String
-        Dim l As Integer
-        Dim j As Integer
         Dim texte As String
         ' Endings here are padded to exactly 7 characters to match the 7-character selection
         ' below; changing one length shifts the red highlight.
@@ -85,8 +81,6 @@ Public Class TroisiemeVaincre
     Private Sub futur_Click(sender As System.Object, e As System.EventArgs) Handles futur.Click
         Dim i As Integer
         Dim terminaison(5) As String
-        Dim l As Integer
-        Dim j As Integer
         Dim texte As String
         ' Future endings keep the same 5-character width as the present so the same fixed
         ' selection applies.
@@ -117,8 +111,6 @@ Public Class TroisiemeVaincre
     Private Sub imperatif_Click(sender As System.Object, e As System.EventArgs) Handles imperatif.Click
         Dim i As Integer
         Dim terminaison(2) As String
-        Dim l As Integer
-        Dim j As Integer
         Dim texte As String
         terminaison(0) = "cs" & Microsoft.VisualBasic.Space(3)
         terminaison(1) = "quons"
@@ -141,8 +133,6 @@ Public Class TroisiemeVaincre
     Private Sub PasseSimple_Click(sender As System.Object, e As System.EventArgs) Handles PasseSimple.Click
         Dim i As Integer
         Dim terminaison(5) As String
-        Dim l As Integer
-        Dim j As Integer
         Dim texte As String
         Dim radical2 As String
         ' Padded to 7 characters like the imperfect; "quirent" sets the width.
@@ -174,15 +164,12 @@ Public Class TroisiemeVaincre
     End Sub
     Private Sub PasseCompose_Click(sender As System.Object, e As System.EventArgs) Handles PasseCompose.Click
         Dim i As Integer
-        Dim alaplace As String
         Dim l As Integer
-        Dim lex As String
         Dim terminaison(5) As String
         ' Always "j'" because every auxiliary form of avoir starts with a vowel.
         Dim pronomCompose() As String = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
         Dim j As Integer
         Dim texte As String
-        Dim radical2 As String
         terminaison(0) = "ai "
         terminaison(1) = "as "
         terminaison(2) = "a "
@@ -209,14 +196,11 @@ Public Class TroisiemeVaincre
     End Sub
     Private Sub PlusParfait_Click(sender As System.Object, e As System.EventArgs) Handles PlusParfait.Click
         Dim i As Integer
-        Dim alaplace As String
         Dim l As Integer
-        Dim lex As String
         Dim terminaison(5) As String
         Dim pronomCompose() As String = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
         Dim j As Integer
         Dim texte As String
-        Dim radical2 As String
         terminaison(0) = "avais "
         terminaison(1) = "avais "
         terminaison(2) = "avait "
@@ -239,14 +223,11 @@ Public Class TroisiemeVaincre
     End Sub
     Private Sub PasseAnterieur_Click(sender As System.Object, e As System.EventArgs) Handles PasseAnterieur.Click
         Dim i As Integer
-        Dim alaplace As String
         Dim l As Integer
-        Dim lex As String
         Dim terminaison(5) As String
         Dim pronomCompose() As String = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
         Dim j As Integer
         Dim texte As String
-        Dim radical2 As String
         terminaison(0) = "eus "
         terminaison(1) = "eus "
         terminaison(2) = "eut "
@@ -269,14 +250,11 @@ Public Class TroisiemeVaincre
     End Sub
     Private Sub FuturAnterieur_Click(sender As System.Object, e As System.EventArgs) Handles FuturAnterieur.Click
         Dim i As Integer
-        Dim alaplace As String
         Dim l As Integer
-        Dim lex As String
         Dim terminaison(5) As String
         Dim pronomCompose() As String = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
         Dim j As Integer
         Dim texte As String
-        Dim radical2 As String
         terminaison(0) = "aurai "
         terminaison(1) = "auras "
         terminaison(2) = "aura "

@@ -153,7 +153,6 @@ Public Class TroisiemeVivre
 
         Dim terminaisons(5) As String
         Dim texte As String
-        Dim r As String = radical.Text.Substring(0, Len(radical.Text) - 1)
         ' The "é" of "vécu" belongs to these endings, so each form is radical.Text plus the
         ' ending, and "v" gives "vécus". They are padded to seven characters to match
         ' Select(chaine - 8, 7).

@@ -173,7 +173,6 @@ Public Class TroisiemeVoir
         Const cinquieme As String = "îtes "
         Const sixieme As String = "irent"
 
-        Dim radic As String = radical.Text.Substring(0, Len(radical.Text) - 1)
 
         Dim Terminaisons(5) As String, Conjugue As String = ""
         Terminaisons(0) = premiere

@@ -105,7 +105,6 @@ Public Class TroisiemeFrire
     End Sub
     Private Sub PasseSimple_Click(sender As Object, e As EventArgs) Handles PasseSimple.Click
         Dim terminaison() As String = {"is   ", "is   ", "it   ", "îmes ", "îtes ", "irent"}
-        Dim rad As String = radical.Text.Substring(0, Len(radical.Text) - 1)
         Dim phrase As String = ""
         For i As Integer = 0 To 5
             If (infinitif.Text = "frire") And i > 2 Then Exit For
