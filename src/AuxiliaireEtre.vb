@@ -31,7 +31,7 @@ Public Class AuxiliaireEtre
                 Exit Do
             End If
             ' This selects the text
-            Me.Conjugaison.Select(CInt(intStartPoint - 7), 6)
+            Me.Conjugaison.Select(intStartPoint - 7, 6)
             ' This modifies it as little red
             Me.Conjugaison.SelectionColor = Color.Red
         Loop
@@ -61,7 +61,7 @@ Public Class AuxiliaireEtre
                 Exit Do
             End If
             ' This selects the text
-            Me.Conjugaison.Select(CInt(intStartPoint - 8), 7)
+            Me.Conjugaison.Select(intStartPoint - 8, 7)
             ' This modifies it as little red
             Me.Conjugaison.SelectionColor = Color.Red
         Loop
@@ -87,7 +87,7 @@ Public Class AuxiliaireEtre
                 Exit Do
             End If
             ' This selects the text
-            Me.Conjugaison.Select(CInt(intStartPoint - 7), 6)
+            Me.Conjugaison.Select(intStartPoint - 7, 6)
             ' This modifies it as little red
             Me.Conjugaison.SelectionColor = Color.Red
         Loop
@@ -115,7 +115,7 @@ Public Class AuxiliaireEtre
                 Exit Do
             End If
             ' This selects the text
-            Me.Conjugaison.Select(CInt(intStartPoint - 7), 6)
+            Me.Conjugaison.Select(intStartPoint - 7, 6)
             ' This modifies it as little red
             Me.Conjugaison.SelectionColor = Color.Red
         Loop
@@ -141,7 +141,7 @@ Public Class AuxiliaireEtre
                 Exit Do
             End If
             ' This selects the text
-            Me.Conjugaison.Select(CInt(intStartPoint - 7), 6)
+            Me.Conjugaison.Select(intStartPoint - 7, 6)
             ' This modifies it as little red
             Me.Conjugaison.SelectionColor = Color.Red
         Loop
@@ -172,7 +172,7 @@ Public Class AuxiliaireEtre
             intStartPoint = InStr(intStartPoint + 1, Me.Conjugaison.Text, txt(i))
             largeur = txt(i).Length
             ' This selects the text
-            Me.Conjugaison.Select(CInt(intStartPoint - 1), largeur)
+            Me.Conjugaison.Select(intStartPoint - 1, largeur)
             ' This modifies it as blue
             Me.Conjugaison.SelectionColor = Color.Blue
         Next
@@ -197,7 +197,7 @@ Public Class AuxiliaireEtre
             intStartPoint = InStr(intStartPoint + 1, Me.Conjugaison.Text, txt(i))
             largeur = txt(i).Length
             ' This selects the text
-            Me.Conjugaison.Select(CInt(intStartPoint - 1), largeur)
+            Me.Conjugaison.Select(intStartPoint - 1, largeur)
             ' This modifies it as blue
             Me.Conjugaison.SelectionColor = Color.Blue
         Next
@@ -221,7 +221,7 @@ Public Class AuxiliaireEtre
             intStartPoint = InStr(intStartPoint + 1, Me.Conjugaison.Text, txt(i))
             largeur = txt(i).Length
             ' This selects the text
-            Me.Conjugaison.Select(CInt(intStartPoint - 1), largeur)
+            Me.Conjugaison.Select(intStartPoint - 1, largeur)
             ' This modifies it as blue
             Me.Conjugaison.SelectionColor = Color.Blue
         Next
@@ -245,7 +245,7 @@ Public Class AuxiliaireEtre
             intStartPoint = InStr(intStartPoint + 1, Me.Conjugaison.Text, txt(i))
             largeur = txt(i).Length
             ' This selects the text
-            Me.Conjugaison.Select(CInt(intStartPoint - 1), largeur)
+            Me.Conjugaison.Select(intStartPoint - 1, largeur)
             ' This modifies it as blue
             Me.Conjugaison.SelectionColor = Color.Blue
         Next

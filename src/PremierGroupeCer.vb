@@ -369,7 +369,7 @@ Public Class PremierGroupeCer
         If AconjuguerG1 = dernierAconjuguer Then Exit Sub
         dernierAconjuguer = AconjuguerG1
         'Initialisatin des variables
-        infinitif.Text = AconjuguerG1.ToString
+        infinitif.Text = AconjuguerG1
 
         radical.Text = infinitif.Text.Substring(0, Len(infinitif.Text) - 3)
         participe.Text = radical.Text & "cé"
