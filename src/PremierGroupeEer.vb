@@ -26,18 +26,18 @@ Public Class PremierGroupeEer
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or
                 premiereL = "é") And i = 0 Then
                 ' A verb starting with a vowel takes "j'" instead of "je".
-                st = st & pronom(6) & Chr(9) & radi1 & terminaison(i) & Chr(13) & Chr(10)
+                st = st & pronom(6) & vbTab & radi1 & terminaison(i) & vbCrLf
             Else
-                st = st & pronom(i) & Chr(9) & radi1 & terminaison(i) & Chr(13) & Chr(10)
+                st = st & pronom(i) & vbTab & radi1 & terminaison(i) & vbCrLf
             End If
         Next
         For i = 3 To 5
             If i = 5 Then
-                st = st & pronom(i) & Chr(9) & radi1 & terminaison(i) & Chr(13) & Chr(10)
+                st = st & pronom(i) & vbTab & radi1 & terminaison(i) & vbCrLf
             Else
                 ' Nous and vous keep the plain stem (levons, levez), while ils takes radi1
                 ' (lèvent).
-                st = st & pronom(i) & Chr(9) & radical.Text & terminaison(i) & Chr(13) & Chr(10)
+                st = st & pronom(i) & vbTab & radical.Text & terminaison(i) & vbCrLf
             End If
         Next
         Conjugaison.Text = st
@@ -45,7 +45,7 @@ Public Class PremierGroupeEer
         ' indice serves as the loop test: the loop stops when InStr finds no more line feeds and
         ' returns 0.
         Do While (indice)
-            indice = InStr(indice + 1, Conjugaison.Text, Chr(10))
+            indice = InStr(indice + 1, Conjugaison.Text, vbLf)
             If indice = 0 Then
                 Exit Do
             End If
@@ -67,15 +67,15 @@ Public Class PremierGroupeEer
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or
                 premiereL = "é") And i = 0 Then
                 ' The imperfect keeps the plain stem for every person.
-                st = st + pronom(6) & Chr(9) & radical.Text & terminaison(i) & Chr(13) & Chr(10)
+                st = st + pronom(6) & vbTab & radical.Text & terminaison(i) & vbCrLf
             Else
-                st = st + pronom(i) & Chr(9) & radical.Text & terminaison(i) & Chr(13) & Chr(10)
+                st = st + pronom(i) & vbTab & radical.Text & terminaison(i) & vbCrLf
             End If
         Next
         Conjugaison.Text = st
         indice = 1
         Do While (indice)
-            indice = InStr(indice + 1, Conjugaison.Text, Chr(10))
+            indice = InStr(indice + 1, Conjugaison.Text, vbLf)
             If indice = 0 Then
                 Exit Do
             End If
@@ -93,15 +93,15 @@ Public Class PremierGroupeEer
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or
                 premiereL = "é") And i = 0 Then
                 If peser = True Then
-                    st = st + pronom(6) & Chr(9) & radi1 & terminaison(i) & Chr(13) & Chr(10)
+                    st = st + pronom(6) & vbTab & radi1 & terminaison(i) & vbCrLf
                 Else
-                    st = st + pronom(6) & Chr(9) & radical.Text & terminaison(i) & Chr(13) & Chr(10)
+                    st = st + pronom(6) & vbTab & radical.Text & terminaison(i) & vbCrLf
                 End If
             Else
                 If peser = True Then
-                    st = st + pronom(i) & Chr(9) & radi1 & terminaison(i) & Chr(13) & Chr(10)
+                    st = st + pronom(i) & vbTab & radi1 & terminaison(i) & vbCrLf
                 Else
-                    st = st + pronom(i) & Chr(9) & radical.Text & terminaison(i) & Chr(13) & Chr(10)
+                    st = st + pronom(i) & vbTab & radical.Text & terminaison(i) & vbCrLf
                 End If
 
             End If
@@ -109,7 +109,7 @@ Public Class PremierGroupeEer
         Conjugaison.Text = st
         indice = 1
         Do While (indice)
-            indice = InStr(indice + 1, Conjugaison.Text, Chr(10))
+            indice = InStr(indice + 1, Conjugaison.Text, vbLf)
             If indice = 0 Then
                 Exit Do
             End If
@@ -126,15 +126,15 @@ Public Class PremierGroupeEer
         For i = 0 To 2
             ' Only the singular takes the changed stem: lève, levons, levez.
             If i = 0 Then
-                st = st + radi1 & terminaison(i) & Chr(13) & Chr(10)
+                st = st + radi1 & terminaison(i) & vbCrLf
             Else
-                st = st + radical.Text & terminaison(i) & Chr(13) & Chr(10)
+                st = st + radical.Text & terminaison(i) & vbCrLf
             End If
         Next
         Conjugaison.Text = st
         indice = 1
         Do While (indice)
-            indice = InStr(indice + 1, Conjugaison.Text, Chr(10))
+            indice = InStr(indice + 1, Conjugaison.Text, vbLf)
             If indice = 0 Then
                 Exit Do
             End If
@@ -151,15 +151,15 @@ Public Class PremierGroupeEer
         For i = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or
                 premiereL = "é") And i = 0 Then
-                st = st + pronom(6) & Chr(9) & radical.Text & terminaison(i) & Chr(13) & Chr(10)
+                st = st + pronom(6) & vbTab & radical.Text & terminaison(i) & vbCrLf
             Else
-                st = st + pronom(i) & Chr(9) & radical.Text & terminaison(i) & Chr(13) & Chr(10)
+                st = st + pronom(i) & vbTab & radical.Text & terminaison(i) & vbCrLf
             End If
         Next
         Conjugaison.Text = st
         indice = 1
         Do While (indice)
-            indice = InStr(indice + 1, Conjugaison.Text, Chr(10))
+            indice = InStr(indice + 1, Conjugaison.Text, vbLf)
             If indice = 0 Then
                 Exit Do
             End If
@@ -177,7 +177,7 @@ Public Class PremierGroupeEer
         terminaison = {"ai ", "as ", "a ", "avons ", "avez ", "ont "}
         st = ""
         For i = 0 To 5
-            st = st + pronoss(i) & Chr(9) & terminaison(i) & participe.Text & Chr(13) & Chr(10)
+            st = st + pronoss(i) & vbTab & terminaison(i) & participe.Text & vbCrLf
         Next
         Conjugaison.Text = st
         indice = 1
@@ -202,7 +202,7 @@ Public Class PremierGroupeEer
         terminaison = {"avais ", "avais ", "avait ", "avions ", "aviez ", "avaient "}
         st = ""
         For i = 0 To 5
-            st = st + pronoss(i) & Chr(9) & terminaison(i) & participe.Text & Chr(13) & Chr(10)
+            st = st + pronoss(i) & vbTab & terminaison(i) & participe.Text & vbCrLf
         Next
         Conjugaison.Text = st
         indice = 1
@@ -223,7 +223,7 @@ Public Class PremierGroupeEer
         terminaison = {"eus ", "eus ", "eut ", "eûmes ", "eûtes ", "eurent "}
         st = ""
         For i = 0 To 5
-            st = st + pronoss(i) & Chr(9) & terminaison(i) & participe.Text & Chr(13) & Chr(10)
+            st = st + pronoss(i) & vbTab & terminaison(i) & participe.Text & vbCrLf
         Next
         Conjugaison.Text = st
         indice = 1
@@ -244,7 +244,7 @@ Public Class PremierGroupeEer
         terminaison = {"aurai ", "auras ", "aura ", "aurons ", "aurez ", "auront "}
         st = ""
         For i = 0 To 5
-            st = st + pronoss(i) & Chr(9) & terminaison(i) & participe.Text & Chr(13) & Chr(10)
+            st = st + pronoss(i) & vbTab & terminaison(i) & participe.Text & vbCrLf
         Next
         Conjugaison.Text = st
         indice = 1

@@ -28,7 +28,7 @@ Public Class PremierGroupeEler
         Do While pos <> 0
             ' The box keeps only the Lf of each vbCrLf. So pos is the 1-based index of a line end,
             ' and the padded ending starts at zero-based pos - 5.
-            pos = InStr(pos + 1, Conjugaison.Text, Chr(10))
+            pos = InStr(pos + 1, Conjugaison.Text, vbLf)
             If pos = 0 Then Exit Do
             Conjugaison.Select(pos - 5, 4)
             Conjugaison.SelectionColor = Color.Red
@@ -51,7 +51,7 @@ Public Class PremierGroupeEler
         Conjugaison.Text = conj
         Dim pos As Integer = 1
         Do While pos <> 0
-            pos = InStr(pos + 1, Conjugaison.Text, Chr(10))
+            pos = InStr(pos + 1, Conjugaison.Text, vbLf)
             If pos = 0 Then Exit Do
             Conjugaison.Select(pos - 6, 5)
             Conjugaison.SelectionColor = Color.Red
@@ -74,7 +74,7 @@ Public Class PremierGroupeEler
         Conjugaison.Text = conj
         Dim pos As Integer = 1
         Do While pos <> 0
-            pos = InStr(pos + 1, Conjugaison.Text, Chr(10))
+            pos = InStr(pos + 1, Conjugaison.Text, vbLf)
             If pos = 0 Then Exit Do
             Conjugaison.Select(pos - 7, 6)
             Conjugaison.SelectionColor = Color.Red
@@ -92,7 +92,7 @@ Public Class PremierGroupeEler
         Conjugaison.Text = conj
         Dim pos As Integer = 1
         Do While pos <> 0
-            pos = InStr(pos + 1, Conjugaison.Text, Chr(10))
+            pos = InStr(pos + 1, Conjugaison.Text, vbLf)
             If pos = 0 Then Exit Do
             Conjugaison.Select(pos - 4, 3)
             Conjugaison.SelectionColor = Color.Red
@@ -115,7 +115,7 @@ Public Class PremierGroupeEler
         Conjugaison.Text = conj
         Dim pos As Integer = 1
         Do While pos <> 0
-            pos = InStr(pos + 1, Conjugaison.Text, Chr(10))
+            pos = InStr(pos + 1, Conjugaison.Text, vbLf)
             If pos = 0 Then Exit Do
             Conjugaison.Select(pos - 6, 5)
             Conjugaison.SelectionColor = Color.Red

@@ -19,15 +19,15 @@ Public Class TroisiemeAller
         present(5) = "vont  "
         ' Tabs line the forms up in one column. "il, elle, on " is long enough to reach that
         ' column without an extra tab.
-        pronom(0) = "je " & Chr(9) & Chr(9)
-        pronom(1) = "tu " & Chr(9) & Chr(9)
+        pronom(0) = "je " & vbTab & vbTab
+        pronom(1) = "tu " & vbTab & vbTab
         pronom(2) = "il, elle, on "
-        pronom(3) = "nous " & Chr(9)
-        pronom(4) = "vous " & Chr(9)
-        pronom(5) = "ils, elles " & Chr(9)
+        pronom(3) = "nous " & vbTab
+        pronom(4) = "vous " & vbTab
+        pronom(5) = "ils, elles " & vbTab
         conj = ""
         For i = 0 To 5
-            conj = conj & pronom(i) & Chr(9) & present(i) & vbCrLf
+            conj = conj & pronom(i) & vbTab & present(i) & vbCrLf
         Next
         Conjugaison.Text = conj
         'Mettre en couleur
@@ -58,15 +58,15 @@ Public Class TroisiemeAller
         present(3) = "allions "
         present(4) = "alliez  "
         present(5) = "allaient"
-        pronom(0) = "j" & Chr(39) & " " & Chr(9) & Chr(9)
-        pronom(1) = "tu " & Chr(9) & Chr(9)
+        pronom(0) = "j" & Chr(39) & " " & vbTab & vbTab
+        pronom(1) = "tu " & vbTab & vbTab
         pronom(2) = "il, elle, on "
-        pronom(3) = "nous " & Chr(9)
-        pronom(4) = "vous " & Chr(9)
-        pronom(5) = "ils, elles " & Chr(9)
+        pronom(3) = "nous " & vbTab
+        pronom(4) = "vous " & vbTab
+        pronom(5) = "ils, elles " & vbTab
         conj = ""
         For i = 0 To 5
-            conj = conj & pronom(i) & Chr(9) & present(i) & vbCrLf
+            conj = conj & pronom(i) & vbTab & present(i) & vbCrLf
         Next
         Conjugaison.Text = conj
         'Mettre en couleur
@@ -92,15 +92,15 @@ Public Class TroisiemeAller
         present(3) = "irons"
         present(4) = "irez "
         present(5) = "iront"
-        pronom(0) = "j" & Chr(39) & " " & Chr(9) & Chr(9)
-        pronom(1) = "tu " & Chr(9) & Chr(9)
+        pronom(0) = "j" & Chr(39) & " " & vbTab & vbTab
+        pronom(1) = "tu " & vbTab & vbTab
         pronom(2) = "il, elle, on "
-        pronom(3) = "nous " & Chr(9)
-        pronom(4) = "vous " & Chr(9)
-        pronom(5) = "ils, elles " & Chr(9)
+        pronom(3) = "nous " & vbTab
+        pronom(4) = "vous " & vbTab
+        pronom(5) = "ils, elles " & vbTab
         conj = ""
         For i = 0 To 5
-            conj = conj & pronom(i) & Chr(9) & present(i) & vbCrLf
+            conj = conj & pronom(i) & vbTab & present(i) & vbCrLf
         Next
         Conjugaison.Text = conj
         'Mettre en couleur
@@ -149,15 +149,15 @@ Public Class TroisiemeAller
         present(3) = "allâmes "
         present(4) = "allâtes "
         present(5) = "allèrent"
-        pronom(0) = "j" & Chr(39) & " " & Chr(9) & Chr(9)
-        pronom(1) = "tu " & Chr(9) & Chr(9)
+        pronom(0) = "j" & Chr(39) & " " & vbTab & vbTab
+        pronom(1) = "tu " & vbTab & vbTab
         pronom(2) = "il, elle, on "
-        pronom(3) = "nous " & Chr(9)
-        pronom(4) = "vous " & Chr(9)
-        pronom(5) = "ils, elles " & Chr(9)
+        pronom(3) = "nous " & vbTab
+        pronom(4) = "vous " & vbTab
+        pronom(5) = "ils, elles " & vbTab
         conj = ""
         For i = 0 To 5
-            conj = conj & pronom(i) & Chr(9) & present(i) & vbCrLf
+            conj = conj & pronom(i) & vbTab & present(i) & vbCrLf
         Next
         Conjugaison.Text = conj
         'Mettre en couleur
@@ -190,23 +190,23 @@ Public Class TroisiemeAller
         present(5) = "êtes "
         present(6) = "sont "
         present(7) = "sont "
-        pronom(0) = "je " & Chr(9) & Chr(9)
-        pronom(1) = "tu " & Chr(9) & Chr(9)
-        pronom(2) = "il, on " & Chr(9)
-        pronom(3) = "elle " & Chr(9) & Chr(9)
-        pronom(4) = "nous " & Chr(9)
-        pronom(5) = "vous " & Chr(9)
-        pronom(6) = "ils " & Chr(9) & Chr(9)
-        pronom(7) = "elles " & Chr(9)
+        pronom(0) = "je " & vbTab & vbTab
+        pronom(1) = "tu " & vbTab & vbTab
+        pronom(2) = "il, on " & vbTab
+        pronom(3) = "elle " & vbTab & vbTab
+        pronom(4) = "nous " & vbTab
+        pronom(5) = "vous " & vbTab
+        pronom(6) = "ils " & vbTab & vbTab
+        pronom(7) = "elles " & vbTab
         conj = ""
         For i = 0 To 2
-            conj = conj & pronom(i) & Chr(9) & present(i) & participe.Text & vbCrLf
+            conj = conj & pronom(i) & vbTab & present(i) & participe.Text & vbCrLf
         Next
-        conj = conj & pronom(3) & Chr(9) & present(3) & participe.Text & "e" & vbCrLf
+        conj = conj & pronom(3) & vbTab & present(3) & participe.Text & "e" & vbCrLf
         For i = 4 To 6
-            conj = conj & pronom(i) & Chr(9) & present(i) & participe.Text & "s" & vbCrLf
+            conj = conj & pronom(i) & vbTab & present(i) & participe.Text & "s" & vbCrLf
         Next
-        conj = conj & pronom(7) & Chr(9) & present(7) & participe.Text & "es" & vbCrLf
+        conj = conj & pronom(7) & vbTab & present(7) & participe.Text & "es" & vbCrLf
         Conjugaison.Text = conj
         'Mettre en couleur
         i = 1
@@ -239,23 +239,23 @@ Public Class TroisiemeAller
         present(5) = "étiez "
         present(6) = "étaient "
         present(7) = "étaient "
-        pronom(0) = "j" & Chr(39) & " " & Chr(9) & Chr(9)
-        pronom(1) = "tu " & Chr(9) & Chr(9)
-        pronom(2) = "il, on " & Chr(9)
-        pronom(3) = "elle " & Chr(9) & Chr(9)
-        pronom(4) = "nous " & Chr(9)
-        pronom(5) = "vous " & Chr(9)
-        pronom(6) = "ils " & Chr(9) & Chr(9)
-        pronom(7) = "elles " & Chr(9)
+        pronom(0) = "j" & Chr(39) & " " & vbTab & vbTab
+        pronom(1) = "tu " & vbTab & vbTab
+        pronom(2) = "il, on " & vbTab
+        pronom(3) = "elle " & vbTab & vbTab
+        pronom(4) = "nous " & vbTab
+        pronom(5) = "vous " & vbTab
+        pronom(6) = "ils " & vbTab & vbTab
+        pronom(7) = "elles " & vbTab
         conj = ""
         For i = 0 To 2
-            conj = conj & pronom(i) & Chr(9) & present(i) & participe.Text & vbCrLf
+            conj = conj & pronom(i) & vbTab & present(i) & participe.Text & vbCrLf
         Next
-        conj = conj & pronom(3) & Chr(9) & present(3) & participe.Text & "e" & vbCrLf
+        conj = conj & pronom(3) & vbTab & present(3) & participe.Text & "e" & vbCrLf
         For i = 4 To 6
-            conj = conj & pronom(i) & Chr(9) & present(i) & participe.Text & "s" & vbCrLf
+            conj = conj & pronom(i) & vbTab & present(i) & participe.Text & "s" & vbCrLf
         Next
-        conj = conj & pronom(7) & Chr(9) & present(7) & participe.Text & "es" & vbCrLf
+        conj = conj & pronom(7) & vbTab & present(7) & participe.Text & "es" & vbCrLf
         Conjugaison.Text = conj
         'Mettre en couleur
         i = 1
@@ -285,23 +285,23 @@ Public Class TroisiemeAller
         present(5) = "fûtes "
         present(6) = "furent "
         present(7) = "furent "
-        pronom(0) = "je " & Chr(9) & Chr(9)
-        pronom(1) = "tu " & Chr(9) & Chr(9)
-        pronom(2) = "il, on " & Chr(9)
-        pronom(3) = "elle " & Chr(9) & Chr(9)
-        pronom(4) = "nous " & Chr(9)
-        pronom(5) = "vous " & Chr(9)
-        pronom(6) = "ils " & Chr(9) & Chr(9)
-        pronom(7) = "elles " & Chr(9)
+        pronom(0) = "je " & vbTab & vbTab
+        pronom(1) = "tu " & vbTab & vbTab
+        pronom(2) = "il, on " & vbTab
+        pronom(3) = "elle " & vbTab & vbTab
+        pronom(4) = "nous " & vbTab
+        pronom(5) = "vous " & vbTab
+        pronom(6) = "ils " & vbTab & vbTab
+        pronom(7) = "elles " & vbTab
         conj = ""
         For i = 0 To 2
-            conj = conj & pronom(i) & Chr(9) & present(i) & participe.Text & vbCrLf
+            conj = conj & pronom(i) & vbTab & present(i) & participe.Text & vbCrLf
         Next
-        conj = conj & pronom(3) & Chr(9) & present(3) & participe.Text & "e" & vbCrLf
+        conj = conj & pronom(3) & vbTab & present(3) & participe.Text & "e" & vbCrLf
         For i = 4 To 6
-            conj = conj & pronom(i) & Chr(9) & present(i) & participe.Text & "s" & vbCrLf
+            conj = conj & pronom(i) & vbTab & present(i) & participe.Text & "s" & vbCrLf
         Next
-        conj = conj & pronom(7) & Chr(9) & present(7) & participe.Text & "es" & vbCrLf
+        conj = conj & pronom(7) & vbTab & present(7) & participe.Text & "es" & vbCrLf
         Conjugaison.Text = conj
         'Mettre en couleur
         i = 1
@@ -331,23 +331,23 @@ Public Class TroisiemeAller
         present(5) = "serez "
         present(6) = "seront "
         present(7) = "seront "
-        pronom(0) = "je " & Chr(9) & Chr(9)
-        pronom(1) = "tu " & Chr(9) & Chr(9)
-        pronom(2) = "il, on " & Chr(9)
-        pronom(3) = "elle " & Chr(9) & Chr(9)
-        pronom(4) = "nous " & Chr(9)
-        pronom(5) = "vous " & Chr(9)
-        pronom(6) = "ils " & Chr(9) & Chr(9)
-        pronom(7) = "elles " & Chr(9)
+        pronom(0) = "je " & vbTab & vbTab
+        pronom(1) = "tu " & vbTab & vbTab
+        pronom(2) = "il, on " & vbTab
+        pronom(3) = "elle " & vbTab & vbTab
+        pronom(4) = "nous " & vbTab
+        pronom(5) = "vous " & vbTab
+        pronom(6) = "ils " & vbTab & vbTab
+        pronom(7) = "elles " & vbTab
         conj = ""
         For i = 0 To 2
-            conj = conj & pronom(i) & Chr(9) & present(i) & participe.Text & vbCrLf
+            conj = conj & pronom(i) & vbTab & present(i) & participe.Text & vbCrLf
         Next
-        conj = conj & pronom(3) & Chr(9) & present(3) & participe.Text & "e" & vbCrLf
+        conj = conj & pronom(3) & vbTab & present(3) & participe.Text & "e" & vbCrLf
         For i = 4 To 6
-            conj = conj & pronom(i) & Chr(9) & present(i) & participe.Text & "s" & vbCrLf
+            conj = conj & pronom(i) & vbTab & present(i) & participe.Text & "s" & vbCrLf
         Next
-        conj = conj & pronom(7) & Chr(9) & present(7) & participe.Text & "es" & vbCrLf
+        conj = conj & pronom(7) & vbTab & present(7) & participe.Text & "es" & vbCrLf
         Conjugaison.Text = conj
         'Mettre en couleur
         i = 1

@@ -19,9 +19,9 @@ Public Class TroisiemeBoire
         texte = ""
         For i = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                texte = texte & pronom(6) & Chr(9) & radical.Text & ter(i) & Chr(13) + Chr(10)
+                texte = texte & pronom(6) & vbTab & radical.Text & ter(i) & vbCrLf
             Else
-                texte = texte & pronom(i) & Chr(9) & radical.Text & ter(i) & Chr(13) + Chr(10)
+                texte = texte & pronom(i) & vbTab & radical.Text & ter(i) & vbCrLf
             End If
         Next i
         Conjugaison.Text = texte
@@ -46,9 +46,9 @@ Public Class TroisiemeBoire
         texte = ""
         For i = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                texte = texte & pronom(6) & Chr(9) & radical.Text & ter(i) & Chr(13) + Chr(10)
+                texte = texte & pronom(6) & vbTab & radical.Text & ter(i) & vbCrLf
             Else
-                texte = texte & pronom(i) & Chr(9) & radical.Text & ter(i) & Chr(13) + Chr(10)
+                texte = texte & pronom(i) & vbTab & radical.Text & ter(i) & vbCrLf
             End If
         Next i
         Conjugaison.Text = texte
@@ -72,9 +72,9 @@ Public Class TroisiemeBoire
         texte = ""
         For i = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                texte = texte & pronom(6) & Chr(9) & radical.Text & ter(i) & Chr(13) + Chr(10)
+                texte = texte & pronom(6) & vbTab & radical.Text & ter(i) & vbCrLf
             Else
-                texte = texte & pronom(i) & Chr(9) & radical.Text & ter(i) & Chr(13) + Chr(10)
+                texte = texte & pronom(i) & vbTab & radical.Text & ter(i) & vbCrLf
             End If
         Next i
         Conjugaison.Text = texte
@@ -97,7 +97,7 @@ Public Class TroisiemeBoire
         Dim i As Integer
         texte = ""
         For i = 0 To 2
-            texte = texte & radical.Text & ter(i) & Chr(13) + Chr(10)
+            texte = texte & radical.Text & ter(i) & vbCrLf
         Next i
         Conjugaison.Text = texte
         Dim x As Integer = 1
@@ -120,9 +120,9 @@ Public Class TroisiemeBoire
         texte = ""
         For i = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                texte = texte & pronom(6) & Chr(9) & radical.Text & ter(i) & Chr(13) + Chr(10)
+                texte = texte & pronom(6) & vbTab & radical.Text & ter(i) & vbCrLf
             Else
-                texte = texte & pronom(i) & Chr(9) & radical.Text & ter(i) & Chr(13) + Chr(10)
+                texte = texte & pronom(i) & vbTab & radical.Text & ter(i) & vbCrLf
             End If
         Next i
         Conjugaison.Text = texte
@@ -144,7 +144,7 @@ Public Class TroisiemeBoire
         Dim i, debut, [long] As Integer, param As String
         texte = ""
         For i = 0 To 5
-            texte = texte & pronom2(i) & Chr(9) & ter(i) & participe.Text & Chr(13) + Chr(10)
+            texte = texte & pronom2(i) & vbTab & ter(i) & participe.Text & vbCrLf
         Next i
         Conjugaison.Text = texte
         debut = 1
@@ -167,7 +167,7 @@ Public Class TroisiemeBoire
         Dim i, debut, [long] As Integer, param As String
         texte = ""
         For i = 0 To 5
-            texte = texte & pronom2(i) & Chr(9) & ter(i) & participe.Text & Chr(13) + Chr(10)
+            texte = texte & pronom2(i) & vbTab & ter(i) & participe.Text & vbCrLf
         Next i
         Conjugaison.Text = texte
         debut = 1
@@ -186,7 +186,7 @@ Public Class TroisiemeBoire
         Dim i, debut, [long] As Integer, param As String
         texte = ""
         For i = 0 To 5
-            texte = texte & pronom2(i) & Chr(9) & ter(i) & participe.Text & Chr(13) + Chr(10)
+            texte = texte & pronom2(i) & vbTab & ter(i) & participe.Text & vbCrLf
         Next i
         Conjugaison.Text = texte
         debut = 1
@@ -205,7 +205,7 @@ Public Class TroisiemeBoire
         Dim i, debut, [long] As Integer, param As String
         texte = ""
         For i = 0 To 5
-            texte = texte & pronom2(i) & Chr(9) & ter(i) & participe.Text & Chr(13) + Chr(10)
+            texte = texte & pronom2(i) & vbTab & ter(i) & participe.Text & vbCrLf
         Next i
         Conjugaison.Text = texte
         debut = 1

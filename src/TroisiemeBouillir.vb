@@ -16,9 +16,9 @@ Public Class TroisiemeBouillir
             ' Only the first person elides, and only before these lowercase letters; the
             ' comparison is case-sensitive.
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                texte = texte + pronom(6) + Chr(9) + radical.Text + terminaison(i) + Chr(13) + Chr(10)
+                texte = texte + pronom(6) + vbTab + radical.Text + terminaison(i) + vbCrLf
             Else
-                texte = texte + pronom(i) + Chr(9) + radical.Text + terminaison(i) + Chr(13) + Chr(10)
+                texte = texte + pronom(i) + vbTab + radical.Text + terminaison(i) + vbCrLf
             End If
         Next
         Conjugaison.Text = texte
@@ -43,9 +43,9 @@ Public Class TroisiemeBouillir
         Dim texte As String = ""
         For i = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                texte = texte + pronom(6) + Chr(9) + radical.Text + terminaison(i) + Chr(13) + Chr(10)
+                texte = texte + pronom(6) + vbTab + radical.Text + terminaison(i) + vbCrLf
             Else
-                texte = texte + pronom(i) + Chr(9) + radical.Text + terminaison(i) + Chr(13) + Chr(10)
+                texte = texte + pronom(i) + vbTab + radical.Text + terminaison(i) + vbCrLf
             End If
         Next
         Conjugaison.Text = texte
@@ -66,9 +66,9 @@ Public Class TroisiemeBouillir
         Dim texte As String = ""
         For i = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                texte = texte + pronom(6) + Chr(9) + radical.Text + terminaison(i) + Chr(13) + Chr(10)
+                texte = texte + pronom(6) + vbTab + radical.Text + terminaison(i) + vbCrLf
             Else
-                texte = texte + pronom(i) + Chr(9) + radical.Text + terminaison(i) + Chr(13) + Chr(10)
+                texte = texte + pronom(i) + vbTab + radical.Text + terminaison(i) + vbCrLf
             End If
         Next
         Conjugaison.Text = texte
@@ -88,7 +88,7 @@ Public Class TroisiemeBouillir
         Dim terminaison() As String = {"s     ", "illons", "illez "}
         Dim texte As String = ""
         For i = 0 To 2
-            texte = texte + radical.Text + terminaison(i) + Chr(13) + Chr(10)
+            texte = texte + radical.Text + terminaison(i) + vbCrLf
         Next
         Conjugaison.Text = texte
         ' mise en couleur
@@ -108,9 +108,9 @@ Public Class TroisiemeBouillir
         Dim texte As String = ""
         For i = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                texte = texte + pronom(6) + Chr(9) + radical.Text + terminaison(i) + Chr(13) + Chr(10)
+                texte = texte + pronom(6) + vbTab + radical.Text + terminaison(i) + vbCrLf
             Else
-                texte = texte + pronom(i) + Chr(9) + radical.Text + terminaison(i) + Chr(13) + Chr(10)
+                texte = texte + pronom(i) + vbTab + radical.Text + terminaison(i) + vbCrLf
             End If
         Next
         Conjugaison.Text = texte
@@ -132,7 +132,7 @@ Public Class TroisiemeBouillir
         Dim pronom() As String = {"j' 		", "tu 		", "il, elle, on ", "nous 	", "vous 	", "ils, elles 	"}
         Dim texte As String = ""
         For i = 0 To 5
-            texte = texte + pronom(i) + Chr(9) + terminaison(i) + participe.Text + Chr(13) + Chr(10)
+            texte = texte + pronom(i) + vbTab + terminaison(i) + participe.Text + vbCrLf
         Next
         Dim depart As Integer
         Conjugaison.Text = texte
@@ -154,7 +154,7 @@ Public Class TroisiemeBouillir
         Dim pronom() As String = {"j' 		", "tu 		", "il, elle, on ", "nous 	", "vous 	", "ils, elles 	"}
         Dim texte As String = ""
         For i = 0 To 5
-            texte = texte + pronom(i) + Chr(9) + terminaison(i) + participe.Text + Chr(13) + Chr(10)
+            texte = texte + pronom(i) + vbTab + terminaison(i) + participe.Text + vbCrLf
         Next
         Dim depart As Integer
         Conjugaison.Text = texte
@@ -174,7 +174,7 @@ Public Class TroisiemeBouillir
         Dim pronom() As String = {"j' 		", "tu 		", "il, elle, on ", "nous 	", "vous 	", "ils, elles 	"}
         Dim texte As String = ""
         For i = 0 To 5
-            texte = texte + pronom(i) + Chr(9) + terminaison(i) + participe.Text + Chr(13) + Chr(10)
+            texte = texte + pronom(i) + vbTab + terminaison(i) + participe.Text + vbCrLf
         Next
         Dim depart As Integer
         Conjugaison.Text = texte
@@ -194,7 +194,7 @@ Public Class TroisiemeBouillir
         Dim pronom() As String = {"j' 		", "tu 		", "il, elle, on ", "nous 	", "vous 	", "ils, elles 	"}
         Dim texte As String = ""
         For i = 0 To 5
-            texte = texte + pronom(i) + Chr(9) + terminaison(i) + participe.Text + Chr(13) + Chr(10)
+            texte = texte + pronom(i) + vbTab + terminaison(i) + participe.Text + vbCrLf
         Next
         Dim depart As Integer
         Conjugaison.Text = texte

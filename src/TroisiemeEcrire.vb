@@ -5,7 +5,7 @@ Public Class TroisiemeEcrire
     ''' Index 6 is the elided "j'" used before a vowel. The tabs line up the verb column whatever
     ''' the pronoun's length.
     ''' </summary>
-    Dim pronom() As String = {"je " & Chr(9) & Chr(9), "tu " & Chr(9) & Chr(9), "il, elle, on ", "nous " & Chr(9), "vous " & Chr(9), "ils, elles " & Chr(9), "j' " & Chr(9) & Chr(9)}
+    Dim pronom() As String = {"je " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab, "j' " & vbTab & vbTab}
 
 
     Private Sub present_Click(sender As Object, e As EventArgs) Handles present.Click
@@ -16,8 +16,8 @@ Public Class TroisiemeEcrire
         Texte = ""
         For i As Integer = 0 To 5 Step 1
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                Texte = Texte & pronom(6) & Chr(9) & radical.Text & terminaison(i) & vbCrLf
-            Else : Texte = Texte & pronom(i) & Chr(9) & radical.Text & terminaison(i) & vbCrLf
+                Texte = Texte & pronom(6) & vbTab & radical.Text & terminaison(i) & vbCrLf
+            Else : Texte = Texte & pronom(i) & vbTab & radical.Text & terminaison(i) & vbCrLf
             End If
         Next i
         ' The text is set before colouring because assigning Text replaces any earlier formatting.
@@ -43,8 +43,8 @@ Public Class TroisiemeEcrire
         Texte = ""
         For i As Integer = 0 To 5 Step 1
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                Texte = Texte & pronom(6) & Chr(9) & radical.Text & terminaison(i) & vbCrLf
-            Else : Texte = Texte & pronom(i) & Chr(9) & radical.Text & terminaison(i) & vbCrLf
+                Texte = Texte & pronom(6) & vbTab & radical.Text & terminaison(i) & vbCrLf
+            Else : Texte = Texte & pronom(i) & vbTab & radical.Text & terminaison(i) & vbCrLf
             End If
         Next i
         Conjugaison.Text = Texte
@@ -64,8 +64,8 @@ Public Class TroisiemeEcrire
         Texte = ""
         For i As Integer = 0 To 5 Step 1
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                Texte = Texte & pronom(6) & Chr(9) & radical.Text & terminaison(i) & vbCrLf
-            Else : Texte = Texte & pronom(i) & Chr(9) & radical.Text & terminaison(i) & vbCrLf
+                Texte = Texte & pronom(6) & vbTab & radical.Text & terminaison(i) & vbCrLf
+            Else : Texte = Texte & pronom(i) & vbTab & radical.Text & terminaison(i) & vbCrLf
             End If
         Next i
         Conjugaison.Text = Texte
@@ -106,8 +106,8 @@ Public Class TroisiemeEcrire
         Texte = ""
         For i As Integer = 0 To 5 Step 1
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                Texte = Texte & pronom(6) & Chr(9) & radical.Text & terminaison(i) & vbCrLf
-            Else : Texte = Texte & pronom(i) & Chr(9) & radical.Text & terminaison(i) & vbCrLf
+                Texte = Texte & pronom(6) & vbTab & radical.Text & terminaison(i) & vbCrLf
+            Else : Texte = Texte & pronom(i) & vbTab & radical.Text & terminaison(i) & vbCrLf
             End If
         Next i
         Conjugaison.Text = Texte
@@ -125,11 +125,11 @@ Public Class TroisiemeEcrire
         Dim terminaison() As String = {"ai ", "as ", "a ", "avons ", "avez ", "ont "}
         ' Every avoir form starts with a vowel, so this local list always uses "j'" and hides the
         ' shared one.
-        Dim pronom() As String = {"j' " & Chr(9) & Chr(9), "tu " & Chr(9) & Chr(9), "il, elle, on ", "nous " & Chr(9), "vous " & Chr(9), "ils, elles " & Chr(9)}
+        Dim pronom() As String = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
         Dim Texte As String
         Texte = ""
         For i As Integer = 0 To 5 Step 1
-            Texte = Texte & pronom(i) & Chr(9) & terminaison(i) & participe.Text & vbCrLf
+            Texte = Texte & pronom(i) & vbTab & terminaison(i) & participe.Text & vbCrLf
         Next i
         Conjugaison.Text = Texte
         Dim a, b As Integer
@@ -148,11 +148,11 @@ Public Class TroisiemeEcrire
 
     Private Sub PlusParfait_Click(sender As Object, e As EventArgs) Handles PlusParfait.Click
         Dim terminaison() As String = {"avais ", "avais ", "avait ", "avions ", "aviez ", "avaient "}
-        Dim pronom() As String = {"j' " & Chr(9) & Chr(9), "tu " & Chr(9) & Chr(9), "il, elle, on ", "nous " & Chr(9), "vous " & Chr(9), "ils, elles " & Chr(9)}
+        Dim pronom() As String = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
         Dim Texte As String
         Texte = ""
         For i As Integer = 0 To 5 Step 1
-            Texte = Texte & pronom(i) & Chr(9) & terminaison(i) & participe.Text & vbCrLf
+            Texte = Texte & pronom(i) & vbTab & terminaison(i) & participe.Text & vbCrLf
         Next i
         Conjugaison.Text = Texte
         Dim a, b As Integer
@@ -167,11 +167,11 @@ Public Class TroisiemeEcrire
 
     Private Sub PasseAnterieur_Click(sender As Object, e As EventArgs) Handles PasseAnterieur.Click
         Dim terminaison() As String = {"eus ", "eus ", "eut ", "eûmes ", "eûtes ", "eurent "}
-        Dim pronom() As String = {"j' " & Chr(9) & Chr(9), "tu " & Chr(9) & Chr(9), "il, elle, on ", "nous " & Chr(9), "vous " & Chr(9), "ils, elles " & Chr(9)}
+        Dim pronom() As String = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
         Dim Texte As String
         Texte = ""
         For i As Integer = 0 To 5 Step 1
-            Texte = Texte & pronom(i) & Chr(9) & terminaison(i) & participe.Text & vbCrLf
+            Texte = Texte & pronom(i) & vbTab & terminaison(i) & participe.Text & vbCrLf
         Next i
         Conjugaison.Text = Texte
         Dim a, b As Integer
@@ -186,11 +186,11 @@ Public Class TroisiemeEcrire
 
     Private Sub FuturAnterieur_Click(sender As Object, e As EventArgs) Handles FuturAnterieur.Click
         Dim terminaison() As String = {"aurai ", "auras ", "aura ", "aurons ", "aurez ", "auront "}
-        Dim pronom() As String = {"j' " & Chr(9) & Chr(9), "tu " & Chr(9) & Chr(9), "il, elle, on ", "nous " & Chr(9), "vous " & Chr(9), "ils, elles " & Chr(9)}
+        Dim pronom() As String = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
         Dim Texte As String
         Texte = ""
         For i As Integer = 0 To 5 Step 1
-            Texte = Texte & pronom(i) & Chr(9) & terminaison(i) & participe.Text & vbCrLf
+            Texte = Texte & pronom(i) & vbTab & terminaison(i) & participe.Text & vbCrLf
         Next i
         Conjugaison.Text = Texte
         Dim a, b As Integer

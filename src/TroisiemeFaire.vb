@@ -30,7 +30,7 @@ Public Class TroisiemeFaire
         Dim u As Integer
         u = 1
         Do While u
-            u = InStr(u + 1, Conjugaison.Text, Chr(&HA))
+            u = InStr(u + 1, Conjugaison.Text, vbLf)
             If u = 0 Then
                 Exit Do
             End If
@@ -62,7 +62,7 @@ Public Class TroisiemeFaire
         Dim u As Integer
         u = 1
         Do While u
-            u = InStr(u + 1, Conjugaison.Text, Chr(&HA))
+            u = InStr(u + 1, Conjugaison.Text, vbLf)
             If u = 0 Then
                 Exit Do
             End If
@@ -89,7 +89,7 @@ Public Class TroisiemeFaire
         Dim u As Integer
         u = 1
         Do While u
-            u = InStr(u + 1, Conjugaison.Text, Chr(&HA))
+            u = InStr(u + 1, Conjugaison.Text, vbLf)
             If u = 0 Then
                 Exit Do
             End If
@@ -114,7 +114,7 @@ Public Class TroisiemeFaire
         Dim u As Integer
         u = 1
         Do While u
-            u = InStr(u + 1, Conjugaison.Text, Chr(&HA))
+            u = InStr(u + 1, Conjugaison.Text, vbLf)
             If u = 0 Then
                 Exit Do
             End If
@@ -144,7 +144,7 @@ Public Class TroisiemeFaire
         Dim u As Integer
         u = 1
         Do While u
-            u = InStr(u + 1, Conjugaison.Text, Chr(&HA))
+            u = InStr(u + 1, Conjugaison.Text, vbLf)
             If u = 0 Then
                 Exit Do
             End If

@@ -19,9 +19,9 @@ Public Class TroisiemeMourir
         Next
         Conjugaison.Text = texte
         While debut <> 0
-            debut = InStr(debut + 1, Conjugaison.Text, Chr(10))
+            debut = InStr(debut + 1, Conjugaison.Text, vbLf)
             If debut = 0 Then Exit While
-            ' The line break reads back from Conjugaison.Text as a single Chr(10), so debut - 7 is
+            ' The line break reads back from Conjugaison.Text as a single vbLf, so debut - 7 is
             ' the 0-based start of the six characters before it. For example, "je" + 2 tabs + tab
             ' + "meurs  " is 13 characters, the LF sits at position 14, and Select(7, 6) colours
             ' "eurs  ", which is everything after the one-letter stem.
@@ -41,7 +41,7 @@ Public Class TroisiemeMourir
         Next
         Conjugaison.Text = texte
         While debut <> 0
-            debut = InStr(debut + 1, Conjugaison.Text, Chr(10))
+            debut = InStr(debut + 1, Conjugaison.Text, vbLf)
             If debut = 0 Then Exit While
             ' Forms are 9 wide, so 8 characters before each LF are coloured.
             Conjugaison.Select(debut - 9, 8)
@@ -60,7 +60,7 @@ Public Class TroisiemeMourir
         Next
         Conjugaison.Text = texte
         While debut <> 0
-            debut = InStr(debut + 1, Conjugaison.Text, Chr(10))
+            debut = InStr(debut + 1, Conjugaison.Text, vbLf)
             If debut = 0 Then Exit While
             ' Forms are 8 wide, so 7 characters are coloured.
             Conjugaison.Select(debut - 8, 7)
@@ -79,7 +79,7 @@ Public Class TroisiemeMourir
         Next
         Conjugaison.Text = texte
         While debut <> 0
-            debut = InStr(debut + 1, Conjugaison.Text, Chr(10))
+            debut = InStr(debut + 1, Conjugaison.Text, vbLf)
             If debut = 0 Then Exit While
             Conjugaison.Select(debut - 7, 6)
             Conjugaison.SelectionColor = Color.Red
@@ -97,7 +97,7 @@ Public Class TroisiemeMourir
         Next
         Conjugaison.Text = texte
         While debut <> 0
-            debut = InStr(debut + 1, Conjugaison.Text, Chr(10))
+            debut = InStr(debut + 1, Conjugaison.Text, vbLf)
             If debut = 0 Then Exit While
             ' Forms are 9 wide, so 8 characters are coloured.
             Conjugaison.Select(debut - 9, 8)

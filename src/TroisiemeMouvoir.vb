@@ -26,10 +26,10 @@ Public Class TroisiemeMouvoir
 
         i = 1
         Do Until i = 0
-            i = InStr(i + 1, Conjugaison.Text, Chr(10))
+            i = InStr(i + 1, Conjugaison.Text, vbLf)
             If i = 0 Then Exit Do
             ' InStr is 1-based, so the line feed sits at index i - 1 and the six characters before
-            ' it start at i - 7. This relies on each line ending in a single Chr(10) in
+            ' it start at i - 7. This relies on each line ending in a single vbLf in
             ' Conjugaison.Text and on every ending being padded to exactly six characters.
             Conjugaison.Select(i - 7, 6)
             Conjugaison.SelectionColor = Color.Red
@@ -54,7 +54,7 @@ Public Class TroisiemeMouvoir
 
         i = 1
         Do Until i = 0
-            i = InStr(i + 1, Conjugaison.Text, Chr(10))
+            i = InStr(i + 1, Conjugaison.Text, vbLf)
             If i = 0 Then Exit Do
             Conjugaison.Select(i - 9, 8)
             Conjugaison.SelectionColor = Color.Red
@@ -80,7 +80,7 @@ Public Class TroisiemeMouvoir
 
         i = 1
         Do Until i = 0
-            i = InStr(i + 1, Conjugaison.Text, Chr(10))
+            i = InStr(i + 1, Conjugaison.Text, vbLf)
             If i = 0 Then Exit Do
             Conjugaison.Select(i - 8, 7)
             Conjugaison.SelectionColor = Color.Red
@@ -101,7 +101,7 @@ Public Class TroisiemeMouvoir
 
         i = 1
         Do Until i = 0
-            i = InStr(i + 1, Conjugaison.Text, Chr(10))
+            i = InStr(i + 1, Conjugaison.Text, vbLf)
             If i = 0 Then Exit Do
             Conjugaison.Select(i - 7, 6)
             Conjugaison.SelectionColor = Color.Red
@@ -128,7 +128,7 @@ Public Class TroisiemeMouvoir
 
         i = 1
         Do Until i = 0
-            i = InStr(i + 1, Conjugaison.Text, Chr(10))
+            i = InStr(i + 1, Conjugaison.Text, vbLf)
             If i = 0 Then Exit Do
             Conjugaison.Select(i - 6, 5)
             Conjugaison.SelectionColor = Color.Red

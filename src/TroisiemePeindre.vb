@@ -11,8 +11,8 @@ Public Class TroisiemePeindre
     ''' The tabs line up the verb column. Index 6 is the elided "j'" form, used only for the first
     ''' person singular.
     ''' </summary>
-    Private pronom() As String = {"je " & Chr(9) & Chr(9), "tu " & Chr(9) & Chr(9),
-    "il, elle, on ", "nous " & Chr(9), "vous " & Chr(9), "ils, elles " & Chr(9), "j' " & Chr(9) & Chr(9)}
+    Private pronom() As String = {"je " & vbTab & vbTab, "tu " & vbTab & vbTab,
+    "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab, "j' " & vbTab & vbTab}
     Private Sub present_Click(sender As Object, e As EventArgs) Handles present.Click
 
         ' Every ending is padded to five characters, so the colouring loop can select a fixed
@@ -25,9 +25,9 @@ Public Class TroisiemePeindre
         For compteur = 0 To 5
             ' This elides only before a, e, i, o, u or é; any other first letter keeps "je".
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And compteur = 0 Then
-                conj = conj & pronom(6) & Chr(9) & radical.Text & terminaison(compteur) & Chr(13) & Chr(10)
+                conj = conj & pronom(6) & vbTab & radical.Text & terminaison(compteur) & vbCrLf
             Else
-                conj = conj & pronom(compteur) & Chr(9) & radical.Text & terminaison(compteur) & Chr(13) & Chr(10)
+                conj = conj & pronom(compteur) & vbTab & radical.Text & terminaison(compteur) & vbCrLf
             End If
 
         Next
@@ -38,7 +38,7 @@ Public Class TroisiemePeindre
         ' InStr is 1-based. Each pass searches just past the previous line break, and it stops
         ' when none is left.
         While nbre <> 0
-            nbre = InStr(nbre + 1, Conjugaison.Text, Chr(10))
+            nbre = InStr(nbre + 1, Conjugaison.Text, vbLf)
             If nbre = 0 Then Exit While
             ' RichTextBox stores each CR LF as a single LF, so the LF is at index nbre-1. The
             ' five-character ending then runs from nbre-6 to nbre-2.
@@ -58,9 +58,9 @@ Public Class TroisiemePeindre
 
         For compteur = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And compteur = 0 Then
-                conj = conj & pronom(6) & Chr(9) & radical.Text & terminaison(compteur) & Chr(13) & Chr(10)
+                conj = conj & pronom(6) & vbTab & radical.Text & terminaison(compteur) & vbCrLf
             Else
-                conj = conj & pronom(compteur) & Chr(9) & radical.Text & terminaison(compteur) & Chr(13) & Chr(10)
+                conj = conj & pronom(compteur) & vbTab & radical.Text & terminaison(compteur) & vbCrLf
             End If
 
         Next
@@ -69,7 +69,7 @@ Public Class TroisiemePeindre
         'colorier les terminaisons
         nbre = 1
         While nbre <> 0
-            nbre = InStr(nbre + 1, Conjugaison.Text, Chr(10))
+            nbre = InStr(nbre + 1, Conjugaison.Text, vbLf)
             If nbre = 0 Then Exit While
             Conjugaison.Select(nbre - 8, 7)
             Conjugaison.SelectionColor = Color.Red
@@ -86,9 +86,9 @@ Public Class TroisiemePeindre
 
         For compteur = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And compteur = 0 Then
-                conj = conj & pronom(6) & Chr(9) & radical.Text & terminaison(compteur) & Chr(13) & Chr(10)
+                conj = conj & pronom(6) & vbTab & radical.Text & terminaison(compteur) & vbCrLf
             Else
-                conj = conj & pronom(compteur) & Chr(9) & radical.Text & terminaison(compteur) & Chr(13) & Chr(10)
+                conj = conj & pronom(compteur) & vbTab & radical.Text & terminaison(compteur) & vbCrLf
             End If
 
         Next
@@ -97,7 +97,7 @@ Public Class TroisiemePeindre
         'colorier les terminaisons
         nbre = 1
         While nbre <> 0
-            nbre = InStr(nbre + 1, Conjugaison.Text, Chr(10))
+            nbre = InStr(nbre + 1, Conjugaison.Text, vbLf)
             If nbre = 0 Then Exit While
             Conjugaison.Select(nbre - 7, 6)
             Conjugaison.SelectionColor = Color.Red
@@ -113,14 +113,14 @@ Public Class TroisiemePeindre
         Dim compteur As Integer
         Dim nbre As Integer
         For compteur = 0 To 2
-            conj = conj & radical.Text & terminaison(compteur) & Chr(13) & Chr(10)
+            conj = conj & radical.Text & terminaison(compteur) & vbCrLf
         Next
         Conjugaison.Text = conj
 
         'colorier les terminaisons
         nbre = 1
         While nbre <> 0
-            nbre = InStr(nbre + 1, Conjugaison.Text, Chr(10))
+            nbre = InStr(nbre + 1, Conjugaison.Text, vbLf)
             If nbre = 0 Then Exit While
             Conjugaison.Select(nbre - 6, 5)
             Conjugaison.SelectionColor = Color.Red
@@ -139,9 +139,9 @@ Public Class TroisiemePeindre
         radsimple = radical.Text.Substring(0, Len(radical.Text) - 1)
         For compteur = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And compteur = 0 Then
-                conj = conj & pronom(6) & Chr(9) & radical.Text & terminaison(compteur) & Chr(13) & Chr(10)
+                conj = conj & pronom(6) & vbTab & radical.Text & terminaison(compteur) & vbCrLf
             Else
-                conj = conj & pronom(compteur) & Chr(9) & radical.Text & terminaison(compteur) & Chr(13) & Chr(10)
+                conj = conj & pronom(compteur) & vbTab & radical.Text & terminaison(compteur) & vbCrLf
             End If
 
         Next
@@ -150,7 +150,7 @@ Public Class TroisiemePeindre
         'colorier les terminaisons
         nbre = 1
         While nbre <> 0
-            nbre = InStr(nbre + 1, Conjugaison.Text, Chr(10))
+            nbre = InStr(nbre + 1, Conjugaison.Text, vbLf)
             If nbre = 0 Then Exit While
             Conjugaison.Select(nbre - 8, 7)
             Conjugaison.SelectionColor = Color.Red
@@ -162,13 +162,13 @@ Public Class TroisiemePeindre
         ' keeps its trailing space so that its match is a whole word.
         Dim terminaison() As String = {"ai ", "as ", "a ", "avons ", "avez ", "ont "}
         ' Index 0 is always "j'", because every auxiliary starts with a vowel.
-        Dim pronomp() As String = {"j' " & Chr(9) & Chr(9), "tu " & Chr(9) & Chr(9), "il, elle, on ", "nous " & Chr(9), "vous " & Chr(9), "ils, elles " & Chr(9)}
+        Dim pronomp() As String = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
         Dim conj As String = ""
         Dim compteur As Integer
         Dim longt As Integer
         Dim nbre As Integer
         For compteur = 0 To 5
-            conj = conj & pronomp(compteur) & Chr(9) & terminaison(compteur) & participe.Text & Chr(13) & Chr(10)
+            conj = conj & pronomp(compteur) & vbTab & terminaison(compteur) & participe.Text & vbCrLf
         Next
         Conjugaison.Text = conj
         'colorier seulement aux mots au long des lignes
@@ -186,13 +186,13 @@ Public Class TroisiemePeindre
 
     Private Sub PlusParfait_Click(sender As Object, e As EventArgs) Handles PlusParfait.Click
         Dim terminaison() As String = {"avais ", "avais ", "avait ", "avions ", "aviez ", "avaient "}
-        Dim pronomp() As String = {"j' " & Chr(9) & Chr(9), "tu " & Chr(9) & Chr(9), "il, elle, on ", "nous " & Chr(9), "vous " & Chr(9), "ils, elles " & Chr(9)}
+        Dim pronomp() As String = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
         Dim conj As String = ""
         Dim compteur As Integer
         Dim longt As Integer
         Dim nbre As Integer
         For compteur = 0 To 5
-            conj = conj & pronomp(compteur) & Chr(9) & terminaison(compteur) & participe.Text & Chr(13) & Chr(10)
+            conj = conj & pronomp(compteur) & vbTab & terminaison(compteur) & participe.Text & vbCrLf
         Next
         Conjugaison.Text = conj
         'colorier seulement aux mots au long des lignes
@@ -207,13 +207,13 @@ Public Class TroisiemePeindre
 
     Private Sub PasseAnterieur_Click(sender As Object, e As EventArgs) Handles PasseAnterieur.Click
         Dim terminaison() As String = {"eus ", "eus ", "eut ", "eûmes ", "eûtes ", "eurent "}
-        Dim pronomp() As String = {"j' " & Chr(9) & Chr(9), "tu " & Chr(9) & Chr(9), "il, elle, on ", "nous " & Chr(9), "vous " & Chr(9), "ils, elles " & Chr(9)}
+        Dim pronomp() As String = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
         Dim conj As String = ""
         Dim compteur As Integer
         Dim longt As Integer
         Dim nbre As Integer
         For compteur = 0 To 5
-            conj = conj & pronomp(compteur) & Chr(9) & terminaison(compteur) & participe.Text & Chr(13) & Chr(10)
+            conj = conj & pronomp(compteur) & vbTab & terminaison(compteur) & participe.Text & vbCrLf
         Next
         Conjugaison.Text = conj
         'colorier seulement aux mots au long des lignes
@@ -228,13 +228,13 @@ Public Class TroisiemePeindre
 
     Private Sub FuturAnterieur_Click(sender As Object, e As EventArgs) Handles FuturAnterieur.Click
         Dim terminaison() As String = {"aurai ", "auras ", "aura ", "aurons ", "aurez ", "auront "}
-        Dim pronomp() As String = {"j' " & Chr(9) & Chr(9), "tu " & Chr(9) & Chr(9), "il, elle, on ", "nous " & Chr(9), "vous " & Chr(9), "ils, elles " & Chr(9)}
+        Dim pronomp() As String = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
         Dim conj As String = ""
         Dim compteur As Integer
         Dim longt As Integer
         Dim nbre As Integer
         For compteur = 0 To 5
-            conj = conj & pronomp(compteur) & Chr(9) & terminaison(compteur) & participe.Text & Chr(13) & Chr(10)
+            conj = conj & pronomp(compteur) & vbTab & terminaison(compteur) & participe.Text & vbCrLf
         Next
         Conjugaison.Text = conj
         'colorier seulement aux mots au long des lignes

@@ -5,7 +5,7 @@ Public Class TroisiemePlaire
     ''' Index 6 is the elided "j' " used in place of "je " when the verb starts with a vowel. The
     ''' tabs line up the verb forms after pronouns of different lengths.
     ''' </summary>
-    Dim pronom() As String = {"je " & Chr(9) & Chr(9), "tu " & Chr(9) & Chr(9), "il, elle, on ", "nous " & Chr(9), "vous " & Chr(9), "ils, elles " & Chr(9), "j' " & Chr(9) & Chr(9)}
+    Dim pronom() As String = {"je " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab, "j' " & vbTab & vbTab}
 
     Private Sub present_Click(sender As Object, e As EventArgs) Handles present.Click
         'Present
@@ -15,14 +15,14 @@ Public Class TroisiemePlaire
         ListePresent = ""
         For i = 0 To 5
             If ((infinitif.Text = "taire") And (i = 2)) Then
-                ListePresent = ListePresent & pronom(i) & Chr(9) & radical.Text + "ait   " + vbCrLf
+                ListePresent = ListePresent & pronom(i) & vbTab & radical.Text + "ait   " + vbCrLf
             Else
                 ' Only the first person singular changes pronoun. A verb starting with a vowel or
                 ' "é" takes "j' " instead of "je ".
                 If ((premiereL = "a") Or (premiereL = "e") Or (premiereL = "i") Or (premiereL = "o") Or (premiereL = "u") Or (premiereL = "é")) And (i = 0) Then
-                    ListePresent = ListePresent & pronom(6) & Chr(9) & radical.Text + terminaison(i) + vbCrLf
+                    ListePresent = ListePresent & pronom(6) & vbTab & radical.Text + terminaison(i) + vbCrLf
                 Else
-                    ListePresent = ListePresent & pronom(i) & Chr(9) & radical.Text + terminaison(i) + vbCrLf
+                    ListePresent = ListePresent & pronom(i) & vbTab & radical.Text + terminaison(i) + vbCrLf
                 End If
             End If
         Next
@@ -31,7 +31,7 @@ Public Class TroisiemePlaire
         ' search starts past the previous line feed.
         i = 1
         While (i <> 0)
-            i = InStr(i + 1, Conjugaison.Text, Chr(10), vbBinaryCompare)
+            i = InStr(i + 1, Conjugaison.Text, vbLf, vbBinaryCompare)
             If i = 0 Then Exit While
             ' Select(i - 7, 6) takes the six characters just before each line feed. Every ending
             ' is padded to six characters so this one offset reaches the whole ending, e.g.
@@ -51,15 +51,15 @@ Public Class TroisiemePlaire
         Listeimparfait = ""
         For i = 0 To 5
             If ((premiereL = "a") Or (premiereL = "e") Or (premiereL = "i") Or (premiereL = "o") Or (premiereL = "u") Or (premiereL = "é")) And (i = 0) Then
-                Listeimparfait = Listeimparfait & pronom(6) & Chr(9) & radical.Text + terminaison(i) + vbCrLf
+                Listeimparfait = Listeimparfait & pronom(6) & vbTab & radical.Text + terminaison(i) + vbCrLf
             Else
-                Listeimparfait = Listeimparfait & pronom(i) & Chr(9) & radical.Text + terminaison(i) + vbCrLf
+                Listeimparfait = Listeimparfait & pronom(i) & vbTab & radical.Text + terminaison(i) + vbCrLf
             End If
         Next
         Conjugaison.Text = Listeimparfait
         i = 1
         While (i <> 0)
-            i = InStr(i + 1, Conjugaison.Text, Chr(10), vbBinaryCompare)
+            i = InStr(i + 1, Conjugaison.Text, vbLf, vbBinaryCompare)
             If i = 0 Then Exit While
             ' Eight characters before each line feed, matching the padded width of "aisaient".
             Conjugaison.Select(i - 9, 8)
@@ -74,15 +74,15 @@ Public Class TroisiemePlaire
         Listefutur = ""
         For i = 0 To 5
             If ((premiereL = "a") Or (premiereL = "e") Or (premiereL = "i") Or (premiereL = "o") Or (premiereL = "u") Or (premiereL = "é")) And (i = 0) Then
-                Listefutur = Listefutur & pronom(6) & Chr(9) & radical.Text + terminaison(i) + vbCrLf
+                Listefutur = Listefutur & pronom(6) & vbTab & radical.Text + terminaison(i) + vbCrLf
             Else
-                Listefutur = Listefutur & pronom(i) & Chr(9) & radical.Text + terminaison(i) + vbCrLf
+                Listefutur = Listefutur & pronom(i) & vbTab & radical.Text + terminaison(i) + vbCrLf
             End If
         Next
         Conjugaison.Text = Listefutur
         i = 1
         While (i <> 0)
-            i = InStr(i + 1, Conjugaison.Text, Chr(10), vbBinaryCompare)
+            i = InStr(i + 1, Conjugaison.Text, vbLf, vbBinaryCompare)
             If i = 0 Then Exit While
             Conjugaison.Select(i - 7, 6)
             Conjugaison.SelectionColor = Color.Red
@@ -101,7 +101,7 @@ Public Class TroisiemePlaire
         Conjugaison.Text = Impperatif
         i = 1
         While (i <> 0)
-            i = InStr(i + 1, Conjugaison.Text, Chr(10), vbBinaryCompare)
+            i = InStr(i + 1, Conjugaison.Text, vbLf, vbBinaryCompare)
             If i = 0 Then Exit While
             Conjugaison.Select(i - 7, 6)
             Conjugaison.SelectionColor = Color.Red
@@ -117,15 +117,15 @@ Public Class TroisiemePlaire
         Listepasse = ""
         For i = 0 To 5
             If ((premiereL = "a") Or (premiereL = "e") Or (premiereL = "i") Or (premiereL = "o") Or (premiereL = "u") Or (premiereL = "é")) And (i = 0) Then
-                Listepasse = Listepasse & pronom(6) & Chr(9) & radical.Text + terminaison(i) + vbCrLf
+                Listepasse = Listepasse & pronom(6) & vbTab & radical.Text + terminaison(i) + vbCrLf
             Else
-                Listepasse = Listepasse & pronom(i) & Chr(9) & radical.Text + terminaison(i) + vbCrLf
+                Listepasse = Listepasse & pronom(i) & vbTab & radical.Text + terminaison(i) + vbCrLf
             End If
         Next
         Conjugaison.Text = Listepasse
         i = 1
         While (i <> 0)
-            i = InStr(i + 1, Conjugaison.Text, Chr(10), vbBinaryCompare)
+            i = InStr(i + 1, Conjugaison.Text, vbLf, vbBinaryCompare)
             If i = 0 Then Exit While
             Conjugaison.Select(i - 6, 5)
             Conjugaison.SelectionColor = Color.Red
@@ -136,12 +136,12 @@ Public Class TroisiemePlaire
         Dim terminaison() As String = {"ai ", "as ", "a ", "avons ", "avez ", "ont "}
         ' This local list shadows the field so the first person is always "j' ", because every
         ' auxiliary here starts with a vowel.
-        Dim pronom() As String = {"j' " & Chr(9) & Chr(9), "tu " & Chr(9) & Chr(9), "il, elle, on ", "nous " & Chr(9), "vous " & Chr(9), "ils, elles " & Chr(9)}
+        Dim pronom() As String = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
         Dim Listepasse As String
         Dim i As Integer
         Listepasse = ""
         For i = 0 To 5
-            Listepasse = Listepasse & pronom(i) & Chr(9) & terminaison(i) + participe.Text + vbCrLf
+            Listepasse = Listepasse & pronom(i) & vbTab & terminaison(i) + participe.Text + vbCrLf
         Next
         Conjugaison.Text = Listepasse
         Dim longueurF, j As Integer
@@ -160,12 +160,12 @@ Public Class TroisiemePlaire
 
     Private Sub PlusParfait_Click(sender As Object, e As EventArgs) Handles PlusParfait.Click
         Dim terminaison() As String = {"avais ", "avais ", "avait ", "avions ", "aviez ", "avaient "}
-        Dim pronom() As String = {"j' " & Chr(9) & Chr(9), "tu " & Chr(9) & Chr(9), "il, elle, on ", "nous " & Chr(9), "vous " & Chr(9), "ils, elles " & Chr(9)}
+        Dim pronom() As String = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
         Dim Listepasse As String
         Dim i As Integer
         Listepasse = ""
         For i = 0 To 5
-            Listepasse = Listepasse & pronom(i) & Chr(9) & terminaison(i) + participe.Text + vbCrLf
+            Listepasse = Listepasse & pronom(i) & vbTab & terminaison(i) + participe.Text + vbCrLf
         Next
         Conjugaison.Text = Listepasse
         Dim longueurF, j As Integer
@@ -182,12 +182,12 @@ Public Class TroisiemePlaire
 
     Private Sub PasseAnterieur_Click(sender As Object, e As EventArgs) Handles PasseAnterieur.Click
         Dim terminaison() As String = {"eus ", "eus ", "eut ", "eûmes ", "eûtes ", "eurent "}
-        Dim pronom() As String = {"j' " & Chr(9) & Chr(9), "tu " & Chr(9) & Chr(9), "il, elle, on ", "nous " & Chr(9), "vous " & Chr(9), "ils, elles " & Chr(9)}
+        Dim pronom() As String = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
         Dim Listepasse As String
         Dim i As Integer
         Listepasse = ""
         For i = 0 To 5
-            Listepasse = Listepasse & pronom(i) & Chr(9) & terminaison(i) + participe.Text + vbCrLf
+            Listepasse = Listepasse & pronom(i) & vbTab & terminaison(i) + participe.Text + vbCrLf
         Next
         Conjugaison.Text = Listepasse
         Dim longueurF, j As Integer
@@ -202,12 +202,12 @@ Public Class TroisiemePlaire
 
     Private Sub FuturAnterieur_Click(sender As Object, e As EventArgs) Handles FuturAnterieur.Click
         Dim terminaison() As String = {"aurai ", "auras ", "aura ", "aurons ", "aurez ", "auront "}
-        Dim pronom() As String = {"j' " & Chr(9) & Chr(9), "tu " & Chr(9) & Chr(9), "il, elle, on ", "nous " & Chr(9), "vous " & Chr(9), "ils, elles " & Chr(9)}
+        Dim pronom() As String = {"j' " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab}
         Dim Listepasse As String
         Dim i As Integer
         Listepasse = ""
         For i = 0 To 5
-            Listepasse = Listepasse & pronom(i) & Chr(9) & terminaison(i) + participe.Text + vbCrLf
+            Listepasse = Listepasse & pronom(i) & vbTab & terminaison(i) + participe.Text + vbCrLf
         Next
         Conjugaison.Text = Listepasse
         Dim longueurF, j As Integer

@@ -35,7 +35,7 @@ Public Class TroisiemeRecevoir
         Do Until y = 0
             ' The highlight loop finds each line end by its line feed. The offsets below assume
             ' one line-feed character per line in the box's text, with no carriage return.
-            y = InStr(y + 1, Conjugaison.Text, Chr(10), CompareMethod.Binary)
+            y = InStr(y + 1, Conjugaison.Text, vbLf, CompareMethod.Binary)
             If y = 0 Then Exit Do
             ' Each ending is padded with spaces to 7 characters, the length of "çoivent", so the 7
             ' characters before every line feed are the ending. For example, "je " plus three tabs
@@ -67,7 +67,7 @@ Public Class TroisiemeRecevoir
 
         Dim y As Integer = 1
         Do Until y = 0
-            y = InStr(y + 1, Conjugaison.Text, Chr(10), CompareMethod.Binary)
+            y = InStr(y + 1, Conjugaison.Text, vbLf, CompareMethod.Binary)
             If y = 0 Then Exit Do
             ' Imparfait endings are padded to 8, the length of "cevaient", so the offset and the
             ' length both change to match.
@@ -97,7 +97,7 @@ Public Class TroisiemeRecevoir
 
         Dim y As Integer = 1
         Do Until y = 0
-            y = InStr(y + 1, Conjugaison.Text, Chr(10), CompareMethod.Binary)
+            y = InStr(y + 1, Conjugaison.Text, vbLf, CompareMethod.Binary)
             If y = 0 Then Exit Do
             ' Futur endings are padded to 7, the length of "cevrons" and "cevront".
             Conjugaison.Select(y - 8, 7)
@@ -123,7 +123,7 @@ Public Class TroisiemeRecevoir
 
         Dim y As Integer = 1
         Do Until y = 0
-            y = InStr(y + 1, Conjugaison.Text, Chr(10), CompareMethod.Binary)
+            y = InStr(y + 1, Conjugaison.Text, vbLf, CompareMethod.Binary)
             If y = 0 Then Exit Do
             Conjugaison.Select(y - 7, 6)
             Conjugaison.SelectionColor = Color.Red
@@ -153,7 +153,7 @@ Public Class TroisiemeRecevoir
 
         Dim y As Integer = 1
         Do Until y = 0
-            y = InStr(y + 1, Conjugaison.Text, Chr(10), CompareMethod.Binary)
+            y = InStr(y + 1, Conjugaison.Text, vbLf, CompareMethod.Binary)
             If y = 0 Then Exit Do
             ' Passé simple endings are padded to 6, the length of "çurent".
             Conjugaison.Select(y - 7, 6)

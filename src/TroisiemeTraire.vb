@@ -25,10 +25,10 @@ Public Class TroisiemeTraire
             ' Only the first person elides. For example, "abstraire" starts with "a", so the line
             ' begins with "j' " and reads abstrais.
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                texteaafficher = texteaafficher & pronom(6) & Chr(9) & radical.Text & presind(i) & vbCrLf
+                texteaafficher = texteaafficher & pronom(6) & vbTab & radical.Text & presind(i) & vbCrLf
 
             Else
-                texteaafficher = texteaafficher & pronom(i) & Chr(9) & radical.Text & presind(i) & vbCrLf
+                texteaafficher = texteaafficher & pronom(i) & vbTab & radical.Text & presind(i) & vbCrLf
             End If
         Next
         Conjugaison.Text = texteaafficher
@@ -54,9 +54,9 @@ Public Class TroisiemeTraire
         For i = 0 To 5
 
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                texteaafficher = texteaafficher & pronom(6) & Chr(9) & radical.Text & imparfaitind(i) & vbCrLf
+                texteaafficher = texteaafficher & pronom(6) & vbTab & radical.Text & imparfaitind(i) & vbCrLf
             Else
-                texteaafficher = texteaafficher & pronom(i) & Chr(9) & radical.Text & imparfaitind(i) & vbCrLf
+                texteaafficher = texteaafficher & pronom(i) & vbTab & radical.Text & imparfaitind(i) & vbCrLf
             End If
         Next
         Conjugaison.Text = texteaafficher
@@ -77,9 +77,9 @@ Public Class TroisiemeTraire
         texteaafficher = ""
         For i = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                texteaafficher = texteaafficher & pronom(6) & Chr(9) & radical.Text & futurind(i) & vbCrLf
+                texteaafficher = texteaafficher & pronom(6) & vbTab & radical.Text & futurind(i) & vbCrLf
             Else
-                texteaafficher = texteaafficher & pronom(i) & Chr(9) & radical.Text & futurind(i) & vbCrLf
+                texteaafficher = texteaafficher & pronom(i) & vbTab & radical.Text & futurind(i) & vbCrLf
             End If
 
         Next
@@ -126,7 +126,7 @@ Public Class TroisiemeTraire
         Dim i As Integer, texteaafficher As String
         texteaafficher = ""
         For i = 0 To 5
-            texteaafficher = texteaafficher & pronomavoir(i) & Chr(9) & Verbeavoirpascompose(i) & participe.Text & vbCrLf
+            texteaafficher = texteaafficher & pronomavoir(i) & vbTab & Verbeavoirpascompose(i) & participe.Text & vbCrLf
         Next
         Conjugaison.Text = texteaafficher
         Dim k As Integer, u As Integer
@@ -149,7 +149,7 @@ Public Class TroisiemeTraire
         Dim i As Integer, texteaafficher As String
         texteaafficher = ""
         For i = 0 To 5
-            texteaafficher = texteaafficher & pronomavoirq(i) & Chr(9) & Verbeavoirpasplusq(i) & participe.Text & vbCrLf
+            texteaafficher = texteaafficher & pronomavoirq(i) & vbTab & Verbeavoirpasplusq(i) & participe.Text & vbCrLf
         Next
         Conjugaison.Text = texteaafficher
         Dim k As Integer, u As Integer
@@ -170,7 +170,7 @@ Public Class TroisiemeTraire
         Dim i As Integer, texteaafficher As String
         texteaafficher = ""
         For i = 0 To 5
-            texteaafficher = texteaafficher & pronomavoiranterieur(i) & Chr(9) & Verbeavoirpasanterieur(i) & participe.Text & vbCrLf
+            texteaafficher = texteaafficher & pronomavoiranterieur(i) & vbTab & Verbeavoirpasanterieur(i) & participe.Text & vbCrLf
         Next
         Conjugaison.Text = texteaafficher
         Dim k As Integer, u As Integer
@@ -191,7 +191,7 @@ Public Class TroisiemeTraire
         Dim i As Integer, texteaafficher As String
         texteaafficher = ""
         For i = 0 To 5
-            texteaafficher = texteaafficher & pronomavoirfuturanterieur(i) & Chr(9) & Verbeavoirfuturanterieur(i) & participe.Text & vbCrLf
+            texteaafficher = texteaafficher & pronomavoirfuturanterieur(i) & vbTab & Verbeavoirfuturanterieur(i) & participe.Text & vbCrLf
         Next
         Conjugaison.Text = texteaafficher
         Dim k As Integer, u As Integer

@@ -15,9 +15,9 @@ Public Class TroisiemeVenir
             ' The first person becomes "j'" (pronom(6)) only when the infinitive starts with a, e,
             ' i, o, u or é, as in "appartenir" or "obtenir". Other persons never elide.
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                Presents = Presents + pronom(6) + Chr(9) + radical.Text + Actuel(i) + Chr(13) + Chr(10)
+                Presents = Presents + pronom(6) + vbTab + radical.Text + Actuel(i) + vbCrLf
             Else
-                Presents = Presents + pronom(i) + Chr(9) + radical.Text + Actuel(i) + Chr(13) + Chr(10)
+                Presents = Presents + pronom(i) + vbTab + radical.Text + Actuel(i) + vbCrLf
             End If
         Next i
         Conjugaison.Text = Presents
@@ -29,12 +29,12 @@ Public Class TroisiemeVenir
         ' The loop ends when InStr returns 0, which means no line break is left after the last
         ' coloured line.
         Do While termine = False
-            lignelue = InStr(lignelue + 1, Conjugaison.Text, Chr(10))
+            lignelue = InStr(lignelue + 1, Conjugaison.Text, vbLf)
             If lignelue <> 0 Then
                 LongueurMot = 7
-                ' RichTextBox keeps each line break as a single Chr(10), so the ending sits just
-                ' before the Chr(10) that InStr finds. For example, in the imperative the text
-                ' starts "viens " + Chr(10): the break is at position 7, so Select(7 - 5 - 1, 5)
+                ' RichTextBox keeps each line break as a single vbLf, so the ending sits just
+                ' before the vbLf that InStr finds. For example, in the imperative the text
+                ' starts "viens " + vbLf: the break is at position 7, so Select(7 - 5 - 1, 5)
                 ' picks "iens ".
                 Conjugaison.Select(lignelue - LongueurMot - 1, LongueurMot)
                 Conjugaison.SelectionColor = System.Drawing.Color.Red
@@ -51,9 +51,9 @@ Public Class TroisiemeVenir
         Imparfaits = ""
         For i = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                Imparfaits = Imparfaits + pronom(6) + Chr(9) + radical.Text + Actuel(i) + Chr(13) + Chr(10)
+                Imparfaits = Imparfaits + pronom(6) + vbTab + radical.Text + Actuel(i) + vbCrLf
             Else
-                Imparfaits = Imparfaits + pronom(i) + Chr(9) + radical.Text + Actuel(i) + Chr(13) + Chr(10)
+                Imparfaits = Imparfaits + pronom(i) + vbTab + radical.Text + Actuel(i) + vbCrLf
             End If
         Next i
         Conjugaison.Text = Imparfaits
@@ -63,7 +63,7 @@ Public Class TroisiemeVenir
         Dim termine As Boolean = False
         lignelue = 1
         Do While termine = False
-            lignelue = InStr(lignelue + 1, Conjugaison.Text, Chr(10))
+            lignelue = InStr(lignelue + 1, Conjugaison.Text, vbLf)
             If lignelue <> 0 Then
                 LongueurMot = 7
                 Conjugaison.Select(lignelue - LongueurMot - 1, LongueurMot)
@@ -83,9 +83,9 @@ Public Class TroisiemeVenir
         Futurs = ""
         For i = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                Futurs = Futurs + pronom(6) + Chr(9) + radical.Text + Actuel(i) + Chr(13) + Chr(10)
+                Futurs = Futurs + pronom(6) + vbTab + radical.Text + Actuel(i) + vbCrLf
             Else
-                Futurs = Futurs + pronom(i) + Chr(9) + radical.Text + Actuel(i) + Chr(13) + Chr(10)
+                Futurs = Futurs + pronom(i) + vbTab + radical.Text + Actuel(i) + vbCrLf
             End If
         Next i
         Conjugaison.Text = Futurs
@@ -95,7 +95,7 @@ Public Class TroisiemeVenir
         Dim termine As Boolean = False
         lignelue = 1
         Do While termine = False
-            lignelue = InStr(lignelue + 1, Conjugaison.Text, Chr(10))
+            lignelue = InStr(lignelue + 1, Conjugaison.Text, vbLf)
             If lignelue <> 0 Then
                 LongueurMot = 8
                 Conjugaison.Select(lignelue - LongueurMot - 1, LongueurMot)
@@ -114,7 +114,7 @@ Public Class TroisiemeVenir
         Dim i As Integer
         Imperatifs = ""
         For i = 0 To 2
-            Imperatifs = Imperatifs + radical.Text + Actuel(i) + Chr(13) + Chr(10)
+            Imperatifs = Imperatifs + radical.Text + Actuel(i) + vbCrLf
         Next i
         Conjugaison.Text = Imperatifs
 
@@ -123,7 +123,7 @@ Public Class TroisiemeVenir
         Dim termine As Boolean = False
         lignelue = 1
         Do While termine = False
-            lignelue = InStr(lignelue + 1, Conjugaison.Text, Chr(10))
+            lignelue = InStr(lignelue + 1, Conjugaison.Text, vbLf)
             If lignelue <> 0 Then
                 LongueurMot = 5
                 Conjugaison.Select(lignelue - LongueurMot - 1, LongueurMot)
@@ -142,9 +142,9 @@ Public Class TroisiemeVenir
         PasseSimples = ""
         For i = 0 To 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And i = 0 Then
-                PasseSimples = PasseSimples + pronom(6) + Chr(9) + radical.Text + Actuel(i) + Chr(13) + Chr(10)
+                PasseSimples = PasseSimples + pronom(6) + vbTab + radical.Text + Actuel(i) + vbCrLf
             Else
-                PasseSimples = PasseSimples + pronom(i) + Chr(9) + radical.Text + Actuel(i) + Chr(13) + Chr(10)
+                PasseSimples = PasseSimples + pronom(i) + vbTab + radical.Text + Actuel(i) + vbCrLf
             End If
         Next i
         Conjugaison.Text = PasseSimples
@@ -154,7 +154,7 @@ Public Class TroisiemeVenir
         Dim termine As Boolean = False
         lignelue = 1
         Do While termine = False
-            lignelue = InStr(lignelue + 1, Conjugaison.Text, Chr(10))
+            lignelue = InStr(lignelue + 1, Conjugaison.Text, vbLf)
             If lignelue <> 0 Then
                 LongueurMot = 6
                 Conjugaison.Select(lignelue - LongueurMot - 1, LongueurMot)
@@ -180,19 +180,19 @@ Public Class TroisiemeVenir
         ' participle never agrees.
         If derniereL <> "*" Then
             For i = 0 To 5
-                PasseComposes = PasseComposes + PronomEu(i) + Chr(9) + Avoir(i) + participe.Text + Chr(13) + Chr(10)
+                PasseComposes = PasseComposes + PronomEu(i) + vbTab + Avoir(i) + participe.Text + vbCrLf
             Next i
         Else
             For i = 0 To 2
-                PasseComposes = PasseComposes + PronomSuis(i) + Chr(9) + Actuel(i) + participe.Text + Chr(13) + Chr(10)
+                PasseComposes = PasseComposes + PronomSuis(i) + vbTab + Actuel(i) + participe.Text + vbCrLf
             Next i
             ' The elle row adds "e", the nous, vous and ils rows add "s", and the elles row adds
             ' "es". For example, "venu" gives "venue", "venus" and "venues".
-            PasseComposes = PasseComposes + PronomSuis(3) + Chr(9) + Actuel(3) + participe.Text + "e" + Chr(13) + Chr(10)
+            PasseComposes = PasseComposes + PronomSuis(3) + vbTab + Actuel(3) + participe.Text + "e" + vbCrLf
             For i = 4 To 6
-                PasseComposes = PasseComposes + PronomSuis(i) + Chr(9) + Actuel(i) + participe.Text + "s" + Chr(13) + Chr(10)
+                PasseComposes = PasseComposes + PronomSuis(i) + vbTab + Actuel(i) + participe.Text + "s" + vbCrLf
             Next i
-            PasseComposes = PasseComposes + PronomSuis(7) + Chr(9) + Actuel(7) + participe.Text + "es" + Chr(13) + Chr(10)
+            PasseComposes = PasseComposes + PronomSuis(7) + vbTab + Actuel(7) + participe.Text + "es" + vbCrLf
         End If
         Conjugaison.Text = PasseComposes
 
@@ -231,17 +231,17 @@ Public Class TroisiemeVenir
         PlusParfaits = ""
         If derniereL <> "*" Then
             For i = 0 To 5
-                PlusParfaits = PlusParfaits + PronomEu(i) + Chr(9) + Avoir(i) + participe.Text + Chr(13) + Chr(10)
+                PlusParfaits = PlusParfaits + PronomEu(i) + vbTab + Avoir(i) + participe.Text + vbCrLf
             Next i
         Else
             For i = 0 To 2
-                PlusParfaits = PlusParfaits + PronomEtais(i) + Chr(9) + Actuel(i) + participe.Text + Chr(13) + Chr(10)
+                PlusParfaits = PlusParfaits + PronomEtais(i) + vbTab + Actuel(i) + participe.Text + vbCrLf
             Next i
-            PlusParfaits = PlusParfaits + PronomEtais(3) + Chr(9) + Actuel(3) + participe.Text + "e" + Chr(13) + Chr(10)
+            PlusParfaits = PlusParfaits + PronomEtais(3) + vbTab + Actuel(3) + participe.Text + "e" + vbCrLf
             For i = 4 To 6
-                PlusParfaits = PlusParfaits + PronomEtais(i) + Chr(9) + Actuel(i) + participe.Text + "s" + Chr(13) + Chr(10)
+                PlusParfaits = PlusParfaits + PronomEtais(i) + vbTab + Actuel(i) + participe.Text + "s" + vbCrLf
             Next i
-            PlusParfaits = PlusParfaits + PronomEtais(7) + Chr(9) + Actuel(7) + participe.Text + "es" + Chr(13) + Chr(10)
+            PlusParfaits = PlusParfaits + PronomEtais(7) + vbTab + Actuel(7) + participe.Text + "es" + vbCrLf
         End If
         Conjugaison.Text = PlusParfaits
 
@@ -276,17 +276,17 @@ Public Class TroisiemeVenir
         PasseAnterieurs = ""
         If derniereL <> "*" Then
             For i = 0 To 5
-                PasseAnterieurs = PasseAnterieurs + PronomEu(i) + Chr(9) + Avoir(i) + participe.Text + Chr(13) + Chr(10)
+                PasseAnterieurs = PasseAnterieurs + PronomEu(i) + vbTab + Avoir(i) + participe.Text + vbCrLf
             Next i
         Else
             For i = 0 To 2
-                PasseAnterieurs = PasseAnterieurs + PronomEtais(i) + Chr(9) + Actuel(i) + participe.Text + Chr(13) + Chr(10)
+                PasseAnterieurs = PasseAnterieurs + PronomEtais(i) + vbTab + Actuel(i) + participe.Text + vbCrLf
             Next i
-            PasseAnterieurs = PasseAnterieurs + PronomEtais(3) + Chr(9) + Actuel(3) + participe.Text + "e" + Chr(13) + Chr(10)
+            PasseAnterieurs = PasseAnterieurs + PronomEtais(3) + vbTab + Actuel(3) + participe.Text + "e" + vbCrLf
             For i = 4 To 6
-                PasseAnterieurs = PasseAnterieurs + PronomEtais(i) + Chr(9) + Actuel(i) + participe.Text + "s" + Chr(13) + Chr(10)
+                PasseAnterieurs = PasseAnterieurs + PronomEtais(i) + vbTab + Actuel(i) + participe.Text + "s" + vbCrLf
             Next i
-            PasseAnterieurs = PasseAnterieurs + PronomEtais(7) + Chr(9) + Actuel(7) + participe.Text + "es" + Chr(13) + Chr(10)
+            PasseAnterieurs = PasseAnterieurs + PronomEtais(7) + vbTab + Actuel(7) + participe.Text + "es" + vbCrLf
         End If
         Conjugaison.Text = PasseAnterieurs
 
@@ -319,17 +319,17 @@ Public Class TroisiemeVenir
         FuturAnterieurs = ""
         If derniereL <> "*" Then
             For i = 0 To 5
-                FuturAnterieurs = FuturAnterieurs + PronomEu(i) + Chr(9) + Avoir(i) + participe.Text + Chr(13) + Chr(10)
+                FuturAnterieurs = FuturAnterieurs + PronomEu(i) + vbTab + Avoir(i) + participe.Text + vbCrLf
             Next i
         Else
             For i = 0 To 2
-                FuturAnterieurs = FuturAnterieurs + PronomEtais(i) + Chr(9) + Actuel(i) + participe.Text + Chr(13) + Chr(10)
+                FuturAnterieurs = FuturAnterieurs + PronomEtais(i) + vbTab + Actuel(i) + participe.Text + vbCrLf
             Next i
-            FuturAnterieurs = FuturAnterieurs + PronomEtais(3) + Chr(9) + Actuel(3) + participe.Text + "e" + Chr(13) + Chr(10)
+            FuturAnterieurs = FuturAnterieurs + PronomEtais(3) + vbTab + Actuel(3) + participe.Text + "e" + vbCrLf
             For i = 4 To 6
-                FuturAnterieurs = FuturAnterieurs + PronomEtais(i) + Chr(9) + Actuel(i) + participe.Text + "s" + Chr(13) + Chr(10)
+                FuturAnterieurs = FuturAnterieurs + PronomEtais(i) + vbTab + Actuel(i) + participe.Text + "s" + vbCrLf
             Next i
-            FuturAnterieurs = FuturAnterieurs + PronomEtais(7) + Chr(9) + Actuel(7) + participe.Text + "es" + Chr(13) + Chr(10)
+            FuturAnterieurs = FuturAnterieurs + PronomEtais(7) + vbTab + Actuel(7) + participe.Text + "es" + vbCrLf
         End If
         Conjugaison.Text = FuturAnterieurs
 

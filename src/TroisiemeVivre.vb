@@ -9,7 +9,7 @@ Public Class TroisiemeVivre
     ''' place of entry 0. Each pronoun gets a different number of tabs so that the verb forms line
     ''' up in one column.
     ''' </summary>
-    Dim pronom() As String = {"je " & ChrW(9) & ChrW(9), "tu " & ChrW(9) & ChrW(9), "il, elle, on ", "nous " & ChrW(9), "vous " & ChrW(9), "ils, elles " & ChrW(9), "j' " & ChrW(9) & ChrW(9)}
+    Dim pronom() As String = {"je " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab, "j' " & vbTab & vbTab}
     'tableau de déclaration des pronoms pour l'expression orale
     Private Sub present_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles present.Click
 
@@ -31,22 +31,22 @@ Public Class TroisiemeVivre
             ' Only the first person elides, so the test also needs m = 0. "é" is listed with the
             ' vowels so that a verb starting with it still gets "j'".
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And m = 0 Then
-                texte = texte & pronom(6) & ChrW(9) & radical.Text & terminaisons(m) & vbNewLine
+                texte = texte & pronom(6) & vbTab & radical.Text & terminaisons(m) & vbNewLine
             Else
 
-                texte = texte & pronom(m) & ChrW(9) & radical.Text & terminaisons(m) & vbNewLine
+                texte = texte & pronom(m) & vbTab & radical.Text & terminaisons(m) & vbNewLine
             End If
             m = m + 1
 
         End While
         Conjugaison.Text = texte
         Dim chaine As Integer = 1
-        ' These offsets assume the RichTextBox gives back each line break as a single Chr(10). For
+        ' These offsets assume the RichTextBox gives back each line break as a single vbLf. For
         ' "je \t\t\tvis   ", InStr counts from 1 and finds the line feed at 13, so Select(7, 5)
         ' colours "is   ". Each search starts just after the previous line feed, and the loop
         ' stops when InStr returns 0.
         While (chaine <> 0)
-            chaine = InStr(chaine + 1, Conjugaison.Text, Chr(10))
+            chaine = InStr(chaine + 1, Conjugaison.Text, vbLf)
             If chaine = 0 Then Exit While
             Conjugaison.Select(chaine - 6, 5)
             Conjugaison.SelectionColor = Color.Red
@@ -70,10 +70,10 @@ Public Class TroisiemeVivre
         While m <= 5
 
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And m = 0 Then
-                texte = texte & pronom(6) & ChrW(9) & radical.Text & terminaisons(m) & vbNewLine
+                texte = texte & pronom(6) & vbTab & radical.Text & terminaisons(m) & vbNewLine
             Else
 
-                texte = texte & pronom(m) & ChrW(9) & radical.Text & terminaisons(m) & vbNewLine
+                texte = texte & pronom(m) & vbTab & radical.Text & terminaisons(m) & vbNewLine
             End If
             m = m + 1
 
@@ -81,7 +81,7 @@ Public Class TroisiemeVivre
         Conjugaison.Text = texte
         Dim chaine As Integer = 1
         While (chaine <> 0)
-            chaine = InStr(chaine + 1, Conjugaison.Text, Chr(10))
+            chaine = InStr(chaine + 1, Conjugaison.Text, vbLf)
             If chaine = 0 Then Exit While
             Conjugaison.Select(chaine - 8, 7)
             Conjugaison.SelectionColor = Color.Red
@@ -105,10 +105,10 @@ Public Class TroisiemeVivre
         While m <= 5
 
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And m = 0 Then
-                texte = texte & pronom(6) & ChrW(9) & radical.Text & terminaisons(m) & vbNewLine
+                texte = texte & pronom(6) & vbTab & radical.Text & terminaisons(m) & vbNewLine
             Else
 
-                texte = texte & pronom(m) & ChrW(9) & radical.Text & terminaisons(m) & vbNewLine
+                texte = texte & pronom(m) & vbTab & radical.Text & terminaisons(m) & vbNewLine
             End If
             m = m + 1
 
@@ -116,7 +116,7 @@ Public Class TroisiemeVivre
         Conjugaison.Text = texte
         Dim chaine As Integer = 1
         While (chaine <> 0)
-            chaine = InStr(chaine + 1, Conjugaison.Text, Chr(10))
+            chaine = InStr(chaine + 1, Conjugaison.Text, vbLf)
             If chaine = 0 Then Exit While
             Conjugaison.Select(chaine - 7, 6)
             Conjugaison.SelectionColor = Color.Red
@@ -142,7 +142,7 @@ Public Class TroisiemeVivre
         Conjugaison.Text = texte
         Dim chaine As Integer = 1
         While (chaine <> 0)
-            chaine = InStr(chaine + 1, Conjugaison.Text, Chr(10))
+            chaine = InStr(chaine + 1, Conjugaison.Text, vbLf)
             If chaine = 0 Then Exit While
             Conjugaison.Select(chaine - 6, 5)
             Conjugaison.SelectionColor = Color.Red
@@ -167,17 +167,17 @@ Public Class TroisiemeVivre
         Dim m As Integer = 0
         While m <= 5
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And m = 0 Then
-                texte = texte & pronom(6) & ChrW(9) & radical.Text & terminaisons(m) & vbNewLine
+                texte = texte & pronom(6) & vbTab & radical.Text & terminaisons(m) & vbNewLine
             Else
 
-                texte = texte & pronom(m) & ChrW(9) & radical.Text & terminaisons(m) & vbNewLine
+                texte = texte & pronom(m) & vbTab & radical.Text & terminaisons(m) & vbNewLine
             End If
             m = m + 1
         End While
         Conjugaison.Text = texte
         Dim chaine As Integer = 1
         While (chaine <> 0)
-            chaine = InStr(chaine + 1, Conjugaison.Text, Chr(10))
+            chaine = InStr(chaine + 1, Conjugaison.Text, vbLf)
             If chaine = 0 Then Exit While
             Conjugaison.Select(chaine - 8, 7)
             Conjugaison.SelectionColor = Color.Red
@@ -198,17 +198,17 @@ Public Class TroisiemeVivre
 
         ' Every form of "avoir" used here starts with a vowel, so the first person is always
         ' elided.
-        pronoms(0) = "j' " & ChrW(9) & ChrW(9)  'To write a Unicode character in a VB.NET
-        pronoms(1) = "tu " & ChrW(9) & ChrW(9)
+        pronoms(0) = "j' " & vbTab & vbTab  'To write a Unicode character in a VB.NET
+        pronoms(1) = "tu " & vbTab & vbTab
         pronoms(2) = "il, elle, on "
-        pronoms(3) = "nous " & ChrW(9)
-        pronoms(4) = "vous " & ChrW(9)
-        pronoms(5) = "ils, elles " & ChrW(9)
+        pronoms(3) = "nous " & vbTab
+        pronoms(4) = "vous " & vbTab
+        pronoms(5) = "ils, elles " & vbTab
 
         texte = ""
         Dim m As Integer = 0
         While m <= 5
-            texte = texte & pronoms(m) & ChrW(9) & auxiliaires(m) & participe.Text & vbNewLine
+            texte = texte & pronoms(m) & vbTab & auxiliaires(m) & participe.Text & vbNewLine
             m = m + 1
         End While
         Conjugaison.Text = texte
@@ -239,17 +239,17 @@ Public Class TroisiemeVivre
         auxiliaires(4) = "aviez "
         auxiliaires(5) = "avaient "
 
-        pronoms(0) = "j' " & ChrW(9) & ChrW(9)  'To write a Unicode character in a VB.NET
-        pronoms(1) = "tu " & ChrW(9) & ChrW(9)
+        pronoms(0) = "j' " & vbTab & vbTab  'To write a Unicode character in a VB.NET
+        pronoms(1) = "tu " & vbTab & vbTab
         pronoms(2) = "il, elle, on "
-        pronoms(3) = "nous " & ChrW(9)
-        pronoms(4) = "vous " & ChrW(9)
-        pronoms(5) = "ils, elles " & ChrW(9)
+        pronoms(3) = "nous " & vbTab
+        pronoms(4) = "vous " & vbTab
+        pronoms(5) = "ils, elles " & vbTab
 
         texte = ""
         Dim m As Integer = 0
         While m <= 5
-            texte = texte & pronoms(m) & ChrW(9) & auxiliaires(m) & participe.Text & vbNewLine
+            texte = texte & pronoms(m) & vbTab & auxiliaires(m) & participe.Text & vbNewLine
             m = m + 1
         End While
         Conjugaison.Text = texte
@@ -278,17 +278,17 @@ Public Class TroisiemeVivre
         auxiliaires(4) = "eûtes "
         auxiliaires(5) = "eurent "
 
-        pronoms(0) = "j' " & ChrW(9) & ChrW(9)  'To write a Unicode character in a VB.NET
-        pronoms(1) = "tu " & ChrW(9) & ChrW(9)
+        pronoms(0) = "j' " & vbTab & vbTab  'To write a Unicode character in a VB.NET
+        pronoms(1) = "tu " & vbTab & vbTab
         pronoms(2) = "il, elle, on "
-        pronoms(3) = "nous " & ChrW(9)
-        pronoms(4) = "vous " & ChrW(9)
-        pronoms(5) = "ils, elles " & ChrW(9)
+        pronoms(3) = "nous " & vbTab
+        pronoms(4) = "vous " & vbTab
+        pronoms(5) = "ils, elles " & vbTab
 
         texte = ""
         Dim m As Integer = 0
         While m <= 5
-            texte = texte & pronoms(m) & ChrW(9) & auxiliaires(m) & participe.Text & vbNewLine
+            texte = texte & pronoms(m) & vbTab & auxiliaires(m) & participe.Text & vbNewLine
             m = m + 1
         End While
         Conjugaison.Text = texte
@@ -319,17 +319,17 @@ Public Class TroisiemeVivre
         auxiliaires(4) = "aurez "
         auxiliaires(5) = "auront "
 
-        pronoms(0) = "j' " & ChrW(9) & ChrW(9)  'To write a Unicode character in a VB.NET
-        pronoms(1) = "tu " & ChrW(9) & ChrW(9)
+        pronoms(0) = "j' " & vbTab & vbTab  'To write a Unicode character in a VB.NET
+        pronoms(1) = "tu " & vbTab & vbTab
         pronoms(2) = "il, elle, on "
-        pronoms(3) = "nous " & ChrW(9)
-        pronoms(4) = "vous " & ChrW(9)
-        pronoms(5) = "ils, elles " & ChrW(9)
+        pronoms(3) = "nous " & vbTab
+        pronoms(4) = "vous " & vbTab
+        pronoms(5) = "ils, elles " & vbTab
 
         texte = ""
         Dim m As Integer = 0
         While m <= 5
-            texte = texte & pronoms(m) & ChrW(9) & auxiliaires(m) & participe.Text & vbNewLine
+            texte = texte & pronoms(m) & vbTab & auxiliaires(m) & participe.Text & vbNewLine
             m = m + 1
         End While
         Conjugaison.Text = texte

@@ -9,7 +9,7 @@ Public Class TroisiemeVouloir
     ''' Index 6 is the elided "j'" used instead of "je" for a verb starting with a vowel. The tabs
     ''' pad each pronoun so the verb forms line up.
     ''' </summary>
-    Dim pronom() As String = {"je " & Chr(9) & Chr(9), "tu " & Chr(9) & Chr(9), "il, elle, on ", "nous " & Chr(9), "vous " & Chr(9), "ils, elles " & Chr(9), "j' " & Chr(9) & Chr(9)} 'tableau contenant les pronoms
+    Dim pronom() As String = {"je " & vbTab & vbTab, "tu " & vbTab & vbTab, "il, elle, on ", "nous " & vbTab, "vous " & vbTab, "ils, elles " & vbTab, "j' " & vbTab & vbTab} 'tableau contenant les pronoms
     Private Sub present_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles present.Click
         'numérotage du tableau des terminaisons : 1=eux;2=eux;3=eut;4=oulons;5=oulez;6=eulent
         Dim conjug(5) As String
@@ -27,9 +27,9 @@ Public Class TroisiemeVouloir
 
             ' Only lowercase vowels and "é" trigger the elision, and only on the first line.
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And a = 0 Then
-                texte = texte & pronom(6) & Chr(9) & radical.Text & conjug(a) + vbCrLf
+                texte = texte & pronom(6) & vbTab & radical.Text & conjug(a) + vbCrLf
             Else
-                texte = texte & pronom(a) & Chr(9) & radical.Text & conjug(a) + vbCrLf
+                texte = texte & pronom(a) & vbTab & radical.Text & conjug(a) + vbCrLf
             End If
         Next
         ' The colouring runs after Text is set, because assigning Text replaces any earlier
@@ -38,7 +38,7 @@ Public Class TroisiemeVouloir
         ' mise en couleur de la terminaison
         a = 1
         While a <> 0
-            a = InStr(a + 1, Conjugaison.Text, Chr(10)) 'retour chariot
+            a = InStr(a + 1, Conjugaison.Text, vbLf) 'retour chariot
             If a = 0 Then Exit While
             ' The ending sits just before the line feed, and every ending is padded to 6
             ' characters so one fixed width fits all. The offset assumes each line ends with a
@@ -66,15 +66,15 @@ Public Class TroisiemeVouloir
         For a = 0 To 5
 
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And a = 0 Then
-                texte = texte & pronom(6) & Chr(9) & radical.Text & conjug(a) + vbCrLf
+                texte = texte & pronom(6) & vbTab & radical.Text & conjug(a) + vbCrLf
             Else
-                texte = texte & pronom(a) & Chr(9) & radical.Text & conjug(a) + vbCrLf
+                texte = texte & pronom(a) & vbTab & radical.Text & conjug(a) + vbCrLf
             End If
         Next
         Conjugaison.Text = texte
         a = 1
         While a <> 0
-            a = InStr(a + 1, Conjugaison.Text, Chr(10)) 'retour chariot
+            a = InStr(a + 1, Conjugaison.Text, vbLf) 'retour chariot
             If a = 0 Then Exit While
             Conjugaison.Select(a - 9, 8) 'nbre de caractères terminaison y compris l'apostrophe
             Conjugaison.SelectionColor = Color.Red
@@ -98,15 +98,15 @@ Public Class TroisiemeVouloir
         For a = 0 To 5
 
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And a = 0 Then
-                texte = texte & pronom(6) & Chr(9) & radical.Text & conjug(a) + vbCrLf
+                texte = texte & pronom(6) & vbTab & radical.Text & conjug(a) + vbCrLf
             Else
-                texte = texte & pronom(a) & Chr(9) & radical.Text & conjug(a) + vbCrLf
+                texte = texte & pronom(a) & vbTab & radical.Text & conjug(a) + vbCrLf
             End If
         Next
         Conjugaison.Text = texte
         a = 1
         While a <> 0
-            a = InStr(a + 1, Conjugaison.Text, Chr(10)) 'retour chariot
+            a = InStr(a + 1, Conjugaison.Text, vbLf) 'retour chariot
             If a = 0 Then Exit While
             Conjugaison.Select(a - 8, 7) 'nbre de caractères terminaison y compris l'apostrophe
             Conjugaison.SelectionColor = Color.Red
@@ -130,7 +130,7 @@ Public Class TroisiemeVouloir
         Conjugaison.Text = texte
         a = 1
         While a <> 0                                                             'mise en couleur
-            a = InStr(a + 1, Conjugaison.Text, Chr(10)) 'retour chariot
+            a = InStr(a + 1, Conjugaison.Text, vbLf) 'retour chariot
             If a = 0 Then Exit While
             Conjugaison.Select(a - 8, 7) 'nbre de caractères terminaison y compris l'apostrophe
             Conjugaison.SelectionColor = Color.Red
@@ -156,15 +156,15 @@ Public Class TroisiemeVouloir
         For a = 0 To 5
 
             If (premiereL = "a" Or premiereL = "e" Or premiereL = "i" Or premiereL = "o" Or premiereL = "u" Or premiereL = "é") And a = 0 Then
-                texte = texte & pronom(6) & Chr(9) & radical.Text & conjug(a) + vbCrLf
+                texte = texte & pronom(6) & vbTab & radical.Text & conjug(a) + vbCrLf
             Else
-                texte = texte & pronom(a) & Chr(9) & radical.Text & conjug(a) + vbCrLf
+                texte = texte & pronom(a) & vbTab & radical.Text & conjug(a) + vbCrLf
             End If
         Next
         Conjugaison.Text = texte
         a = 1
         While a <> 0
-            a = InStr(a + 1, Conjugaison.Text, Chr(10)) 'retour chariot
+            a = InStr(a + 1, Conjugaison.Text, vbLf) 'retour chariot
             If a = 0 Then Exit While
             Conjugaison.Select(a - 9, 8) 'nbre de caractères terminaison y compris l'apostrophe
             Conjugaison.SelectionColor = Color.Red
@@ -186,15 +186,15 @@ Public Class TroisiemeVouloir
         base(4) = "avez "
         base(5) = "ont "
         ' The first person is always "j'" here, because every form of avoir starts with a vowel.
-        sujet(0) = "j' " & Chr(9) & Chr(9)
-        sujet(1) = "tu " & Chr(9) & Chr(9)
+        sujet(0) = "j' " & vbTab & vbTab
+        sujet(1) = "tu " & vbTab & vbTab
         sujet(2) = "il, elle, on " & " "
-        sujet(3) = "nous " & Chr(9)
-        sujet(4) = "vous " & Chr(9)
-        sujet(5) = "ils, elles " & Chr(9)
+        sujet(3) = "nous " & vbTab
+        sujet(4) = "vous " & vbTab
+        sujet(5) = "ils, elles " & vbTab
         texte = ""
         For a = 0 To 5
-            texte = texte & sujet(a) & Chr(9) & base(a) & participe.Text + vbCrLf
+            texte = texte & sujet(a) & vbTab & base(a) & participe.Text + vbCrLf
         Next
         Conjugaison.Text = texte
         ' mise en couleur des auxiliaires
@@ -226,15 +226,15 @@ Public Class TroisiemeVouloir
         base(3) = "avions "
         base(4) = "aviez "
         base(5) = "avaient "
-        sujet(0) = "j' " & Chr(9) & Chr(9)
-        sujet(1) = "tu " & Chr(9) & Chr(9)
+        sujet(0) = "j' " & vbTab & vbTab
+        sujet(1) = "tu " & vbTab & vbTab
         sujet(2) = "il, elle, on " & " "
-        sujet(3) = "nous " & Chr(9)
-        sujet(4) = "vous " & Chr(9)
-        sujet(5) = "ils, elles " & Chr(9)
+        sujet(3) = "nous " & vbTab
+        sujet(4) = "vous " & vbTab
+        sujet(5) = "ils, elles " & vbTab
         texte = ""
         For a = 0 To 5
-            texte = texte & sujet(a) & Chr(9) & base(a) & participe.Text + vbCrLf
+            texte = texte & sujet(a) & vbTab & base(a) & participe.Text + vbCrLf
         Next
         Conjugaison.Text = texte
         ' mise en couleur des auxiliaires
@@ -261,15 +261,15 @@ Public Class TroisiemeVouloir
         base(3) = "eûmes "
         base(4) = "eûtes "
         base(5) = "eurent "
-        sujet(0) = "j' " & Chr(9) & Chr(9)
-        sujet(1) = "tu " & Chr(9) & Chr(9)
+        sujet(0) = "j' " & vbTab & vbTab
+        sujet(1) = "tu " & vbTab & vbTab
         sujet(2) = "il, elle, on " & " "
-        sujet(3) = "nous " & Chr(9)
-        sujet(4) = "vous " & Chr(9)
-        sujet(5) = "ils, elles " & Chr(9)
+        sujet(3) = "nous " & vbTab
+        sujet(4) = "vous " & vbTab
+        sujet(5) = "ils, elles " & vbTab
         texte = ""
         For a = 0 To 5
-            texte = texte & sujet(a) & Chr(9) & base(a) & participe.Text + vbCrLf
+            texte = texte & sujet(a) & vbTab & base(a) & participe.Text + vbCrLf
         Next
         Conjugaison.Text = texte
         ' mise en couleur des auxiliaires
@@ -296,15 +296,15 @@ Public Class TroisiemeVouloir
         base(3) = "aurons "
         base(4) = "aurez "
         base(5) = "auront "
-        sujet(0) = "j' " & Chr(9) & Chr(9)
-        sujet(1) = "tu " & Chr(9) & Chr(9)
+        sujet(0) = "j' " & vbTab & vbTab
+        sujet(1) = "tu " & vbTab & vbTab
         sujet(2) = "il, elle, on " & " "
-        sujet(3) = "nous " & Chr(9)
-        sujet(4) = "vous " & Chr(9)
-        sujet(5) = "ils, elles " & Chr(9)
+        sujet(3) = "nous " & vbTab
+        sujet(4) = "vous " & vbTab
+        sujet(5) = "ils, elles " & vbTab
         texte = ""
         For a = 0 To 5
-            texte = texte & sujet(a) & Chr(9) & base(a) & participe.Text + vbCrLf
+            texte = texte & sujet(a) & vbTab & base(a) & participe.Text + vbCrLf
         Next
         Conjugaison.Text = texte
         ' mise en couleur des auxiliaires
