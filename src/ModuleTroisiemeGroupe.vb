@@ -1,5 +1,10 @@
 Module ModuleTroisiemeGroupe
+    'module public pour le troisieme groupe
     Public Famille As String
+    ''' <summary>
+    ''' Infinitive to conjugate; TroisiemeConnaitre reloads it on activation when it has changed.
+    ''' TroisiemePeindre loads it on activation too; there it must end in "ndre".
+    ''' </summary>
     Public Aconjuguer As String
 
     ''' <summary>
